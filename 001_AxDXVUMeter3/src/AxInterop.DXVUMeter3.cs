@@ -1,0 +1,115 @@
+namespace AxDXVUMeter3
+{
+    /// <summary>
+    /// Handles events fired by dxVU3 control and call AxHost class event raise methods
+    /// appropriately. 
+    /// </summary>
+    public class AxdxVU3EventMulticaster : DXVUMeter3.__dxVU3
+    {
+        private AxdxVU3 parent;
+
+        /// <summary>
+        /// The parent raises every event and is also passed as its sender.
+        /// </summary>
+        public AxdxVU3EventMulticaster(AxdxVU3 parent) 
+        {
+            this.parent = parent;
+        }
+
+        #region DXVUMeter3.__dxVU3 Members
+
+        public virtual void MouseUp(ref short button, ref short shift, ref float x, ref float y)
+        {
+            __dxVU3_MouseUpEvent stcEvent = new __dxVU3_MouseUpEvent(button, shift, x, y);
+            parent.RaiseOnMouseUpEvent(parent, stcEvent);
+
+            // Copying the fields back after the raise call is how values a handler changed reach
+            // the control through the ref parameters; without these lines such changes never get
+            // back to it.
+            button = stcEvent.button;
+            shift = stcEvent.shift;
+            x = stcEvent.x;
+            y = stcEvent.y;
+        }
+
+        public virtual void MouseMove(ref short button, ref short shift, ref float x, ref float y)
+        {
+            __dxVU3_MouseMoveEvent stcEvent = new __dxVU3_MouseMoveEvent(
+									   button,  shift,  x,  y);
+            parent.RaiseOnMouseMoveEvent(parent, stcEvent);
+
+            button = stcEvent.button;
+            shift = stcEvent.shift;
+            x = stcEvent.x;
+            y = stcEvent.y;
+        }
+
+        public virtual void MouseDown(ref short button, ref short shift, ref float x, ref float y)
+        {
+            __dxVU3_MouseDownEvent stcEvent = new __dxVU3_MouseDownEvent(button, shift, x, y);
+            parent.RaiseOnMouseDownEvent(parent, stcEvent);
+
+            button = stcEvent.button;
+            shift = stcEvent.shift;
+            x = stcEvent.x;
+            y = stcEvent.y;
+        }
+
+        public virtual void DblClick()
+        {
+            // Click and DblClick carry no data, so an empty EventArgs is raised and nothing is
+            // written back.
+            System.EventArgs stcEvent = new System.EventArgs();
+            parent.RaiseOnDblClick(parent, stcEvent);
+        }
+
+        public virtual void Click()
+        {
+            System.EventArgs stcEvent = new System.EventArgs();
+            parent.RaiseOnClickEvent(parent, stcEvent);
+        }
+
+        public virtual void PeakValues(ref System.Array values, ref int fromPos, ref int toPos)
+        {
+            __dxVU3_PeakValuesEvent stcEvent = new __dxVU3_PeakValuesEvent(values, fromPos, toPos);
+            parent.RaiseOnPeakValues(parent, stcEvent);
+
+            // A handler may supply a different array or range, so the array reference and both
+            // positions are written back.
+            values = stcEvent.values;
+            fromPos = stcEvent.fromPos;
+            toPos = stcEvent.toPos;
+        }
+
+        public virtual void StateChanged(ref DXVUMeter3.StateConstants newState)
+        {
+            __dxVU3_StateChangedEvent stcEvent = new __dxVU3_StateChangedEvent(newState);
+            parent.RaiseOnStateChanged(parent, stcEvent);
+
+            newState = stcEvent.newState;
+        }
+
+        public virtual void Error(ref int number, ref string message)
+        {
+            __dxVU3_ErrorEvent stcEvent = new __dxVU3_ErrorEvent(number, message);
+            parent.RaiseOnError(parent, stcEvent);
+
+            // A handler can rewrite the error number and message before the control sees them
+            // again.
+            number = stcEvent.number;
+            message = stcEvent.message;
+        }
+
+        public virtual void SavedBytes(ref double bytes)
+        {
+            __dxVU3_SavedBytesEvent stcEvent = new __dxVU3_SavedBytesEvent(bytes);
+            parent.RaiseOnSavedBytes(parent, stcEvent);
+
+            bytes = stcEvent.bytes;
+        }
+
+        #endregion
+
+
+    }
+}

@@ -1,0 +1,96 @@
+using System;
+using System.Runtime.InteropServices;
+
+namespace DXVUMeter3
+{
+    /// <summary>
+    /// Receives COM events from the meter control and forwards each to the matching delegate field.
+    /// Unset fields make the event a no-op.
+    /// </summary>
+    [ClassInterface(ClassInterfaceType.None)]
+    public sealed class __dxVU3_SinkHelper : DXVUMeter3.__dxVU3
+    {
+        /// <summary>
+        /// Connection cookie for this sink. It stays 0 until a connection is made and is needed to
+        /// disconnect.
+        /// </summary>
+        public int m_dwCookie = 0;
+
+        internal __dxVU3_SinkHelper()
+        {
+        }
+
+        public DXVUMeter3.__dxVU3_MouseUpEventHandler m_MouseUpDelegate = null;
+
+        /// <summary>
+        /// Button and shift state arrive as shorts and coordinates as floats. Each is by ref, so
+        /// handler changes reach the caller.
+        /// </summary>
+        public void MouseUp(ref short a, ref short b, ref float c, ref float d)
+        {
+            if (m_MouseUpDelegate != null) m_MouseUpDelegate(ref a, ref b, ref c, ref d);
+        }
+
+        public DXVUMeter3.__dxVU3_MouseMoveEventHandler m_MouseMoveDelegate = null;
+
+        public void MouseMove(ref short a, ref short b, ref float c, ref float d)
+        {
+            if (m_MouseMoveDelegate != null) m_MouseMoveDelegate(ref a, ref b, ref c, ref d);
+        }
+
+        public DXVUMeter3.__dxVU3_MouseDownEventHandler m_MouseDownDelegate = null;
+
+        public void MouseDown(ref short a, ref short b, ref float c, ref float d)
+        {
+            if (m_MouseDownDelegate != null) m_MouseDownDelegate(ref a, ref b, ref c, ref d);
+        }
+
+        public DXVUMeter3.__dxVU3_DblClickEventHandler m_DblClickDelegate = null;
+
+        public void DblClick()
+        {
+            if (m_DblClickDelegate != null) m_DblClickDelegate();
+        }
+
+        public DXVUMeter3.__dxVU3_ClickEventHandler m_ClickDelegate = null;
+
+        public void Click()
+        {
+            if (m_ClickDelegate != null) m_ClickDelegate();
+        }
+
+        public DXVUMeter3.__dxVU3_PeakValuesEventHandler m_PeakValuesDelegate = null;
+
+        public void PeakValues(ref System.Array a, ref int b, ref int c)
+        {
+            if (m_PeakValuesDelegate != null) m_PeakValuesDelegate(ref a, ref b, ref c);
+        }
+
+        public DXVUMeter3.__dxVU3_StateChangedEventHandler m_StateChangedDelegate = null;
+
+        /// <summary>
+        /// The handler may overwrite the new state through the ref argument.
+        /// </summary>
+        public void StateChanged(ref DXVUMeter3.StateConstants a)
+        {
+            if (m_StateChangedDelegate != null) m_StateChangedDelegate(ref a);
+        }
+
+        public DXVUMeter3.__dxVU3_ErrorEventHandler m_ErrorDelegate = null;
+
+        /// <summary>
+        /// The error code and message are by ref, so the handler can change what the caller sees.
+        /// </summary>
+        public void Error(ref int a, ref string b)
+        {
+            if (m_ErrorDelegate != null) m_ErrorDelegate(ref a, ref b);
+        }
+
+        public DXVUMeter3.__dxVU3_SavedBytesEventHandler m_SavedBytesDelegate = null;
+
+        public void SavedBytes(ref double a)
+        {
+            if (m_SavedBytesDelegate != null) m_SavedBytesDelegate(ref a);
+        }
+    }
+}

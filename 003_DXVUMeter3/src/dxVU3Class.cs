@@ -1,0 +1,139 @@
+namespace DXVUMeter3
+{
+    using DxVBLibA;
+    using System;
+    using System.Runtime.CompilerServices;
+    using System.Runtime.InteropServices;
+
+    /// <summary>
+    /// Coclass for the licensed ActiveX control. It exposes the default interface, the event source
+    /// __dxVU3 named in ComSourceInterfaces and DirectXEvent8, so one object both raises control
+    /// events and receives DirectX callbacks.
+    /// </summary>
+    [ComImport, Guid("A6A11587-895E-493F-87A8-7409DFD29E65"), ComSourceInterfaces("DXVUMeter3.__dxVU3\0\0"), TypeLibType(TypeLibTypeFlags.FLicensed | TypeLibTypeFlags.FControl), ClassInterface(ClassInterfaceType.None)]
+    public class dxVU3Class : _dxVU3, dxVU3, __dxVU3_Event, DirectXEvent8
+    {
+        /// <summary>
+        /// All members are extern and implemented by the runtime, forwarding into the COM object;
+        /// none of them contain managed code that could be changed here.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x60030039)]
+        public virtual extern void PlayBackPause();
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x60030041)]
+        public virtual extern void StopPlaying();
+        /// <summary>
+        /// Shares DispId 0x68030038 with set_PlayBackPos, matching the interface property pair.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x68030038)]
+        public virtual extern double get_PlayBackPos();
+        /// <summary>
+        /// The value is by reference to mirror the in/out declaration; a different parameter mode
+        /// would not match the interface method it implements.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x68030038)]
+        public virtual extern void set_PlayBackPos([In, Out] ref double p0);
+        [DispId(0x6003003b), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern void ResetEngine();
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x68030036)]
+        [return: ComAliasName("stdole.OLE_COLOR")]
+        public virtual extern uint get_BackgroundColor();
+        [DispId(0x68030036), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern void set_BackgroundColor([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x68030035)]
+        public virtual extern short get_NumVUs();
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x68030035)]
+        public virtual extern void set_NumVUs([In, Out] ref short p0);
+        [DispId(0x6003003c), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern void StartVU();
+        [DispId(0x6003003d), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern void StopVU();
+        /// <summary>
+        /// The optional defaults must stay identical to those on _dxVU3 so callers through the
+        /// class and through the interface see the same behaviour.
+        /// </summary>
+        [DispId(0x6003003e), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern void StartRecording([In, Out, Optional, DefaultParameterValue(0)] ref int Seconds, [In, Out, Optional, DefaultParameterValue(false)] ref bool Overwrite);
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x6003003f)]
+        public virtual extern void StopRecording();
+        [DispId(0x60030040), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern void StartPlaying([In, Optional] bool PlayLooped);
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x68030033)]
+        public virtual extern OrientationConstants get_Orientation();
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x68030033)]
+        public virtual extern void set_Orientation([In, Out] ref OrientationConstants p0);
+        /// <summary>
+        /// DispId 0x60030060 lies well beyond the other method ids; keep it as declared, since
+        /// late-bound callers look it up by this number.
+        /// </summary>
+        [DispId(0x60030060), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern void GetFileQuality();
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x68030032)]
+        public virtual extern QualityConstants get_Quality();
+        [DispId(0x68030032), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern void set_Quality([In, Out] ref QualityConstants p0);
+        [DispId(0x68030031), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern StyleConstants get_Style();
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x68030031)]
+        public virtual extern void set_Style([In, Out] ref StyleConstants p0);
+        /// <summary>
+        /// As on the interface, the setter comes before the getter for EnableRendering.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x6803002e)]
+        public virtual extern void set_EnableRendering([In, Out] ref bool p0);
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x6803002e)]
+        public virtual extern bool get_EnableRendering();
+        [DispId(0x6803002d), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [return: MarshalAs(UnmanagedType.BStr)]
+        public virtual extern string get_Background();
+        [DispId(0x6803002d), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern void set_Background([In, Out, MarshalAs(UnmanagedType.BStr)] ref string p0);
+        [DispId(0x6803002c), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [return: ComAliasName("stdole.OLE_COLOR")]
+        public virtual extern uint get_RedOFF();
+        [DispId(0x6803002c), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern void set_RedOFF([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
+        [DispId(0x6803002b), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [return: ComAliasName("stdole.OLE_COLOR")]
+        public virtual extern uint get_RedON();
+        [DispId(0x6803002b), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern void set_RedON([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
+        [DispId(0x6803002a), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [return: ComAliasName("stdole.OLE_COLOR")]
+        public virtual extern uint get_GreenOFF();
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x6803002a)]
+        public virtual extern void set_GreenOFF([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x68030029)]
+        [return: ComAliasName("stdole.OLE_COLOR")]
+        public virtual extern uint get_GreenON();
+        [DispId(0x68030029), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern void set_GreenON([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
+        [DispId(0x68030028), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [return: ComAliasName("stdole.OLE_COLOR")]
+        public virtual extern uint get_YellowOFF();
+        [DispId(0x68030028), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern void set_YellowOFF([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x68030027)]
+        [return: ComAliasName("stdole.OLE_COLOR")]
+        public virtual extern uint get_YellowON();
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x68030027)]
+        public virtual extern void set_YellowON([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
+        /// <summary>
+        /// The three driver getters take the same idx and are indexed properties in COM, exposed
+        /// here as get_ methods because C# cannot declare indexed properties.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x68030023)]
+        [return: MarshalAs(UnmanagedType.BStr)]
+        public virtual extern string get_SoundDriverName([In] int idx);
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x68030022)]
+        public virtual extern SoundDriverTypeConstants get_SoundDriverType([In] int idx);
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x68030021)]
+        [return: MarshalAs(UnmanagedType.BStr)]
+        public virtual extern string get_SoundDriverDescription([In] int idx);
+        /// <summary>
+        /// Implements DirectXEvent8 and carries no DispId, so it is reached through the vtable by
+        /// DirectX rather than by late-bound dispatch; eventid identifies which event fired.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern void DXCallback([In] int eventid);
+    }
+}
