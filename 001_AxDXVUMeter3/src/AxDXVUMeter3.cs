@@ -1,5 +1,9 @@
 using System.ComponentModel;
+#if AXHOST_STANDIN
+using AxHost = AxHostStandIn.AxHost;
+#else
 using AxHost = System.Windows.Forms.AxHost;
+#endif
 using System;
 using System.Drawing;
 using System.Runtime.InteropServices;

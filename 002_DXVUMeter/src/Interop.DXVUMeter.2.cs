@@ -42,7 +42,7 @@ namespace DXVUMeter {
         {
             // Runs the Finalize cleanup now; SuppressFinalize then keeps the garbage collector
             // from running it a second time.
-            Finalize();
+            Disconnect();
             System.GC.SuppressFinalize(this);
         }
         #endregion

@@ -514,7 +514,6 @@ namespace DXVUMeter
     /// <param name="X">Current horizontal position of the mouse cursor, measured in container's scale units.</param>
     /// <param name="Y">Current vertical position of the mouse cursor, measured in container's scale units.</param>
     [System.Runtime.InteropServices.ComVisible(false)]
-    [System.Runtime.InteropServices.TypeLibType(16)]
     public delegate void __dxVU_MouseUpEventHandler([System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref short Button, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref short Shift, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref float X, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref float Y);
     /// <summary>
     /// Fired when the user moves the mouse cursor.
@@ -524,7 +523,6 @@ namespace DXVUMeter
     /// <param name="X">Current horizontal position of the mouse cursor, measured in container's scale units.</param>
     /// <param name="Y">Current vertical position of the mouse cursor, measured in container's scale units.</param>
     [System.Runtime.InteropServices.ComVisible(false)]
-    [System.Runtime.InteropServices.TypeLibType(16)]
     public delegate void __dxVU_MouseMoveEventHandler([System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref short Button, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref short Shift, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref float X, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref float Y);
     /// <summary>
     /// Fired when the user presses the mouse button while an object has the focus.
@@ -534,19 +532,16 @@ namespace DXVUMeter
     /// <param name="X">Current horizontal position of the mouse cursor, measured in container's scale units.</param>
     /// <param name="Y">Current vertical position of the mouse cursor, measured in container's scale units.</param>
     [System.Runtime.InteropServices.ComVisible(false)]
-    [System.Runtime.InteropServices.TypeLibType(16)]
     public delegate void __dxVU_MouseDownEventHandler([System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref short Button, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref short Shift, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref float X, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref float Y);
     /// <summary>
     /// Fired when the user presses and releases a mouse button and then presses and releasesit again over an object.
     /// </summary>
     [System.Runtime.InteropServices.ComVisible(false)]
-    [System.Runtime.InteropServices.TypeLibType(16)]
     public delegate void __dxVU_DblClickEventHandler();
     /// <summary>
     /// Fired when the user presses and releases a mouse button over an object.
     /// </summary>
     [System.Runtime.InteropServices.ComVisible(false)]
-    [System.Runtime.InteropServices.TypeLibType(16)]
     public delegate void __dxVU_ClickEventHandler();
     /// <summary>
     /// Fired when the peak meter was refreshed.
@@ -555,14 +550,12 @@ namespace DXVUMeter
     /// <param name="FromPos">First sample number.</param>
     /// <param name="ToPos">Last sample number.</param>
     [System.Runtime.InteropServices.ComVisible(false)]
-    [System.Runtime.InteropServices.TypeLibType(16)]
     public delegate void __dxVU_PeakValuesEventHandler([System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref System.Array Values, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref int FromPos, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref int ToPos);
     /// <summary>
     /// Fired when the peak mater has changed its state.
     /// </summary>
     /// <param name="NewState">The new current state of the peak meter. See the constants for allowed values.</param>
     [System.Runtime.InteropServices.ComVisible(false)]
-    [System.Runtime.InteropServices.TypeLibType(16)]
     public delegate void __dxVU_StateChangedEventHandler([System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref StateConstants NewState);
     /// <summary>
     /// Fired when an internal error occurred during peak level measurement.
@@ -570,13 +563,11 @@ namespace DXVUMeter
     /// <param name="Number">Provides the numeric value of internal error occurred.</param>
     /// <param name="Message">Provides message string of the error occurred.</param>
     [System.Runtime.InteropServices.ComVisible(false)]
-    [System.Runtime.InteropServices.TypeLibType(16)]
     public delegate void __dxVU_ErrorEventHandler([System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref int Number, [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref string Message);
     /// <summary>
     /// Fired when instant data bytes were saved to the internal buffer.
     /// </summary>
     /// <param name="Bytes">Number of bytes saved.</param>
     [System.Runtime.InteropServices.ComVisible(false)]
-    [System.Runtime.InteropServices.TypeLibType(16)]
     public delegate void __dxVU_SavedBytesEventHandler([System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref double Bytes);
 }

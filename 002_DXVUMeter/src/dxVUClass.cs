@@ -301,5 +301,18 @@ namespace DXVUMeter {
         /// </summary>
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         public virtual extern void DXCallback([System.Runtime.InteropServices.In()] int eventid);
+        
+        /// <summary>
+        /// The __dxVU_Event events, connected by the runtime through __dxVU_EventProvider.
+        /// </summary>
+        public virtual extern event DXVUMeter.__dxVU_MouseUpEventHandler MouseUp;
+        public virtual extern event DXVUMeter.__dxVU_MouseMoveEventHandler MouseMove;
+        public virtual extern event DXVUMeter.__dxVU_MouseDownEventHandler MouseDown;
+        public virtual extern event DXVUMeter.__dxVU_DblClickEventHandler DblClick;
+        public virtual extern event DXVUMeter.__dxVU_ClickEventHandler Click;
+        public virtual extern event DXVUMeter.__dxVU_PeakValuesEventHandler PeakValues;
+        public virtual extern event DXVUMeter.__dxVU_StateChangedEventHandler StateChanged;
+        public virtual extern event DXVUMeter.__dxVU_ErrorEventHandler Error;
+        public virtual extern event DXVUMeter.__dxVU_SavedBytesEventHandler SavedBytes;
     }
 }

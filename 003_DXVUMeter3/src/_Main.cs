@@ -209,5 +209,15 @@ namespace DXVUMeter3
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[DispId(1610809390)]
 		public virtual extern System.Array GetSavedTime([In, Out] ref short TimeFormat);
+		
+		/// <summary>
+		/// The __CMain_Event events, connected by the runtime through __CMain_EventProvider.
+		/// </summary>
+		public virtual extern event __CMain_eDisplayBarsEventHandler eDisplayBars;
+		public virtual extern event __CMain_ePeakValuesEventHandler ePeakValues;
+		public virtual extern event __CMain_eRaiseErrHandlerEventHandler eRaiseErrHandler;
+		public virtual extern event __CMain_eStopRecordingEventHandler eStopRecording;
+		public virtual extern event __CMain_eStopPlayingEventHandler eStopPlaying;
+		public virtual extern event __CMain_eSavedBytesEventHandler eSavedBytes;
 	}
 }

@@ -8,7 +8,6 @@ namespace DXVUMeter3 {
     /// source interface's events.
     /// </summary>
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void __CMain_eDisplayBarsEventHandler(
                     [In()] [Out()] ref int l,
                     [In()] [Out()] ref int r);
@@ -19,14 +18,12 @@ namespace DXVUMeter3 {
     /// afterward.
     /// </summary>
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void __CMain_ePeakValuesEventHandler(
                     [In()] [Out()] ref Array Values,
                     [In()] [Out()] ref int FromPos,
                     [In()] [Out()] ref int ToPos);
 
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void __CMain_eRaiseErrHandlerEventHandler(
                     [In()] [Out()] ref int Number,
                     [In()] [Out()] [MarshalAs(UnmanagedType.BStr)] ref string Message);
@@ -35,16 +32,13 @@ namespace DXVUMeter3 {
     /// FileSize is a double, not an integer count, so it is not bounded by 32-bit integer limits.
     /// </summary>
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void __CMain_eSavedBytesEventHandler(
                     [In()] [Out()] ref double FileSize);
 
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void __CMain_eStopPlayingEventHandler();
 
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void __CMain_eStopRecordingEventHandler();
 
     /// <summary>

@@ -410,7 +410,7 @@ namespace DXVUMeter3
 
 		public void Dispose()
 		{
-			Finalize();
+			Disconnect();
 			// Stops the garbage collector from running the finalizer again after Dispose has
 			// called it.
 			System.GC.SuppressFinalize((object)this);

@@ -8,15 +8,12 @@ namespace DXVUMeter3 {
     /// source interface.
     /// </summary>
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void __dxVU3_ClickEventHandler();
 
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void __dxVU3_DblClickEventHandler();
 
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void __dxVU3_ErrorEventHandler(
                     [In()] [Out()] ref int Number,
                     [In()] [Out()] [MarshalAs(UnmanagedType.BStr)] ref string Message);
@@ -26,7 +23,6 @@ namespace DXVUMeter3 {
     /// mouse events share this one signature.
     /// </summary>
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void __dxVU3_MouseDownEventHandler(
                     [In()] [Out()] ref short Button,
                     [In()] [Out()] ref short Shift,
@@ -34,7 +30,6 @@ namespace DXVUMeter3 {
                     [In()] [Out()] ref float y);
 
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void __dxVU3_MouseMoveEventHandler(
                     [In()] [Out()] ref short Button,
                     [In()] [Out()] ref short Shift,
@@ -42,7 +37,6 @@ namespace DXVUMeter3 {
                     [In()] [Out()] ref float y);
 
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void __dxVU3_MouseUpEventHandler(
                     [In()] [Out()] ref short Button,
                     [In()] [Out()] ref short Shift,
@@ -50,7 +44,6 @@ namespace DXVUMeter3 {
                     [In()] [Out()] ref float y);
 
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void __dxVU3_PeakValuesEventHandler(
                     [In()] [Out()] ref Array Values,
                     [In()] [Out()] ref int FromPos,
@@ -60,7 +53,6 @@ namespace DXVUMeter3 {
     /// Unlike the inner event, this one names the size Bytes, but it is still a double.
     /// </summary>
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void __dxVU3_SavedBytesEventHandler(
                     [In()] [Out()] ref double Bytes);
 
@@ -69,7 +61,6 @@ namespace DXVUMeter3 {
     /// to it changes the value the control reads back.
     /// </summary>
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void __dxVU3_StateChangedEventHandler(
                     [In()] [Out()] ref StateConstants NewState);
 

@@ -22,21 +22,24 @@ namespace DXVUMeter3
         /// Getter and setter of one property share DispId 0x68030038; the 0x6803 prefix marks
         /// property accessors and 0x6003 plain methods throughout this interface.
         /// </summary>
-        [DispId(0x68030038), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        double get_PlayBackPos();
+        [DispId(0x68030038)]
+        double PlayBackPos { [DispId(0x68030038), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
         [DispId(0x68030038), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void set_PlayBackPos([In, Out] ref double p0);
+        [DispId(0x68030037)]
+        double PlayBackDuration { [DispId(0x68030037), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
         [DispId(0x6003003b), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void ResetEngine();
-        [DispId(0x68030036), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [return: ComAliasName("stdole.OLE_COLOR")]
-        uint get_BackgroundColor();
+        [DispId(0x68030036)]
+        uint BackgroundColor { [DispId(0x68030036), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [return: ComAliasName("stdole.OLE_COLOR")] get; }
         [DispId(0x68030036), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void set_BackgroundColor([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
-        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x68030035)]
-        short get_NumVUs();
+        [DispId(0x68030035)]
+        short NumVUs { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x68030035)] get; }
         [DispId(0x68030035), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void set_NumVUs([In, Out] ref short p0);
+        [DispId(0x68030034)]
+        string Version { [DispId(0x68030034), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [return: MarshalAs(UnmanagedType.BStr)] get; }
         [DispId(0x6003003c), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void StartVU();
         [DispId(0x6003003d), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
@@ -54,63 +57,66 @@ namespace DXVUMeter3
         void StartPlaying([In, Optional] bool PlayLooped);
         [DispId(0x60030041), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void StopPlaying();
-        [DispId(0x68030033), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        OrientationConstants get_Orientation();
+        [DispId(0x68030033)]
+        OrientationConstants Orientation { [DispId(0x68030033), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
         [DispId(0x68030033), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void set_Orientation([In, Out] ref OrientationConstants p0);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x60030060)]
         void GetFileQuality();
-        [DispId(0x68030032), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        QualityConstants get_Quality();
+        [DispId(0x68030032)]
+        QualityConstants Quality { [DispId(0x68030032), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
         [DispId(0x68030032), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void set_Quality([In, Out] ref QualityConstants p0);
-        [DispId(0x68030031), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        StyleConstants get_Style();
+        [DispId(0x68030031)]
+        StyleConstants Style { [DispId(0x68030031), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
         [DispId(0x68030031), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void set_Style([In, Out] ref StyleConstants p0);
+        [DispId(0x68030030)]
+        StateConstants State { [DispId(0x68030030), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
+        [DispId(0x6803002f)]
+        string FileName { [DispId(0x6803002f), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [return: MarshalAs(UnmanagedType.BStr)] get; [param: In, MarshalAs(UnmanagedType.BStr)][DispId(0x6803002f), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] set; }
         /// <summary>
         /// The setter is declared ahead of the getter here, unlike the other properties; the order
         /// is part of the vtable and must stay as it is.
         /// </summary>
         [DispId(0x6803002e), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void set_EnableRendering([In, Out] ref bool p0);
-        [DispId(0x6803002e), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        bool get_EnableRendering();
-        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x6803002d)]
-        [return: MarshalAs(UnmanagedType.BStr)]
-        string get_Background();
+        [DispId(0x6803002e)]
+        bool EnableRendering { [DispId(0x6803002e), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
+        [DispId(0x6803002d)]
+        string Background { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x6803002d)] [return: MarshalAs(UnmanagedType.BStr)] get; }
         [DispId(0x6803002d), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void set_Background([In, Out, MarshalAs(UnmanagedType.BStr)] ref string p0);
-        [DispId(0x6803002c), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [return: ComAliasName("stdole.OLE_COLOR")]
-        uint get_RedOFF();
+        [DispId(0x6803002c)]
+        uint RedOFF { [DispId(0x6803002c), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [return: ComAliasName("stdole.OLE_COLOR")] get; }
         [DispId(0x6803002c), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void set_RedOFF([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
-        [return: ComAliasName("stdole.OLE_COLOR")]
-        [DispId(0x6803002b), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        uint get_RedON();
+        [DispId(0x6803002b)]
+        uint RedON { [DispId(0x6803002b), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [return: ComAliasName("stdole.OLE_COLOR")] get; }
         [DispId(0x6803002b), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void set_RedON([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
-        [DispId(0x6803002a), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [return: ComAliasName("stdole.OLE_COLOR")]
-        uint get_GreenOFF();
+        [DispId(0x6803002a)]
+        uint GreenOFF { [DispId(0x6803002a), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [return: ComAliasName("stdole.OLE_COLOR")] get; }
         [DispId(0x6803002a), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void set_GreenOFF([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
-        [return: ComAliasName("stdole.OLE_COLOR")]
-        [DispId(0x68030029), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        uint get_GreenON();
+        [DispId(0x68030029)]
+        uint GreenON { [DispId(0x68030029), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [return: ComAliasName("stdole.OLE_COLOR")] get; }
         [DispId(0x68030029), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void set_GreenON([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
-        [DispId(0x68030028), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [return: ComAliasName("stdole.OLE_COLOR")]
-        uint get_YellowOFF();
+        [DispId(0x68030028)]
+        uint YellowOFF { [DispId(0x68030028), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [return: ComAliasName("stdole.OLE_COLOR")] get; }
         [DispId(0x68030028), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void set_YellowOFF([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
-        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x68030027)]
-        [return: ComAliasName("stdole.OLE_COLOR")]
-        uint get_YellowON();
+        [DispId(0x68030027)]
+        uint YellowON { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x68030027)] [return: ComAliasName("stdole.OLE_COLOR")] get; }
         [DispId(0x68030027), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void set_YellowON([In, Out, ComAliasName("stdole.OLE_COLOR")] ref uint p0);
+        [DispId(0x68030026), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        Array get_SavedTime([In, Out] ref ReturnTimeFormatConstants TimeFormat);
+        [DispId(0x68030025)]
+        int SoundDriversCount { [DispId(0x68030025), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
+        [DispId(0x68030024)]
+        int SoundDriver { [DispId(0x68030024), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; [param: In][DispId(0x68030024), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] set; }
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x68030023)]
         [return: MarshalAs(UnmanagedType.BStr)]
         string get_SoundDriverName([In] int idx);
@@ -119,5 +125,9 @@ namespace DXVUMeter3
         [DispId(0x68030021), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [return: MarshalAs(UnmanagedType.BStr)]
         string get_SoundDriverDescription([In] int idx);
+        [DispId(0x68030020)]
+        float Calibration { [DispId(0x68030020), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; [param: In][DispId(0x68030020), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] set; }
+        [DispId(0x6803001f)]
+        bool DrawGrid { [DispId(0x6803001f), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; [param: In][DispId(0x6803001f), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] set; }
     }
 }
