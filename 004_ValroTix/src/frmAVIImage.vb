@@ -47,7 +47,7 @@ Public Class frmAVIImage
             SaveSetting("Calteren", "SSD", "ImagePath", System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName))
             ' Only the bare file name is kept, e.g. "C:\Proj\a.avi" becomes "a.avi"; it is later
             ' resolved against gWorkingFolder, which is why the folder must match.
-            txtFileNameOFF.Text = OpenFileDialog1.FileName.Substring(OpenFileDialog1.FileName.LastIndexOf("\") + 1)
+            txtFileNameOFF.Text = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
             Dim mIm As New System.Drawing.Bitmap(OpenFileDialog1.FileName)
             ' A size outside the control's range, too small or too large, falls back to the
             ' maximum, e.g. a width of 2000 becomes 1600.
@@ -95,7 +95,7 @@ Public Class frmAVIImage
                 End If
             End If
             SaveSetting("Calteren", "SSD", "ImagePath", System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName))
-            txtFileNameON.Text = OpenFileDialog1.FileName.Substring(OpenFileDialog1.FileName.LastIndexOf("\") + 1)
+            txtFileNameON.Text = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
             mIm2OK = True
             ' OK is enabled here as soon as an AVI is accepted, without going through ChkImages,
             ' so mIm1OK does not gate it on this path.
@@ -131,7 +131,7 @@ Public Class frmAVIImage
                 End If
             End If
             SaveSetting("Calteren", "SSD", "ImagePath", System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName))
-            txtFilenameSnd.Text = OpenFileDialog1.FileName.Substring(OpenFileDialog1.FileName.LastIndexOf("\") + 1)
+            txtFilenameSnd.Text = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
         End If
     End Sub
 

@@ -46,7 +46,7 @@ Public Class frmDualImage
             SaveSetting("Calteren", "SSD", "ImagePath", System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName))
             ' Only the bare name is kept, for example "C:\Proj\off.gif" gives "off.gif". It is
             ' resolved against gWorkingFolder later.
-            txtFileNameOFF.Text = OpenFileDialog1.FileName.Substring(OpenFileDialog1.FileName.LastIndexOf("\") + 1)
+            txtFileNameOFF.Text = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
 
             ' Only the OFF image sets the size; the ON image is never measured.
             objImage = New System.Drawing.Bitmap(OpenFileDialog1.FileName)
@@ -103,7 +103,7 @@ Public Class frmDualImage
             End If
 
             SaveSetting("Calteren", "SSD", "ImagePath", System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName))
-            txtFileNameON.Text = OpenFileDialog1.FileName.Substring(OpenFileDialog1.FileName.LastIndexOf("\") + 1)
+            txtFileNameON.Text = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
 
             mIm2OK = True
             ChkImages()
@@ -141,7 +141,7 @@ Public Class frmDualImage
             End If
 
             SaveSetting("Calteren", "SSD", "ImagePath", System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName))
-            txtFilenameSnd.Text = OpenFileDialog1.FileName.Substring(OpenFileDialog1.FileName.LastIndexOf("\") + 1)
+            txtFilenameSnd.Text = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
 
         End If
     End Sub

@@ -38,7 +38,7 @@ Public Class frmImage
             SaveSetting("Calteren", "SSD", "ImagePath", Path.GetDirectoryName(OpenFileDialog1.FileName))
 
             ' Only the bare file name is kept, since the image must sit in the working folder.
-            txtFileName.Text = OpenFileDialog1.FileName.Substring(OpenFileDialog1.FileName.LastIndexOf("\") + 1)
+            txtFileName.Text = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
             Dim Image As New Bitmap(OpenFileDialog1.FileName)
 
             ' Maximum is raised before Value is set, because NumericUpDown throws when Value

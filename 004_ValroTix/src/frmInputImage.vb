@@ -47,7 +47,7 @@ Partial Public Class frmInputImage : Inherits System.Windows.Forms.Form
 
             ' Only the bare file name is kept; the folder is gWorkingFolder, as the lookup when
             ' reopening assumes.
-            txtFileNameOFF.Text = OpenFileDialog1.FileName.Substring(OpenFileDialog1.FileName.LastIndexOf("\") + 1)
+            txtFileNameOFF.Text = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
             SaveSetting("Calteren", "SSD", "ImagePath", System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName))
 
             ' Set selected values based on img
@@ -113,7 +113,7 @@ Partial Public Class frmInputImage : Inherits System.Windows.Forms.Form
             End If
 
             SaveSetting("Calteren", "SSD", "ImagePath", System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName))
-            txtFileNameON.Text = OpenFileDialog1.FileName.Substring(OpenFileDialog1.FileName.LastIndexOf("\") + 1)
+            txtFileNameON.Text = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
 
             ' The ON image is never opened, so only the OFF image sets the size.
             mIm2OK = True

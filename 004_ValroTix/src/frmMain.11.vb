@@ -55,7 +55,7 @@ Partial Public Class frmMain
             If System.IO.File.Exists(gWorkingFolder & "\" & StringLine) = True Then
                 m_pctFileNames(0, 0) = StringLine
                 ' Image.FromFile keeps the file open until the Image is disposed.
-                PictureBox1.Image = Image.FromFile(gWorkingFolder & "\" & StringLine)
+                PictureBox1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, StringLine))
             Else
                 MsgBox("The Background Image specifed in the VellaNex is not available." & vbCrLf & vbCrLf & _
                         gWorkingFolder & "\" & StringLine & vbCrLf & vbCrLf & _
@@ -451,7 +451,7 @@ Partial Public Class frmMain
                 ' Only the OFF image is loaded at this point. A slot with only an ON name starts
                 ' with no image.
                 If m_pctFileNames(0 + 9, 0) <> "" Then
-                    m_pctOut0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(0 + 9, 0))
+                    m_pctOut0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(0 + 9, 0)))
                 End If
             End If
         End If
@@ -477,7 +477,7 @@ Partial Public Class frmMain
                 m_pctOut1.Left = PCTOutDetails(1, 2)
                 m_pctOut1.Top = PCTOutDetails(1, 3)
                 If m_pctFileNames(1 + 9, 0) <> "" Then
-                    m_pctOut1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(1 + 9, 0))
+                    m_pctOut1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(1 + 9, 0)))
                 End If
             End If
         End If
@@ -503,7 +503,7 @@ Partial Public Class frmMain
                 m_pctOut2.Left = PCTOutDetails(2, 2)
                 m_pctOut2.Top = PCTOutDetails(2, 3)
                 If m_pctFileNames(2 + 9, 0) <> "" Then
-                    m_pctOut2.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(2 + 9, 0))
+                    m_pctOut2.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(2 + 9, 0)))
                 End If
             End If
         End If
@@ -529,7 +529,7 @@ Partial Public Class frmMain
                 m_pctOut3.Left = PCTOutDetails(3, 2)
                 m_pctOut3.Top = PCTOutDetails(3, 3)
                 If m_pctFileNames(3 + 9, 0) <> "" Then
-                    m_pctOut3.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(3 + 9, 0))
+                    m_pctOut3.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(3 + 9, 0)))
                 End If
             End If
         End If
@@ -555,7 +555,7 @@ Partial Public Class frmMain
                 m_pctOut4.Left = PCTOutDetails(4, 2)
                 m_pctOut4.Top = PCTOutDetails(4, 3)
                 If m_pctFileNames(4 + 9, 0) <> "" Then
-                    m_pctOut4.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(4 + 9, 0))
+                    m_pctOut4.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(4 + 9, 0)))
                 End If
             End If
         End If
@@ -581,7 +581,7 @@ Partial Public Class frmMain
                 m_pctOut5.Left = PCTOutDetails(5, 2)
                 m_pctOut5.Top = PCTOutDetails(5, 3)
                 If m_pctFileNames(5 + 9, 0) <> "" Then
-                    m_pctOut5.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(5 + 9, 0))
+                    m_pctOut5.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(5 + 9, 0)))
                 End If
             End If
         End If
@@ -607,7 +607,7 @@ Partial Public Class frmMain
                 m_pctOut6.Left = PCTOutDetails(6, 2)
                 m_pctOut6.Top = PCTOutDetails(6, 3)
                 If m_pctFileNames(6 + 9, 0) <> "" Then
-                    m_pctOut6.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(6 + 9, 0))
+                    m_pctOut6.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(6 + 9, 0)))
                 End If
             End If
         End If
@@ -633,7 +633,7 @@ Partial Public Class frmMain
                 m_pctOut7.Left = PCTOutDetails(7, 2)
                 m_pctOut7.Top = PCTOutDetails(7, 3)
                 If m_pctFileNames(7 + 9, 0) <> "" Then
-                    m_pctOut7.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(7 + 9, 0))
+                    m_pctOut7.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(7 + 9, 0)))
                 End If
             End If
         End If
@@ -652,7 +652,7 @@ Partial Public Class frmMain
             m_pctMot0.Left = PCTMotDetails(0, 2)
             m_pctMot0.Top = PCTMotDetails(0, 3)
             If m_pctFileNames(0 + 17, 0) <> "" Then
-                m_pctMot0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(0 + 17, 0))
+                m_pctMot0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(0 + 17, 0)))
             End If
         End If
         counter = counter + 1
@@ -666,7 +666,7 @@ Partial Public Class frmMain
             m_pctMot1.Left = PCTMotDetails(1, 2)
             m_pctMot1.Top = PCTMotDetails(1, 3)
             If m_pctFileNames(1 + 17, 0) <> "" Then
-                m_pctMot1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(1 + 17, 0))
+                m_pctMot1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(1 + 17, 0)))
             End If
         End If
         counter = counter + 1
@@ -680,7 +680,7 @@ Partial Public Class frmMain
             m_pctMot2.Left = PCTMotDetails(2, 2)
             m_pctMot2.Top = PCTMotDetails(2, 3)
             If m_pctFileNames(2 + 17, 0) <> "" Then
-                m_pctMot2.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(2 + 17, 0))
+                m_pctMot2.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(2 + 17, 0)))
             End If
         End If
         counter = counter + 1
@@ -694,7 +694,7 @@ Partial Public Class frmMain
             m_pctMot3.Left = PCTMotDetails(3, 2)
             m_pctMot3.Top = PCTMotDetails(3, 3)
             If m_pctFileNames(3 + 17, 0) <> "" Then
-                m_pctMot3.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(3 + 17, 0))
+                m_pctMot3.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(3 + 17, 0)))
             End If
         End If
 
@@ -713,7 +713,7 @@ Partial Public Class frmMain
             m_pctIn0.Left = PCTInDetails(0, 2)
             m_pctIn0.Top = PCTInDetails(0, 3)
             If m_pctFileNames(0 + 1, 0) <> "" Then
-                m_pctIn0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(0 + 1, 0))
+                m_pctIn0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(0 + 1, 0)))
             End If
         End If
         counter = counter + 1
@@ -727,7 +727,7 @@ Partial Public Class frmMain
             m_pctIn1.Left = PCTInDetails(1, 2)
             m_pctIn1.Top = PCTInDetails(1, 3)
             If m_pctFileNames(1 + 1, 0) <> "" Then
-                m_pctIn1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(1 + 1, 0))
+                m_pctIn1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(1 + 1, 0)))
             End If
         End If
         counter = counter + 1
@@ -741,7 +741,7 @@ Partial Public Class frmMain
             m_pctIn2.Left = PCTInDetails(2, 2)
             m_pctIn2.Top = PCTInDetails(2, 3)
             If m_pctFileNames(2 + 1, 0) <> "" Then
-                m_pctIn2.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(2 + 1, 0))
+                m_pctIn2.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(2 + 1, 0)))
             End If
         End If
         counter = counter + 1
@@ -755,7 +755,7 @@ Partial Public Class frmMain
             m_pctIn3.Left = PCTInDetails(3, 2)
             m_pctIn3.Top = PCTInDetails(3, 3)
             If m_pctFileNames(3 + 1, 0) <> "" Then
-                m_pctIn3.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(3 + 1, 0))
+                m_pctIn3.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(3 + 1, 0)))
             End If
         End If
         counter = counter + 1
@@ -769,7 +769,7 @@ Partial Public Class frmMain
             m_pctIn4.Left = PCTInDetails(4, 2)
             m_pctIn4.Top = PCTInDetails(4, 3)
             If m_pctFileNames(4 + 1, 0) <> "" Then
-                m_pctIn4.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(4 + 1, 0))
+                m_pctIn4.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(4 + 1, 0)))
             End If
         End If
         counter = counter + 1
@@ -783,7 +783,7 @@ Partial Public Class frmMain
             m_pctIn5.Left = PCTInDetails(5, 2)
             m_pctIn5.Top = PCTInDetails(5, 3)
             If m_pctFileNames(5 + 1, 0) <> "" Then
-                m_pctIn5.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(5 + 1, 0))
+                m_pctIn5.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(5 + 1, 0)))
             End If
         End If
         counter = counter + 1
@@ -797,7 +797,7 @@ Partial Public Class frmMain
             m_pctIn6.Left = PCTInDetails(6, 2)
             m_pctIn6.Top = PCTInDetails(6, 3)
             If m_pctFileNames(6 + 1, 0) <> "" Then
-                m_pctIn6.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(6 + 1, 0))
+                m_pctIn6.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(6 + 1, 0)))
             End If
         End If
         counter = counter + 1
@@ -811,7 +811,7 @@ Partial Public Class frmMain
             m_pctIn7.Left = PCTInDetails(7, 2)
             m_pctIn7.Top = PCTInDetails(7, 3)
             If m_pctFileNames(7 + 1, 0) <> "" Then
-                m_pctIn7.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(7 + 1, 0))
+                m_pctIn7.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(7 + 1, 0)))
             End If
         End If
         counter = counter + 1

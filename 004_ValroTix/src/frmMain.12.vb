@@ -482,7 +482,7 @@ Partial Public Class frmMain
                 ' A missing file leaves the current image on screen instead of raising an error.
                 ' Image.FromFile keeps the file open for as long as the image is in use.
                 If System.IO.File.Exists(gWorkingFolder & "\" & m_pctFileNames(1, 1)) = True Then
-                    m_pctIn0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(1, 1))
+                    m_pctIn0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(1, 1)))
                 End If
             End If
         End If
@@ -502,7 +502,7 @@ Partial Public Class frmMain
         If m_pctFileNames(1, 0) <> Nothing Then
             If Not m_pctIn0 Is Nothing Then
                 If System.IO.File.Exists(gWorkingFolder & "\" & m_pctFileNames(1, 0)) = True Then
-                    m_pctIn0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(1, 0))
+                    m_pctIn0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(1, 0)))
                 End If
             End If
         End If
@@ -516,7 +516,7 @@ Partial Public Class frmMain
         If m_pctFileNames(2, 1) <> Nothing Then
             If Not m_pctIn1 Is Nothing Then
                 If System.IO.File.Exists(gWorkingFolder & "\" & m_pctFileNames(2, 1)) = True Then
-                    m_pctIn1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(2, 1))
+                    m_pctIn1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(2, 1)))
                 End If
             End If
         End If
@@ -529,7 +529,7 @@ Partial Public Class frmMain
         If m_pctFileNames(2, 0) <> Nothing Then
             If Not m_pctIn1 Is Nothing Then
                 If System.IO.File.Exists(gWorkingFolder & "\" & m_pctFileNames(2, 0)) = True Then
-                    m_pctIn1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(2, 0))
+                    m_pctIn1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(2, 0)))
                 End If
             End If
         End If
@@ -542,7 +542,7 @@ Partial Public Class frmMain
         If m_pctFileNames(3, 1) <> Nothing Then
             If Not m_pctIn2 Is Nothing Then
                 If System.IO.File.Exists(gWorkingFolder & "\" & m_pctFileNames(3, 1)) = True Then
-                    m_pctIn2.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(3, 1))
+                    m_pctIn2.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(3, 1)))
                 End If
             End If
         End If
@@ -554,7 +554,7 @@ Partial Public Class frmMain
         If m_pctFileNames(3, 0) <> Nothing Then
             If Not m_pctIn2 Is Nothing Then
                 If System.IO.File.Exists(gWorkingFolder & "\" & m_pctFileNames(3, 0)) = True Then
-                    m_pctIn2.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(3, 0))
+                    m_pctIn2.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(3, 0)))
                 End If
             End If
         End If
@@ -566,7 +566,7 @@ Partial Public Class frmMain
         If m_pctFileNames(4, 1) <> Nothing Then
             If Not m_pctIn3 Is Nothing Then
                 If System.IO.File.Exists(gWorkingFolder & "\" & m_pctFileNames(4, 1)) = True Then
-                    m_pctIn3.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(4, 1))
+                    m_pctIn3.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(4, 1)))
                 End If
             End If
         End If
@@ -578,7 +578,7 @@ Partial Public Class frmMain
         If m_pctFileNames(4, 0) <> Nothing Then
             If Not m_pctIn3 Is Nothing Then
                 If System.IO.File.Exists(gWorkingFolder & "\" & m_pctFileNames(4, 0)) = True Then
-                    m_pctIn3.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(4, 0))
+                    m_pctIn3.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(4, 0)))
                 End If
             End If
         End If
@@ -590,7 +590,7 @@ Partial Public Class frmMain
         If m_pctFileNames(5, 1) <> Nothing Then
             If Not m_pctIn4 Is Nothing Then
                 If System.IO.File.Exists(gWorkingFolder & "\" & m_pctFileNames(5, 1)) = True Then
-                    m_pctIn4.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(5, 1))
+                    m_pctIn4.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(5, 1)))
                 End If
             End If
         End If
@@ -602,7 +602,7 @@ Partial Public Class frmMain
         If m_pctFileNames(5, 0) <> Nothing Then
             If Not m_pctIn4 Is Nothing Then
                 If System.IO.File.Exists(gWorkingFolder & "\" & m_pctFileNames(5, 0)) = True Then
-                    m_pctIn4.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(5, 0))
+                    m_pctIn4.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(5, 0)))
                 End If
             End If
         End If
@@ -617,7 +617,7 @@ Partial Public Class frmMain
         If m_pctFileNames(6, 1) <> Nothing Then
             If Not m_pctIn5 Is Nothing Then
                 If System.IO.File.Exists(gWorkingFolder & "\" & m_pctFileNames(6, 1)) = True Then
-                    m_pctIn5.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(6, 1))
+                    m_pctIn5.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(6, 1)))
                 End If
             End If
         End If
@@ -629,7 +629,7 @@ Partial Public Class frmMain
         If m_pctFileNames(6, 0) <> Nothing Then
             If Not m_pctIn5 Is Nothing Then
                 If System.IO.File.Exists(gWorkingFolder & "\" & m_pctFileNames(6, 0)) = True Then
-                    m_pctIn5.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(6, 0))
+                    m_pctIn5.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(6, 0)))
                 End If
             End If
         End If

@@ -77,7 +77,7 @@ Partial Public Class frmMain
                 ' size stays, but the stored file name and the dirty flag are left unchanged.
                 PictureBox.Width = frmCustomBG.nmrWidth.Value
                 PictureBox.Height = frmCustomBG.nmrHeight.Value
-                PictureBox.Image = System.Drawing.Image.FromFile(gWorkingFolder + "\" + frmCustomBG.txtFileName.Text)
+                PictureBox.Image = System.Drawing.Image.FromFile(System.IO.Path.Combine(gWorkingFolder, frmCustomBG.txtFileName.Text))
                 m_pctFileNames(0, 0) = frmCustomBG.txtFileName.Text
                 SetDirty()
             Catch ex As Exception
@@ -132,7 +132,7 @@ Partial Public Class frmMain
                 'on exception this code is not executed (order is sequential)
                 PictureBox.Width = frmCustomOut.nmrWidthOFF.Value
                 PictureBox.Height = frmCustomOut.nmrHeightOFF.Value
-                PictureBox.Image = System.Drawing.Image.FromFile(gWorkingFolder & "\" & frmCustomOut.txtFileNameOFF.Text)
+                PictureBox.Image = System.Drawing.Image.FromFile(System.IO.Path.Combine(gWorkingFolder, frmCustomOut.txtFileNameOFF.Text))
                 m_pctFileNames(m_LastOutClick + 9, 0) = frmCustomOut.txtFileNameOFF.Text
                 m_pctFileNames(m_LastOutClick + 9, 1) = frmCustomOut.txtFileNameON.Text
                 ' "filename..." is the placeholder text. While it shows, the stored sound and loop
@@ -263,7 +263,7 @@ Partial Public Class frmMain
             End If
         End If
 
-        If m_pctFileNames(m_LastMotorClick + 17, 1) <> Nothing Then
+        If m_pctFileNames(m_LastMotorClick + 17, 2) <> Nothing Then
             If IO.File.Exists(gWorkingFolder & "\" & m_pctFileNames(m_LastMotorClick + 17, 2)) Then
                 'file must exist here as filename is stored, otherwise OKEnabled will be set to false
                 frmCustomOut.txtFileName3.Text = m_pctFileNames(m_LastMotorClick + 17, 2)
@@ -272,7 +272,7 @@ Partial Public Class frmMain
                 frmCustomOut.btnOK.Enabled = False
             End If
         End If
-        If m_pctFileNames(m_LastMotorClick + 17, 1) <> Nothing Then
+        If m_pctFileNames(m_LastMotorClick + 17, 3) <> Nothing Then
             If IO.File.Exists(gWorkingFolder & "\" & m_pctFileNames(m_LastMotorClick + 17, 3)) Then
                 'file must exist here as filename is stored, otherwise OKEnabled will be set to false
                 frmCustomOut.txtFileName4.Text = m_pctFileNames(m_LastMotorClick + 17, 3)
@@ -306,7 +306,7 @@ Partial Public Class frmMain
                 'on exception this code is not executed (order is sequential)
                 PictureBox.Width = frmCustomOut.nmrWidthOFF.Value
                 PictureBox.Height = frmCustomOut.nmrHeightOFF.Value
-                PictureBox.Image = System.Drawing.Image.FromFile(gWorkingFolder & "\" & frmCustomOut.txtFileName1.Text)
+                PictureBox.Image = System.Drawing.Image.FromFile(System.IO.Path.Combine(gWorkingFolder, frmCustomOut.txtFileName1.Text))
                 m_pctFileNames(m_LastMotorClick + 17, 0) = frmCustomOut.txtFileName1.Text
                 m_pctFileNames(m_LastMotorClick + 17, 1) = frmCustomOut.txtFileName2.Text
                 m_pctFileNames(m_LastMotorClick + 17, 2) = frmCustomOut.txtFileName3.Text
@@ -353,7 +353,7 @@ Partial Public Class frmMain
         Dim frmCustomIn As New frmInputImage
         frmCustomIn.Text = "Edit Input " & m_LastInClick.ToString
         If m_pctFileNames(m_LastInClick + 1, 0) <> Nothing Then
-            If IO.File.Exists(m_pctFileNames(m_LastInClick + 1, 0)) Then
+            If IO.File.Exists(gWorkingFolder & "\" & m_pctFileNames(m_LastInClick + 1, 0)) Then
                 frmCustomIn.txtFileNameOFF.Text = m_pctFileNames(m_LastInClick + 1, 0)
                 frmCustomIn.nmrWidthOFF.Value = PictureBox.Width
                 frmCustomIn.nmrHeightOFF.Value = PictureBox.Height
@@ -366,7 +366,7 @@ Partial Public Class frmMain
         End If
 
         If m_pctFileNames(m_LastInClick + 1, 1) <> Nothing Then
-            If IO.File.Exists(m_pctFileNames(m_LastInClick + 1, 1)) Then
+            If IO.File.Exists(gWorkingFolder & "\" & m_pctFileNames(m_LastInClick + 1, 1)) Then
                 frmCustomIn.txtFileNameON.Text = m_pctFileNames(m_LastInClick + 1, 1)
                 'file must exist here as filename is stored, otherwise OKEnabled will be set to false
                 frmCustomIn.btnOK.Enabled = True 'otherwise OK becomes disabled
@@ -384,9 +384,9 @@ Partial Public Class frmMain
                 'on exception this code is not executed (order is sequential)
                 PictureBox.Width = frmCustomIn.nmrWidthOFF.Value
                 PictureBox.Height = frmCustomIn.nmrHeightOFF.Value
-                ' Input file names are loaded and stored as typed, without gWorkingFolder in
-                ' front. The existence checks above test the same unprefixed name.
-                PictureBox.Image = System.Drawing.Image.FromFile(frmCustomIn.txtFileNameOFF.Text)
+                ' Input file names are stored without their folder and loaded from gWorkingFolder,
+                ' as the existence checks above test them.
+                PictureBox.Image = System.Drawing.Image.FromFile(System.IO.Path.Combine(gWorkingFolder, frmCustomIn.txtFileNameOFF.Text))
                 m_InAction(m_LastInClick) = frmCustomIn.rdClick.Checked
                 m_pctFileNames(m_LastInClick + 1, 0) = frmCustomIn.txtFileNameOFF.Text
                 m_pctFileNames(m_LastInClick + 1, 1) = frmCustomIn.txtFileNameON.Text

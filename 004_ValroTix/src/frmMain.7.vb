@@ -77,21 +77,21 @@ Partial Public Class frmMain
                         Case 0
                             ' Image.FromFile keeps the file open for as long as the returned Image
                             ' is alive.
-                            pctI0S0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 1, 0))
+                            pctI0S0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 1, 0)))
                         Case 1
-                            pctI1S0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 1, 0))
+                            pctI1S0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 1, 0)))
                         Case 2
-                            pctI2S0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 1, 0))
+                            pctI2S0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 1, 0)))
                         Case 3
-                            pctI3S0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 1, 0))
+                            pctI3S0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 1, 0)))
                         Case 4
-                            pctI4S0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 1, 0))
+                            pctI4S0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 1, 0)))
                         Case 5
-                            pctI5S0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 1, 0))
+                            pctI5S0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 1, 0)))
                         Case 6
-                            pctI6S0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 1, 0))
+                            pctI6S0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 1, 0)))
                         Case 7
-                            pctI7S0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 1, 0))
+                            pctI7S0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 1, 0)))
                     End Select
                 Else
                     Select Case lPtr
@@ -120,21 +120,21 @@ Partial Public Class frmMain
                     If IO.File.Exists(gWorkingFolder & "\" & m_pctFileNames(lPtr + 1, 1)) Then
                         Select Case lPtr
                             Case 0
-                                pctI0S1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 1, 1))
+                                pctI0S1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 1, 1)))
                             Case 1
-                                pctI1S1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 1, 1))
+                                pctI1S1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 1, 1)))
                             Case 2
-                                pctI2S1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 1, 1))
+                                pctI2S1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 1, 1)))
                             Case 3
-                                pctI3S1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 1, 1))
+                                pctI3S1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 1, 1)))
                             Case 4
-                                pctI4S1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 1, 1))
+                                pctI4S1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 1, 1)))
                             Case 5
-                                pctI5S1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 1, 1))
+                                pctI5S1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 1, 1)))
                             Case 6
-                                pctI6S1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 1, 1))
+                                pctI6S1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 1, 1)))
                             Case 7
-                                pctI7S1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 1, 1))
+                                pctI7S1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 1, 1)))
                         End Select
                     Else
                         Select Case lPtr
@@ -215,21 +215,21 @@ Partial Public Class frmMain
                         ' here goes to ErrH and leaves the box unchanged.
                         Select Case lPtr
                             Case 0
-                                pctO0S0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 9, 0))
+                                pctO0S0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 9, 0)))
                             Case 1
-                                pctO1S0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 9, 0))
+                                pctO1S0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 9, 0)))
                             Case 2
-                                pctO2S0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 9, 0))
+                                pctO2S0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 9, 0)))
                             Case 3
-                                pctO3S0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 9, 0))
+                                pctO3S0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 9, 0)))
                             Case 4
-                                pctO4S0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 9, 0))
+                                pctO4S0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 9, 0)))
                             Case 5
-                                pctO5S0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 9, 0))
+                                pctO5S0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 9, 0)))
                             Case 6
-                                pctO6S0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 9, 0))
+                                pctO6S0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 9, 0)))
                             Case 7
-                                pctO7S0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 9, 0))
+                                pctO7S0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 9, 0)))
                         End Select
                     End If
                 Else
@@ -279,21 +279,21 @@ Partial Public Class frmMain
                         Else
                             Select Case lPtr
                                 Case 0
-                                    pctO0S1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 9, 1))
+                                    pctO0S1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 9, 1)))
                                 Case 1
-                                    pctO1S1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 9, 1))
+                                    pctO1S1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 9, 1)))
                                 Case 2
-                                    pctO2S1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 9, 1))
+                                    pctO2S1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 9, 1)))
                                 Case 3
-                                    pctO3S1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 9, 1))
+                                    pctO3S1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 9, 1)))
                                 Case 4
-                                    pctO4S1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 9, 1))
+                                    pctO4S1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 9, 1)))
                                 Case 5
-                                    pctO5S1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 9, 1))
+                                    pctO5S1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 9, 1)))
                                 Case 6
-                                    pctO6S1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 9, 1))
+                                    pctO6S1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 9, 1)))
                                 Case 7
-                                    pctO7S1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(lPtr + 9, 1))
+                                    pctO7S1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(lPtr + 9, 1)))
                             End Select
                         End If
                     Else
@@ -326,22 +326,22 @@ Partial Public Class frmMain
         ' error. With ErrH armed, Resume Next continues after the failing assignment, so the Else
         ' is not run and the box keeps its old image.
         If m_pctFileNames(17, 0) <> Nothing Then                       'Motor 0
-            pctM0S0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(17, 0))
+            pctM0S0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(17, 0)))
         Else
             pctM0S0.Image = Nothing
         End If
         If m_pctFileNames(17, 1) <> Nothing Then
-            pctM0S1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(17, 1))
+            pctM0S1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(17, 1)))
         Else
             pctM0S1.Image = Nothing
         End If
         If m_pctFileNames(17, 2) <> Nothing Then
-            pctM0S2.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(17, 2))
+            pctM0S2.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(17, 2)))
         Else
             pctM0S2.Image = Nothing
         End If
         If m_pctFileNames(17, 3) <> Nothing Then
-            pctM0S3.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(17, 3))
+            pctM0S3.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(17, 3)))
         Else
             pctM0S3.Image = Nothing
         End If
@@ -349,64 +349,64 @@ Partial Public Class frmMain
         ' Motor 1 uses row 18; motor n uses row 17 + n, with columns 0 to 3 for its four state
         ' boxes.
         If m_pctFileNames(18, 0) <> Nothing Then                        'Motor 1
-            pctM1S0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(18, 0))
+            pctM1S0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(18, 0)))
         Else
             pctM1S0.Image = Nothing
         End If
         If m_pctFileNames(18, 1) <> Nothing Then
-            pctM1S1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(18, 1))
+            pctM1S1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(18, 1)))
         Else
             pctM1S1.Image = Nothing
         End If
         If m_pctFileNames(18, 2) <> Nothing Then
-            pctM1S2.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(18, 2))
+            pctM1S2.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(18, 2)))
         Else
             pctM1S2.Image = Nothing
         End If
         If m_pctFileNames(18, 3) <> Nothing Then
-            pctM1S3.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(18, 3))
+            pctM1S3.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(18, 3)))
         Else
             pctM1S3.Image = Nothing
         End If
 
         If m_pctFileNames(19, 0) <> Nothing Then                        'Motor 2
-            pctM2S0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(19, 0))
+            pctM2S0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(19, 0)))
         Else
             pctM2S0.Image = Nothing
         End If
         If m_pctFileNames(19, 1) <> Nothing Then
-            pctM2S1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(19, 1))
+            pctM2S1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(19, 1)))
         Else
             pctM2S1.Image = Nothing
         End If
         If m_pctFileNames(19, 2) <> Nothing Then
-            pctM2S2.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(19, 2))
+            pctM2S2.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(19, 2)))
         Else
             pctM2S2.Image = Nothing
         End If
         If m_pctFileNames(19, 3) <> Nothing Then
-            pctM2S3.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(19, 3))
+            pctM2S3.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(19, 3)))
         Else
             pctM2S3.Image = Nothing
         End If
 
         If m_pctFileNames(20, 0) <> Nothing Then                        'Motor 3
-            pctM3S0.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(20, 0))
+            pctM3S0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(20, 0)))
         Else
             pctM3S0.Image = Nothing
         End If
         If m_pctFileNames(20, 1) <> Nothing Then
-            pctM3S1.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(20, 1))
+            pctM3S1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(20, 1)))
         Else
             pctM3S1.Image = Nothing
         End If
         If m_pctFileNames(20, 2) <> Nothing Then
-            pctM3S2.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(20, 2))
+            pctM3S2.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(20, 2)))
         Else
             pctM3S2.Image = Nothing
         End If
         If m_pctFileNames(20, 3) <> Nothing Then
-            pctM3S3.Image = Image.FromFile(gWorkingFolder & "\" & m_pctFileNames(20, 3))
+            pctM3S3.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(20, 3)))
         Else
             pctM3S3.Image = Nothing
         End If

@@ -346,7 +346,7 @@ Partial Public Class frmMain
                 ' unset name and a missing file both blank the picture.
                 If m_pctFileNames(i, m_TestImageCount) <> Nothing Then
                     If System.IO.File.Exists(gWorkingFolder + "\" + m_pctFileNames(i, m_TestImageCount)) Then
-                        m_pctLastMouseClick.Image = Image.FromFile(gWorkingFolder + "\" + m_pctFileNames(i, m_TestImageCount))
+                        m_pctLastMouseClick.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(i, m_TestImageCount)))
                     Else
                         m_pctLastMouseClick.Image = Nothing
                     End If
@@ -377,7 +377,7 @@ Partial Public Class frmMain
                 End If
                 If m_pctFileNames(i, m_TestImageCount) <> Nothing Then
                     If System.IO.File.Exists(gWorkingFolder + "\" + m_pctFileNames(i, m_TestImageCount)) Then
-                        m_pctLastMouseClick.Image = Image.FromFile(gWorkingFolder + "\" + m_pctFileNames(i, m_TestImageCount))
+                        m_pctLastMouseClick.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(i, m_TestImageCount)))
                     Else
                         m_pctLastMouseClick.Image = Nothing
                     End If

@@ -11,8 +11,8 @@ Partial Public Class frmMain
 	Private m_OutAVI(7) As Boolean
 	Private m_OutAVIoff(7) As Integer
 	Private m_MotorCount(3) As Boolean
-	Private m_InCount(7) As Boolean
-	Private m_MotFeedBack(3, 3) As Integer
+	Friend m_InCount(7) As Boolean
+	Friend m_MotFeedBack(3, 3) As Integer
 	Private m_AnaCount(3) As Boolean
 	Private m_OutSound(7) As String
 	Private m_OutSoundLoop(7) As Boolean

@@ -59,7 +59,7 @@ Public Class frmQuadImage
             SaveSetting("Calteren", "SSD", "ImagePath", Path.GetDirectoryName(OpenFileDialog1.FileName))
             ' Keeps only the name after the last backslash. For example, "C:\proj\a.bmp" becomes
             ' "a.bmp".
-            txtFileName1.Text = Me.OpenFileDialog1.FileName.Substring(Me.OpenFileDialog1.FileName.LastIndexOf("\") + 1)
+            txtFileName1.Text = System.IO.Path.GetFileName(Me.OpenFileDialog1.FileName)
             ' Only image 1 suggests the size. The other three browse handlers leave the numeric
             ' boxes as they are.
             Dim bms As New Bitmap(OpenFileDialog1.FileName)
@@ -118,7 +118,7 @@ Public Class frmQuadImage
                 End If
             End If
             SaveSetting("Calteren", "SSD", "ImagePath", Path.GetDirectoryName(OpenFileDialog1.FileName))
-            txtFileName2.Text = OpenFileDialog1.FileName.Substring(OpenFileDialog1.FileName.LastIndexOf("\") + 1)
+            txtFileName2.Text = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
 
             mIm2OK = True
             ChkImages()
@@ -155,7 +155,7 @@ Public Class frmQuadImage
                 End If
             End If
             SaveSetting("Calteren", "SSD", "ImagePath", Path.GetDirectoryName(OpenFileDialog1.FileName))
-            txtFileName3.Text = OpenFileDialog1.FileName.Substring(OpenFileDialog1.FileName.LastIndexOf("\") + 1)
+            txtFileName3.Text = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
 
             mIm3OK = True
             ChkImages()
@@ -191,7 +191,7 @@ Public Class frmQuadImage
                 End If
             End If
             SaveSetting("Calteren", "SSD", "ImagePath", Path.GetDirectoryName(OpenFileDialog1.FileName))
-            txtFileName4.Text = OpenFileDialog1.FileName.Substring(OpenFileDialog1.FileName.LastIndexOf("\") + 1)
+            txtFileName4.Text = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
 
             mIm4OK = True
             ChkImages()
@@ -317,9 +317,9 @@ Public Class frmQuadImage
 
     Private Sub frmQuadImage_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The motor number is taken from the last character of the caption, so the caller must set
-        ' Text to end in the motor's digit before showing the form. A caption like "Motor 3" gives
-        ' 3, and a last character that is not a digit gives 0.
-        m_Mot = Val(Me.Text.Chars(Me.Text.Length - 1))
+        ' Text to end in the motor's letter before showing the form: "Edit Motor A" gives 0 and
+        ' "Edit Motor D" gives 3.
+        m_Mot = Asc(Me.Text.Chars(Me.Text.Length - 1)) - Asc("A")
 
         Dim i As Integer
         ComboBox1.Items.Clear()

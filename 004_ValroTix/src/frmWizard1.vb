@@ -70,7 +70,7 @@ Partial Public Class frmWizard1
                             g_ofrmMain.Initialise()
                             gSSDFileName = g_ofrmMain.OpenFileDialog1.FileName
                             g_ofrmMain.LoadFile()
-                            Me.Text = System.IO.Path.GetFileName(gSSDFileName) + " - Soft Systems Studio"
+                            g_ofrmMain.Text = System.IO.Path.GetFileName(gSSDFileName) + " - Soft Systems Studio"
                             g_ofrmMain.UpdateRecFile()
                         End If
                     End If
