@@ -1,0 +1,177 @@
+Imports System.Collections.Concurrent
+Imports System.IO
+Imports System.Reflection
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+Imports System.Xml
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs each test on the one thread that owns every window, and works the program as a user does.
+''' </summary>
+Public Module TestSupport
+    Private ReadOnly Work As New BlockingCollection(Of Action)
+    Private Worker As Thread
+    Private ReadOnly Answers As New List(Of System.Windows.Forms.Timer)
+
+    ''' <summary>
+    ''' Runs the action on the window thread and rethrows its failure.
+    ''' </summary>
+    Public Sub OnUiThread(ByVal action As Action)
+        If Worker Is Nothing Then
+            Worker = New Thread(Sub()
+                                    For Each item As Action In Work.GetConsumingEnumerable()
+                                        item()
+                                    Next
+                                End Sub)
+            Worker.IsBackground = True
+            Worker.SetApartmentState(ApartmentState.STA)
+            Worker.Start()
+        End If
+        Dim failure As ExceptionDispatchInfo = Nothing
+        Dim done As New ManualResetEventSlim
+        Work.Add(Sub()
+                     Try
+                         action()
+                     Catch ex As Exception
+                         failure = ExceptionDispatchInfo.Capture(ex)
+                     Finally
+                         For Each answer In Answers
+                             answer.Dispose()
+                         Next
+                         Answers.Clear()
+                         done.Set()
+                     End Try
+                 End Sub)
+        If Not done.Wait(120000) Then Throw New TimeoutException("The test did not finish.")
+        If failure IsNot Nothing Then failure.Throw()
+    End Sub
+
+    ''' <summary>
+    ''' The main window as modStartup makes it, with a new empty design in a folder of its own.
+    ''' </summary>
+    Public Function MainWindow() As frmMain
+        If g_ofrmMain Is Nothing OrElse g_ofrmMain.IsDisposed Then
+            SaveSetting("Calteren", "SSD", "NoWizard", "True")
+            g_ofrmMain = New frmMain
+            g_ofrmHTML = New frmHTML
+            ' frmMain_Load opens its command line as a design; the test runner's is none.
+            AnswerMessage(DialogResult.OK)
+            g_ofrmMain.Show()
+        End If
+        g_ofrmMain.Initialise()
+        gWorkingFolder = Path.Combine(Path.GetTempPath(), "ValroTix.Tests", Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(gWorkingFolder)
+        Application.DoEvents()
+        Return g_ofrmMain
+    End Function
+
+    ''' <summary>
+    ''' Clicks the menu item that the captions lead to, as a user does.
+    ''' </summary>
+    Public Sub ClickMenu(ByVal ParamArray captions() As String)
+        Dim items As ToolStripItemCollection = g_ofrmMain.MainMenuStrip.Items
+        Dim item As ToolStripMenuItem = Nothing
+        For Each caption As String In captions
+            item = items.OfType(Of ToolStripMenuItem)().First(Function(i) i.Text = caption)
+            items = item.DropDownItems
+        Next
+        item.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Once a window that fits is shown, hands it to the answer, which closes it.
+    ''' </summary>
+    Public Sub WhenShown(ByVal fits As Func(Of Form, Boolean), ByVal answer As Action(Of Form))
+        Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms
+                                       If f.Visible AndAlso fits(f) Then
+                                           timer.Stop()
+                                           answer(f)
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
+        Answers.Add(timer)
+        timer.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next message box with the given button.
+    ''' </summary>
+    Public Sub AnswerMessage(ByVal result As DialogResult)
+        WhenShown(Function(f) f.GetType().Name = "MessageBoxForm", Sub(f) f.DialogResult = result)
+    End Sub
+
+    ''' <summary>
+    ''' Calls a Control's protected On... method, as the window system does for a user's action.
+    ''' </summary>
+    Public Sub Raise(ByVal target As Control, ByVal method As String, ByVal args As EventArgs)
+        GetType(Control).GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {args})
+    End Sub
+
+    ''' <summary>
+    ''' Opens every group of the Toolbox and returns the point of each item shown, by its text.
+    ''' </summary>
+    Public Function ToolboxItems() As Dictionary(Of String, Point)
+        Dim toolbox = g_ofrmMain.Toolbox
+        Dim found As New Dictionary(Of String, Point)
+        For i As Integer = 0 To 3
+            toolbox.Groups(i).Expanded = True
+        Next
+        Application.DoEvents()
+        For top As Integer = 0 To toolbox.Height Step 2
+            Dim item = toolbox.ItemFromPoint(New Point(30, top))
+            If item IsNot Nothing AndAlso Not found.ContainsKey(item.Text) Then found.Add(item.Text, New Point(30, top))
+        Next
+        Return found
+    End Function
+
+    ''' <summary>
+    ''' Drags the Toolbox item onto the canvas at the point, through frmMain's own drag handlers.
+    ''' </summary>
+    Public Sub Drop(ByVal itemText As String, ByVal x As Integer, ByVal y As Integer)
+        Dim at As Point = ToolboxItems()(itemText)
+        Raise(g_ofrmMain.Toolbox, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, at.X, at.Y, 0))
+        Dim screen As Point = g_ofrmMain.PictureBox1.PointToScreen(New Point(x, y))
+        Raise(g_ofrmMain.PictureBox1, "OnDragDrop", New DragEventArgs(New DataObject(itemText), 0, screen.X, screen.Y, DragDropEffects.All, DragDropEffects.Move))
+        Raise(g_ofrmMain.Toolbox, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, at.X, at.Y, 0))
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Writes a small image of the colour into the design's folder and returns its name.
+    ''' </summary>
+    Public Function MakeImage(ByVal name As String, ByVal colour As Color) As String
+        Using bmp As New Bitmap(8, 8)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.Clear(colour)
+            End Using
+            bmp.Save(Path.Combine(gWorkingFolder, name), Imaging.ImageFormat.Png)
+        End Using
+        Return name
+    End Function
+
+    ''' <summary>
+    ''' Saves the current design as design.sss in its folder, lets the edit change the saved XML,
+    ''' then opens the file again from the recent files, as a user does.
+    ''' </summary>
+    Public Sub SaveEditAndOpen(ByVal edit As Action(Of XmlDocument))
+        gSSDFileName = Path.Combine(gWorkingFolder, "design.sss")
+        ClickMenu("&File", "&Save...")
+        Dim doc As New XmlDocument
+        doc.Load(gSSDFileName)
+        edit(doc)
+        doc.Save(gSSDFileName)
+        ClickMenu("&File", "&1 design.sss")
+    End Sub
+
+    ''' <summary>
+    ''' Sets the text of the element of the saved design that the path names.
+    ''' </summary>
+    Public Sub SetNode(ByVal doc As XmlDocument, ByVal path As String, ByVal value As Object)
+        doc.SelectSingleNode("SSDFile/" & path).InnerText = value.ToString()
+    End Sub
+End Module

@@ -1,0 +1,33 @@
+#!/usr/bin/env bash
+# Builds every project of the repo and runs every test assembly under Mono and Xvfb.
+# Prints "N passed, N failed" and exits non-zero on any failure.
+set -u
+cd "$(dirname "$0")"
+export MONO_IOMAP=all
+
+if ! dotnet build ValroTix.sln -nologo -v q; then
+    echo "0 passed, 1 failed"
+    exit 1
+fi
+
+runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
+passed=0
+failed=0
+for dll in 004_ValroTix/tests/bin/Debug/net48/ValroTix.Tests.dll \
+           001_AxDXVUMeter3/tests/bin/Debug/net48/AxDXVUMeter3.Tests.dll; do
+    out=$(xvfb-run -a mono "$runner" "$dll" -noshadow -parallel none 2>&1)
+    echo "$out"
+    line=$(echo "$out" | grep -E "Total: [0-9]+" | tail -1)
+    if [ -z "$line" ]; then
+        failed=$((failed + 1))
+        continue
+    fi
+    count() { echo "$line" | grep -oE "$1: [0-9]+" | grep -oE "[0-9]+" || echo 0; }
+    total=$(count Total)
+    fails=$(( $(count Failed) + $(count Errors) ))
+    passed=$((passed + total - fails - $(count Skipped)))
+    failed=$((failed + fails))
+done
+
+echo "$passed passed, $failed failed"
+[ "$failed" -eq 0 ] && [ "$passed" -gt 0 ]
