@@ -5,17 +5,19 @@ set -u
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
 
-if ! dotnet build ValroTix.sln -nologo -v q; then
+if ! dotnet build ValroTix.sln -nologo -v q -clp:ErrorsOnly; then
     echo "0 passed, 1 failed"
     exit 1
 fi
 
-runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
+runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472"
 passed=0
 failed=0
 for dll in 004_ValroTix/tests/bin/Debug/net48/ValroTix.Tests.dll \
            001_AxDXVUMeter3/tests/bin/Debug/net48/AxDXVUMeter3.Tests.dll; do
-    out=$(xvfb-run -a mono "$runner" "$dll" -noshadow -parallel none 2>&1)
+    # The runner starts from the tests' folder, so Application.StartupPath holds the program's files.
+    cp "$runner"/xunit.console.exe* "$runner"/xunit.runner.*.dll "$(dirname "$dll")"
+    out=$(xvfb-run -a mono "$(dirname "$dll")/xunit.console.exe" "$dll" -noshadow -parallel none 2>&1)
     echo "$out"
     line=$(echo "$out" | grep -E "Total: [0-9]+" | tail -1)
     if [ -z "$line" ]; then

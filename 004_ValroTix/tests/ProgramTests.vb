@@ -1,3 +1,5 @@
+Imports System.IO
+
 ''' <summary>
 ''' The program as a user meets it: its start, its main window and its menu commands.
 ''' </summary>
@@ -37,6 +39,129 @@ Public Class ProgramTests
                        Assert.Null(main.m_pctOut0)
                        Assert.Equal(1, main.frmMain_Fill_Panel.Controls.Count - 1)
                        Assert.Equal(g_AppTitle, main.Text)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveOpenAndSaveAsKeepAnEditedButton()
+        OnUiThread(Sub()
+                       Dim main = MainWindow()
+                       Drop("Button", 100, 100)
+                       WhenShown(Function(f) TypeOf f Is frmBtnText,
+                                 Sub(f)
+                                     Dim edit = CType(f, frmBtnText)
+                                     edit.txtName.Text = "Fire"
+                                     edit.TrackBar1.Value = 120
+                                     Raise(edit.TrackBar1, "OnScroll", EventArgs.Empty)
+                                     edit.TrackBar2.Value = 60
+                                     Raise(edit.TrackBar2, "OnScroll", EventArgs.Empty)
+                                     edit.ComboBox1.SelectedIndex = 0
+                                     edit.btnFore.BackColor = Color.Red
+                                     edit.btnBack.BackColor = Color.FromArgb(1, 2, 3)
+                                     edit.btnOK.PerformClick()
+                                 End Sub)
+                       ClickMenu("&Edit", "&Properties")
+                       SaveEditAndOpen(Sub(doc)
+                                       End Sub)
+                       Dim button = main.m_btnIn0
+                       Assert.Equal("Fire|120|40|Flat|Red|1,2,3", String.Join("|", button.Text, button.Width, button.Height, button.FlatStyle, button.ForeColor.Name, String.Join(",", button.BackColor.R, button.BackColor.G, button.BackColor.B)))
+                       Assert.Equal("design.sss - Soft Systems Studio", main.Text)
+
+                       Dim copy As String = Path.Combine(gWorkingFolder, "copy.sss")
+                       AnswerFileDialog(copy)
+                       ClickMenu("&File", "Save &As...")
+                       Assert.Equal(copy, gSSDFileName)
+                       Assert.Contains("<btnIn0Text>Fire</btnIn0Text>", File.ReadAllText(copy))
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OpenLoadsADesignWithItsImages()
+        OnUiThread(Sub()
+                       Dim main = MainWindow()
+                       Drop("Output Picture", 100, 100)
+                       Dim folder As String = gWorkingFolder
+                       SaveEditAndOpen(Sub(doc) SetNode(doc, "OutputPCTs/pct0_OFF", MakeImage("off.png", Color.Blue)))
+                       main.Initialise()
+                       AnswerFileDialog(Path.Combine(folder, "design.sss"))
+                       ClickMenu("&File", "&Open...")
+                       Assert.Equal(Color.Blue.ToArgb(), Shown(main.m_pctOut0).ToArgb())
+                       Assert.Equal(folder, gWorkingFolder)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UndoBringsBackADeletedItem()
+        OnUiThread(Sub()
+                       Dim main = MainWindow()
+                       Drop("Motor Output", 100, 100)
+                       Dim motor = main.m_pctMot0
+                       ClickMenu("&Edit", "&Delete")
+                       Assert.False(main.frmMain_Fill_Panel.Controls.Contains(motor))
+                       ClickMenu("&Edit", "&Undo")
+                       Assert.True(main.frmMain_Fill_Panel.Controls.Contains(motor))
+                       Assert.False(main.UltraToolbarsManager1.Tools("mnuUndo").SharedProps.Enabled)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingAsksToSaveOnlyAnUnsavedDesign()
+        OnUiThread(Sub()
+                       Dim main = MainWindow()
+                       Drop("Track Bar", 100, 100)
+                       Dim asked As Boolean
+                       WhenShown(Function(f) f.GetType().Name = "MessageBoxForm",
+                                 Sub(f)
+                                     asked = True
+                                     f.DialogResult = DialogResult.Cancel
+                                 End Sub)
+                       ClickMenu("&File", "&Exit")
+                       Assert.True(asked)
+                       Assert.False(main.IsDisposed)
+                       gSSDFileName = Path.Combine(gWorkingFolder, "design.sss")
+                       ClickMenu("&File", "&Save...")
+                       asked = False
+                       WhenShown(Function(f) f.GetType().Name = "MessageBoxForm", Sub(f) asked = True)
+                       ClickMenu("&File", "&Exit")
+                       Assert.False(asked)
+                       Assert.True(main.IsDisposed)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub HelpOpensTheTutorialAndWalksItsHistory()
+        OnUiThread(Sub()
+                       MainWindow()
+                       Dim other As String = Path.Combine(gWorkingFolder, "other.htm")
+                       File.WriteAllText(other, "<html><head><title>Other page</title></head><body>Other</body></html>")
+                       ClickMenu("&Help", "&Contents")
+                       Wait(300)
+                       Dim help = g_ofrmHTML
+                       Assert.True(help.Visible)
+                       Assert.Equal("Soft Systems Studio Tutorial", help.Text)
+                       help.LoadWebPage(other)
+                       Wait(300)
+                       Assert.Equal("Other page", help.Text)
+                       help.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)().First(Function(i) i.Text = "&View").DropDownItems.OfType(Of ToolStripMenuItem)().First(Function(i) i.Text = "G&o To").DropDownItems.OfType(Of ToolStripMenuItem)().First(Function(i) i.Text = "&Back").PerformClick()
+                       Wait(300)
+                       Assert.Equal("Soft Systems Studio Tutorial", help.Text)
+                       help.Controls.OfType(Of Control)().SelectMany(Function(c) c.Controls.OfType(Of ToolStrip)()).Where(Function(t) Not TypeOf t Is MenuStrip).SelectMany(Function(t) t.Items.OfType(Of ToolStripItem)()).First(Function(i) i.Text = "Forwards").PerformClick()
+                       Wait(300)
+                       Assert.Equal("Other page", help.Text)
+                       help.Close()
+                       Assert.False(help.Visible)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WizardCheckTurnsTheWizardOnAndOff()
+        OnUiThread(Sub()
+                       MainWindow()
+                       ClickMenu("&Help", "&Show Wizard at Startup")
+                       Assert.Equal("False", GetSetting("Calteren", "SSD", "NoWizard"))
+                       Assert.False(gNoWizard)
+                       ClickMenu("&Help", "&Show Wizard at Startup")
+                       Assert.Equal("True", GetSetting("Calteren", "SSD", "NoWizard"))
                    End Sub)
     End Sub
 End Class

@@ -106,10 +106,21 @@ Public Module TestSupport
     End Sub
 
     ''' <summary>
+    ''' Answers the next file dialog with the file, as a user types its name and presses Open or Save.
+    ''' </summary>
+    Public Sub AnswerFileDialog(ByVal file As String)
+        WhenShown(Function(f) f.GetType().Name = "DialogForm",
+                  Sub(f)
+                      f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                      f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open" Or b.Text = "Save").PerformClick()
+                  End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Calls a Control's protected On... method, as the window system does for a user's action.
     ''' </summary>
     Public Sub Raise(ByVal target As Control, ByVal method As String, ByVal args As EventArgs)
-        GetType(Control).GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {args})
+        target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {args})
     End Sub
 
     ''' <summary>
@@ -155,11 +166,52 @@ Public Module TestSupport
     End Function
 
     ''' <summary>
-    ''' Saves the current design as design.sss in its folder, lets the edit change the saved XML,
+    ''' Writes an AVI clip of the given number of frames into the design's folder: the RIFF header
+    ''' that the Animation control reads.
+    ''' </summary>
+    Public Function MakeClip(ByVal name As String, ByVal frames As Integer) As String
+        Using w As New BinaryWriter(File.Create(Path.Combine(gWorkingFolder, name)))
+            w.Write(Text.Encoding.ASCII.GetBytes("RIFF")) : w.Write(80) : w.Write(Text.Encoding.ASCII.GetBytes("AVI LIST"))
+            w.Write(68) : w.Write(Text.Encoding.ASCII.GetBytes("hdrlavih")) : w.Write(56)
+            For Each field As Integer In {10000, 0, 0, 0, frames, 0, 1, 0, 32, 32, 0, 0, 0, 0}
+                w.Write(field)
+            Next
+        End Using
+        Return name
+    End Function
+
+    ''' <summary>
+    ''' The frame that the Animation control shows.
+    ''' </summary>
+    Public Function Frame(ByVal clip As AxMSComCtl2.AxAnimation) As Integer
+        Return CInt(clip.GetType().GetField("currentFrame", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(clip))
+    End Function
+
+    ''' <summary>
+    ''' Lets the window thread run its messages and timers for the given time.
+    ''' </summary>
+    Public Sub Wait(ByVal milliseconds As Integer)
+        Dim until As Date = Date.Now.AddMilliseconds(milliseconds)
+        Do While Date.Now < until
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' The colour at the middle of the picture's image.
+    ''' </summary>
+    Public Function Shown(ByVal picture As PictureBox) As Color
+        Return CType(picture.Image, Bitmap).GetPixel(4, 4)
+    End Function
+
+    ''' <summary>
+    ''' Saves the current design as design.sss in its folder through the save dialog, lets the edit change the saved XML,
     ''' then opens the file again from the recent files, as a user does.
     ''' </summary>
     Public Sub SaveEditAndOpen(ByVal edit As Action(Of XmlDocument))
-        gSSDFileName = Path.Combine(gWorkingFolder, "design.sss")
+        gSSDFileName = ""
+        AnswerFileDialog(Path.Combine(gWorkingFolder, "design.sss"))
         ClickMenu("&File", "&Save...")
         Dim doc As New XmlDocument
         doc.Load(gSSDFileName)

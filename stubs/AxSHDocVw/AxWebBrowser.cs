@@ -18,6 +18,7 @@ namespace AxSHDocVw
         private readonly RichTextBox view = new RichTextBox();
         private readonly List<string> history = new List<string>();
         private int historyIndex = -1;
+        private string pendingUrl;
 
         public AxWebBrowser()
         {
@@ -41,7 +42,7 @@ namespace AxSHDocVw
         public string LocationURL { get; private set; } = "";
 
         /// <summary>
-        /// Shows the local page at url (a path or a file: URL) and adds it to the history,
+        /// Starts loading the local page at url (a path or a file: URL) and adds it to the history,
         /// dropping any pages ahead of the current one.
         /// </summary>
         public void Navigate(string url)
@@ -49,12 +50,13 @@ namespace AxSHDocVw
             history.RemoveRange(historyIndex + 1, history.Count - historyIndex - 1);
             history.Add(url);
             historyIndex++;
-            ShowPage(url);
+            Load(url);
         }
 
-        /// <summary>Loading is synchronous, so there is never anything to stop.</summary>
+        /// <summary>Drops the page that has not finished loading.</summary>
         public void Stop()
         {
+            pendingUrl = null;
         }
 
         /// <summary>Shows the previous page of the history; throws when there is none.</summary>
@@ -66,7 +68,7 @@ namespace AxSHDocVw
             }
 
             historyIndex--;
-            ShowPage(history[historyIndex]);
+            Load(history[historyIndex]);
         }
 
         /// <summary>Shows the next page of the history; throws when there is none.</summary>
@@ -78,7 +80,7 @@ namespace AxSHDocVw
             }
 
             historyIndex++;
-            ShowPage(history[historyIndex]);
+            Load(history[historyIndex]);
         }
 
         /// <summary>Navigates to the first page visited; does nothing before any navigation.</summary>
@@ -96,6 +98,35 @@ namespace AxSHDocVw
 
         void ISupportInitialize.EndInit()
         {
+        }
+
+        protected override void OnHandleCreated(EventArgs e)
+        {
+            base.OnHandleCreated(e);
+            if (pendingUrl != null)
+            {
+                BeginInvoke((Action)ShowPendingPage);
+            }
+        }
+
+        /// <summary>A page loads once the window's messages run, as a browser's does.</summary>
+        private void Load(string url)
+        {
+            pendingUrl = url;
+            if (IsHandleCreated)
+            {
+                BeginInvoke((Action)ShowPendingPage);
+            }
+        }
+
+        private void ShowPendingPage()
+        {
+            string url = pendingUrl;
+            pendingUrl = null;
+            if (url != null)
+            {
+                ShowPage(url);
+            }
         }
 
         private void ShowPage(string url)
