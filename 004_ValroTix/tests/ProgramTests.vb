@@ -8,6 +8,7 @@ Public Class ProgramTests
     <Fact>
     Public Sub StartsWithMenusToolboxDigitalPanelAndTheWizard()
         OnUiThread(Sub()
+                       If g_ofrmMain IsNot Nothing Then g_ofrmMain.Dispose()
                        SaveSetting("Calteren", "SSD", "NoWizard", "False")
                        Dim menus As String = Nothing
                        Dim items As String = Nothing
@@ -18,7 +19,7 @@ Public Class ProgramTests
                                      items = String.Join(",", ToolboxItems().Keys.OrderBy(Function(k) k))
                                      panel = g_ofrmMain.pnlDigi.Parent IsNot Nothing AndAlso g_ofrmMain.lblIn0.Text = "0"
                                      CType(f, frmWizard1).UltraButton2.PerformClick()
-                                     WhenShown(Function(m) TypeOf m Is frmMain AndAlso Not Application.OpenForms.OfType(Of frmWizard1)().Any(), Sub(m) m.Close())
+                                     WhenShown(Function(m) m Is g_ofrmMain AndAlso Not Application.OpenForms.OfType(Of frmWizard1)().Any(), Sub(m) m.Close())
                                  End Sub)
                        AnswerMessage(DialogResult.OK)
                        modStartup.Main()

@@ -44,7 +44,7 @@ Public Module TestSupport
                          done.Set()
                      End Try
                  End Sub)
-        If Not done.Wait(120000) Then Throw New TimeoutException("The test did not finish.")
+        If Not done.Wait(60000) Then Throw New TimeoutException("The test did not finish; open: " & String.Join(", ", Application.OpenForms.Cast(Of Form)().Select(Function(f) f.GetType().Name & " " & f.Text)))
         If failure IsNot Nothing Then failure.Throw()
     End Sub
 
@@ -156,7 +156,7 @@ Public Module TestSupport
     ''' Writes a small image of the colour into the design's folder and returns its name.
     ''' </summary>
     Public Function MakeImage(ByVal name As String, ByVal colour As Color) As String
-        Using bmp As New Bitmap(8, 8)
+        Using bmp As New Bitmap(120, 90)
             Using g As Graphics = Graphics.FromImage(bmp)
                 g.Clear(colour)
             End Using

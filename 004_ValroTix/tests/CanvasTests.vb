@@ -1,0 +1,150 @@
+Imports System.IO
+
+''' <summary>
+''' The canvas: items dragged from the Toolbox, moved, and given their images in their editors.
+''' </summary>
+Public Class CanvasTests
+
+    <Fact>
+    Public Sub EachToolboxItemDropsItsControl()
+        OnUiThread(Sub()
+                       Dim main = MainWindow()
+                       Drop("Output Picture", 100, 100)
+                       Drop("Output AVI Animation", 250, 100)
+                       Drop("Button", 400, 100)
+                       Drop("Input Picture", 100, 250)
+                       Drop("Motor Output", 250, 250)
+                       Drop("Track Bar", 400, 250)
+                       For Each item As Control In New Control() {main.m_pctOut0, main.m_aviOut1, main.m_btnIn0, main.m_pctIn1, main.m_pctMot0, main.m_trkA0}
+                           Assert.True(main.frmMain_Fill_Panel.Controls.Contains(item))
+                       Next
+                       Assert.Equal("Analogue Input A0. Double click to Edit.", main.ToolTip1.GetToolTip(main.m_trkA0))
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AviOutputRestsOnItsOffFrameAndMoves()
+        OnUiThread(Sub()
+                       Dim main = MainWindow()
+                       Dim clip As String = Path.Combine(gWorkingFolder, MakeClip("clip.avi", 10))
+                       Drop("Output AVI Animation", 100, 100)
+                       Dim avi = main.m_aviOut0
+                       Dim chosen As String = Nothing
+                       WhenShown(Function(f) TypeOf f Is frmAVIImage,
+                                 Sub(f)
+                                     Dim edit = CType(f, frmAVIImage)
+                                     AnswerFileDialog(clip)
+                                     edit.UltraButton1.PerformClick()
+                                     chosen = edit.txtFileNameON.Text
+                                     edit.nmrWidthOFF.Value = 80
+                                     edit.nmrHeightOFF.Value = 60
+                                     edit.nmrFrame.Value = 3
+                                     edit.btnOK.PerformClick()
+                                 End Sub)
+                       Raise(avi, "OnDoubleClick", EventArgs.Empty)
+                       Assert.Equal("clip.avi", chosen)
+                       Wait(100)
+                       Assert.Equal(3, Frame(avi))
+
+                       Dim left As Integer = avi.Left
+                       Raise(avi, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                       Raise(avi, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 25, 5, 0))
+                       Raise(avi, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 25, 5, 0))
+                       Assert.Equal(left + 20, avi.Left)
+                       Assert.Equal("AVI Box - Output 0", main.statBar.Text)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BackgroundComesFromTheDesignFolder()
+        OnUiThread(Sub()
+                       Dim main = MainWindow()
+                       Dim image As String = Path.Combine(gWorkingFolder, MakeImage("back.png", Color.Green))
+                       Dim chosen As String = Nothing
+                       WhenShown(Function(f) TypeOf f Is frmImage,
+                                 Sub(f)
+                                     Dim edit = CType(f, frmImage)
+                                     AnswerFileDialog(image)
+                                     edit.btnBrowse.PerformClick()
+                                     chosen = edit.txtFileName.Text
+                                     edit.btnOK.PerformClick()
+                                 End Sub)
+                       Raise(main.PictureBox1, "OnDoubleClick", EventArgs.Empty)
+                       Assert.Equal("back.png", chosen)
+                       Assert.Equal(Color.Green.ToArgb(), Shown(main.PictureBox1).ToArgb())
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MotorEditorShowsItsOwnMotorAndAllFourImages()
+        OnUiThread(Sub()
+                       Dim main = MainWindow()
+                       Drop("Motor Output", 100, 100)
+                       Drop("Motor Output", 250, 100)
+                       SaveEditAndOpen(Sub(doc)
+                                           SetNode(doc, "MotorPCTs/pctMotor10", MakeImage("m0.png", Color.Red))
+                                           SetNode(doc, "MotorPCTs/pctMotor12", MakeImage("m2.png", Color.Green))
+                                           SetNode(doc, "MotorPCTs/pctMotor13", MakeImage("m3.png", Color.Blue))
+                                           SetNode(doc, "MotorPCTDetails/pctMot1Feedback0", 5)
+                                       End Sub)
+                       Dim seen As String = Nothing
+                       WhenShown(Function(f) TypeOf f Is frmQuadImage,
+                                 Sub(f)
+                                     Dim edit = CType(f, frmQuadImage)
+                                     seen = String.Join("|", edit.ComboBox1.SelectedItem, edit.txtFileName3.Text, edit.txtFileName4.Text, edit.btnOK.Enabled)
+                                     edit.btnCancel.PerformClick()
+                                 End Sub)
+                       Raise(main.m_pctMot1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
+                       ClickMenu("&Edit", "&Properties")
+                       Assert.Equal("5|m2.png|m3.png|True", seen)
+                       Assert.Equal({False, False, False, False, False, True, False, False}, main.m_InCount)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub InputEditorReopensWithTheImagesOfTheDesignFolder()
+        OnUiThread(Sub()
+                       Dim main = MainWindow()
+                       Drop("Input Picture", 100, 100)
+                       SaveEditAndOpen(Sub(doc)
+                                           SetNode(doc, "InputPCTs/pct0_OFF", MakeImage("in0.png", Color.Blue))
+                                           SetNode(doc, "InputPCTs/pct0_ON", MakeImage("in1.png", Color.Red))
+                                       End Sub)
+                       Environment.CurrentDirectory = Path.GetTempPath()
+                       Dim ready As Boolean
+                       WhenShown(Function(f) TypeOf f Is frmInputImage,
+                                 Sub(f)
+                                     Dim edit = CType(f, frmInputImage)
+                                     ready = edit.btnOK.Enabled And edit.txtFileNameOFF.Text = "in0.png"
+                                     edit.btnOK.PerformClick()
+                                 End Sub)
+                       Raise(main.m_pctIn0, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
+                       Raise(main.m_pctIn0, "OnDoubleClick", EventArgs.Empty)
+                       Assert.True(ready)
+                       Assert.Equal(Color.Blue.ToArgb(), Shown(main.m_pctIn0).ToArgb())
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WizardOpensADesignOnItsOwnAndNamesTheMainWindow()
+        OnUiThread(Sub()
+                       Dim main = MainWindow()
+                       Drop("Output Picture", 100, 100)
+                       SaveEditAndOpen(Sub(doc) SetNode(doc, "OutputPCTs/pct0_OFF", MakeImage("off.png", Color.Blue)))
+                       Dim design As String = gSSDFileName
+                       main.Initialise()
+                       Drop("Track Bar", 100, 100)
+                       Dim wizard As New frmWizard1
+                       WhenShown(Function(f) f Is wizard,
+                                 Sub(f)
+                                     wizard.Panel1.Controls.OfType(Of RadioButton)().First(Function(r) r.Text = "Open a VellaNex").Checked = True
+                                     AnswerFileDialog(design)
+                                     wizard.UltraButton1.PerformClick()
+                                 End Sub)
+                       wizard.ShowDialog()
+                       Assert.Equal("design.sss - Soft Systems Studio", main.Text)
+                       Assert.NotNull(main.m_pctOut0)
+                       Assert.Null(main.m_trkA0)
+                   End Sub)
+    End Sub
+End Class
