@@ -10,6 +10,7 @@ Public Class ProgramTests
         OnUiThread(Sub()
                        If g_ofrmMain IsNot Nothing Then g_ofrmMain.Dispose()
                        SaveSetting("Calteren", "SSD", "NoWizard", "False")
+                       gNoWizard = False
                        Dim menus As String = Nothing
                        Dim items As String = Nothing
                        Dim panel As Boolean
