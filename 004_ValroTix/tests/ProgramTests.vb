@@ -150,7 +150,7 @@ Public Class ProgramTests
                        help.Controls.OfType(Of Control)().SelectMany(Function(c) c.Controls.OfType(Of ToolStrip)()).Where(Function(t) Not TypeOf t Is MenuStrip).SelectMany(Function(t) t.Items.OfType(Of ToolStripItem)()).First(Function(i) i.Text = "Forwards").PerformClick()
                        Wait(300)
                        Assert.Equal("Other page", help.Text)
-                       help.Close()
+                       help.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)().First(Function(i) i.Text = "&File").DropDownItems.OfType(Of ToolStripMenuItem)().First(Function(i) i.Text = "E&xit").PerformClick()
                        Assert.False(help.Visible)
                    End Sub)
     End Sub
