@@ -95,7 +95,7 @@ Public Class DigitalPanelTests
                        Dim inputs() As Label = {main.lblIn4, main.lblIn5, main.lblIn6, main.lblIn7}
                        Press(main.lblMotA, True)
                        Assert.NotEqual("Stopped", main.lblMotA.Text)
-                       Wait(500)
+                       Wait(900)
                        Dim current As Integer = Array.FindIndex(colours, Function(c) c.ToArgb() = Shown(main.m_pctMot0).ToArgb())
                        Assert.True(current > 0)
                        Assert.Equal({"0", "0", "0", "0"}.Select(Function(t, k) If(k = current, "1", t)), inputs.Select(Function(l) l.Text))

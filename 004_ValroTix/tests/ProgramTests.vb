@@ -156,9 +156,17 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
-    Public Sub WizardCheckTurnsTheWizardOnAndOff()
+    Public Sub HelpMenuShowsAboutAndTurnsTheWizardOnAndOff()
         OnUiThread(Sub()
                        MainWindow()
+                       Dim about As String = Nothing
+                       WhenShown(Function(f) f.GetType().Name = "MessageBoxForm",
+                                 Sub(f)
+                                     about = f.Text
+                                     f.DialogResult = DialogResult.OK
+                                 End Sub)
+                       ClickMenu("&Help", "&About...")
+                       Assert.Equal("About Soft Systems Studio", about)
                        ClickMenu("&Help", "&Show Wizard at Startup")
                        Assert.Equal("False", GetSetting("Calteren", "SSD", "NoWizard"))
                        Assert.False(gNoWizard)
