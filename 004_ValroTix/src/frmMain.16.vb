@@ -178,8 +178,9 @@ Partial Public Class frmMain
             If labels(m).Text <> "Stopped" Then
                 If m_MotorStep(m) < 3 Then m_MotorStep(m) += 1 Else m_MotorStep(m) = 0
                 If Not motors(m) Is Nothing Then
-                    If m_pctFileNames(m + 17, m_MotorStep(m)) <> Nothing AndAlso System.IO.File.Exists(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(m + 17, m_MotorStep(m)))) Then
-                        motors(m).Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(m + 17, m_MotorStep(m))))
+                    Dim name As String = m_pctFileNames(m + 17, m_MotorStep(m))
+                    If name <> Nothing AndAlso System.IO.File.Exists(System.IO.Path.Combine(gWorkingFolder, name)) Then
+                        motors(m).Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, name))
                     Else
                         motors(m).Image = Nothing
                     End If
