@@ -11,13 +11,16 @@ if ! dotnet build ValroTix.sln -nologo -v q -clp:ErrorsOnly; then
 fi
 
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472"
+# The tests keep the program's settings in a home folder of their own, not in the user's.
+home=$(mktemp -d)
+trap 'rm -rf "$home"' EXIT
 passed=0
 failed=0
 for dll in 004_ValroTix/tests/bin/Debug/net48/ValroTix.Tests.dll \
            001_AxDXVUMeter3/tests/bin/Debug/net48/AxDXVUMeter3.Tests.dll; do
     # The runner starts from the tests' folder, so Application.StartupPath holds the program's files.
     cp "$runner"/xunit.console.exe* "$runner"/xunit.runner.*.dll "$(dirname "$dll")"
-    out=$(xvfb-run -a mono "$(dirname "$dll")/xunit.console.exe" "$dll" -noshadow -parallel none 2>&1)
+    out=$(HOME="$home" xvfb-run -a mono "$(dirname "$dll")/xunit.console.exe" "$dll" -noshadow -parallel none 2>&1)
     echo "$out"
     line=$(echo "$out" | grep -E "Total: [0-9]+" | tail -1)
     if [ -z "$line" ]; then

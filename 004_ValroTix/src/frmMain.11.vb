@@ -947,12 +947,13 @@ Partial Public Class frmMain
         If TRKInDetails(0, 0) <> 0 Then
             CreateNewTRK(m_trkA0, Nothing, 0)
             m_AnaCount(0) = True
+            ' The integer is converted to the Orientation enum: 0 is Horizontal and 1 is Vertical.
+            ' It is set before the size, because a new Orientation swaps Width and Height.
+            m_trkA0.Orientation = TRKInDetails(0, 4)
             m_trkA0.Width = TRKInDetails(0, 0)
             m_trkA0.Height = TRKInDetails(0, 1)
             m_trkA0.Left = TRKInDetails(0, 2)
             m_trkA0.Top = TRKInDetails(0, 3)
-            ' The integer is converted to the Orientation enum: 0 is Horizontal and 1 is Vertical.
-            m_trkA0.Orientation = TRKInDetails(0, 4)
             m_trkA0.BackColor = GetColor(m_TRKColors(0))
         End If
         counter = counter + 1
@@ -961,11 +962,11 @@ Partial Public Class frmMain
         If TRKInDetails(1, 0) <> 0 Then
             CreateNewTRK(m_trkA1, Nothing, 1)
             m_AnaCount(1) = True
+            m_trkA1.Orientation = TRKInDetails(1, 4)
             m_trkA1.Width = TRKInDetails(1, 0)
             m_trkA1.Height = TRKInDetails(1, 1)
             m_trkA1.Left = TRKInDetails(1, 2)
             m_trkA1.Top = TRKInDetails(1, 3)
-            m_trkA1.Orientation = TRKInDetails(1, 4)
             m_trkA1.BackColor = GetColor(m_TRKColors(1))
         End If
         counter = counter + 1
@@ -974,11 +975,11 @@ Partial Public Class frmMain
         If TRKInDetails(2, 0) <> 0 Then
             CreateNewTRK(m_trkA2, Nothing, 2)
             m_AnaCount(2) = True
+            m_trkA2.Orientation = TRKInDetails(2, 4)
             m_trkA2.Width = TRKInDetails(2, 0)
             m_trkA2.Height = TRKInDetails(2, 1)
             m_trkA2.Left = TRKInDetails(2, 2)
             m_trkA2.Top = TRKInDetails(2, 3)
-            m_trkA2.Orientation = TRKInDetails(2, 4)
             m_trkA2.BackColor = GetColor(m_TRKColors(2))
         End If
         counter = counter + 1
@@ -987,11 +988,11 @@ Partial Public Class frmMain
         If TRKInDetails(3, 0) <> 0 Then
             CreateNewTRK(m_trkA3, Nothing, 3)
             m_AnaCount(3) = True
+            m_trkA3.Orientation = TRKInDetails(3, 4)
             m_trkA3.Width = TRKInDetails(3, 0)
             m_trkA3.Height = TRKInDetails(3, 1)
             m_trkA3.Left = TRKInDetails(3, 2)
             m_trkA3.Top = TRKInDetails(3, 3)
-            m_trkA3.Orientation = TRKInDetails(3, 4)
             m_trkA3.BackColor = GetColor(m_TRKColors(3))
         End If
 

@@ -61,11 +61,12 @@ Partial Public Class frmMain
 
         Dim strTmp As String = Command()
         If strTmp.Length > 0 Then
-            ' Assumes the argument is one path wrapped in quotes and strips the first and last
-            ' characters, so a quoted C:\a.ssd becomes C:\a.ssd without the quotes. An unquoted
-            ' path loses its first and last characters.
-            strTmp = strTmp.Substring(1)
-            strTmp = strTmp.Substring(0, strTmp.Length - 1)
+            ' The argument is one path. A path that arrives wrapped in quotes loses them, so a
+            ' quoted C:\a.ssd becomes C:\a.ssd; an unquoted path is taken as it is.
+            If strTmp.StartsWith("""") Then
+                strTmp = strTmp.Substring(1)
+                strTmp = strTmp.Substring(0, strTmp.Length - 1)
+            End If
             Me.OpenFileDialog1.FileName = strTmp
             LoadFile()
             gSSDFileName = OpenFileDialog1.FileName
@@ -191,8 +192,10 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub frmMain_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
-        ' Ends the whole application, including any other open windows such as the help form.
-        Application.Exit()
+        ' Ends the whole application, including any other open windows such as the help form. The
+        ' windows are closed without their Closing events, so the hidden help form cannot cancel
+        ' the exit and this form does not ask to save a second time.
+        Application.ExitThread()
 
     End Sub
 

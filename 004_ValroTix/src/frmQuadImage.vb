@@ -315,11 +315,14 @@ Public Class frmQuadImage
     End Sub
 #End Region
 
-    Private Sub frmQuadImage_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmQuadImage_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.TextChanged
         ' The motor number is taken from the last character of the caption, so the caller must set
-        ' Text to end in the motor's letter before showing the form: "Edit Motor A" gives 0 and
-        ' "Edit Motor D" gives 3.
+        ' Text to end in the motor's letter before it ticks the feedback boxes: "Edit Motor A"
+        ' gives 0 and "Edit Motor D" gives 3.
         m_Mot = Asc(Me.Text.Chars(Me.Text.Length - 1)) - Asc("A")
+    End Sub
+
+    Private Sub frmQuadImage_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim i As Integer
         ComboBox1.Items.Clear()

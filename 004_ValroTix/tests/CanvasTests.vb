@@ -41,7 +41,8 @@ Public Class CanvasTests
                                      edit.nmrFrame.Value = 3
                                      edit.btnOK.PerformClick()
                                  End Sub)
-                       Raise(avi, "OnDoubleClick", EventArgs.Empty)
+                       ' A new AVI output has the size of a hosted ActiveX control, so a user can double-click it.
+                       Raise(main.frmMain_Fill_Panel.GetChildAtPoint(avi.Location + New Size(60, 15)), "OnDoubleClick", EventArgs.Empty)
                        Assert.Equal("clip.avi", chosen)
                        Wait(100)
                        Assert.Equal(3, Frame(avi))
@@ -52,6 +53,34 @@ Public Class CanvasTests
                        Raise(avi, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 25, 5, 0))
                        Assert.Equal(left + 20, avi.Left)
                        Assert.Equal("AVI Box - Output 0", main.statBar.Text)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub KeysReachTheCanvasWithNoTrackBarClicked()
+        OnUiThread(Sub()
+                       Dim main = MainWindow()
+                       Drop("Output Picture", 100, 100)
+                       Dim picture = main.m_pctOut0
+                       Dim left As Integer = picture.Left
+                       Raise(picture, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
+                       Raise(picture, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
+                       PressKey(Keys.Left)
+                       Assert.Equal(left - 1, picture.Left)
+                       Dim edited As Boolean
+                       WhenShown(Function(f) TypeOf f Is frmDualImage,
+                                 Sub(f)
+                                     edited = True
+                                     f.Close()
+                                 End Sub)
+                       PressKey(Keys.Enter)
+                       Assert.True(edited)
+                       PressKey(Keys.Delete)
+                       Assert.False(main.frmMain_Fill_Panel.Controls.Contains(picture))
+                       PressKey(Keys.D5, False)
+                       Drop("Button", 100, 100)
+                       PressKey(Keys.D5)
+                       Assert.NotNull(main.m_btnIn5)
                    End Sub)
     End Sub
 
@@ -98,6 +127,45 @@ Public Class CanvasTests
                        ClickMenu("&Edit", "&Properties")
                        Assert.Equal("5|m2.png|m3.png|True", seen)
                        Assert.Equal({False, False, False, False, False, True, False, False}, main.m_InCount)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MotorEditorOpensWithItsFeedbackWhenNoInputIsFree()
+        OnUiThread(Sub()
+                       Dim main = MainWindow()
+                       For i As Integer = 0 To 5
+                           Drop("Input Picture", 20 + 70 * i, 250)
+                       Next
+                       Drop("Motor Output", 100, 100)
+                       Drop("Motor Output", 250, 100)
+                       main.m_MotFeedBack(1, 0) = 6
+                       main.m_MotFeedBack(1, 1) = 7
+                       main.UpdateInputUse()
+                       Dim seen As String = Nothing
+                       WhenShown(Function(f) TypeOf f Is frmQuadImage,
+                                 Sub(f)
+                                     Dim edit = CType(f, frmQuadImage)
+                                     seen = String.Join("|", edit.ComboBox1.SelectedItem, edit.ComboBox2.SelectedItem)
+                                     edit.btnCancel.PerformClick()
+                                 End Sub)
+                       Raise(main.m_pctMot1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
+                       ClickMenu("&Edit", "&Properties")
+                       Assert.Equal("6|7", seen)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub VerticalTrackBarOpensWithItsSavedSize()
+        OnUiThread(Sub()
+                       Dim main = MainWindow()
+                       Drop("Track Bar", 100, 100)
+                       SaveEditAndOpen(Sub(doc)
+                                           SetNode(doc, "InputTRKDetails/TRKIn0Orientation", 1)
+                                           SetNode(doc, "InputTRKDetails/TRKIn0Width", 56)
+                                           SetNode(doc, "InputTRKDetails/TRKIn0Height", 150)
+                                       End Sub)
+                       Assert.Equal(New Size(56, 150), main.m_trkA0.Size)
                    End Sub)
     End Sub
 

@@ -124,9 +124,55 @@ Public Class ProgramTests
                        ClickMenu("&File", "&Save...")
                        asked = False
                        WhenShown(Function(f) f.GetType().Name = "MessageBoxForm", Sub(f) asked = True)
-                       ClickMenu("&File", "&Exit")
+                       Assert.True(EndsTheLoop(Sub() ClickMenu("&File", "&Exit")))
                        Assert.False(asked)
                        Assert.True(main.IsDisposed)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExitAfterTheHelpWindowAsksOnceAndClosesEveryWindow()
+        OnUiThread(Sub()
+                       Dim main = MainWindow()
+                       Drop("Track Bar", 100, 100)
+                       ClickMenu("&Help", "&Contents")
+                       Dim help = g_ofrmHTML
+                       help.Close()
+                       Dim asked As Integer
+                       Dim answer As Action(Of Form) = Nothing
+                       answer = Sub(f)
+                                    asked += 1
+                                    f.DialogResult = DialogResult.No
+                                    WhenShown(Function(m) m.GetType().Name = "MessageBoxForm" AndAlso m IsNot f, answer)
+                                End Sub
+                       WhenShown(Function(f) f.GetType().Name = "MessageBoxForm", answer)
+                       Assert.True(EndsTheLoop(Sub() ClickMenu("&File", "&Exit")))
+                       Assert.Equal(1, asked)
+                       Assert.True(main.IsDisposed)
+                       Assert.True(help.IsDisposed)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OpensADesignNamedOnTheCommandLineWithoutQuotes()
+        OnUiThread(Sub()
+                       MainWindow()
+                       gSSDFileName = Path.Combine(gWorkingFolder, "design.sss")
+                       ClickMenu("&File", "&Save...")
+                       Dim design As String = Path.Combine(gWorkingFolder, "command.sss")
+                       File.Copy(gSSDFileName, design)
+                       Dim named As Boolean
+                       Using program = Process.Start(New ProcessStartInfo("mono", """" & GetType(frmMain).Assembly.Location & """ " & design) With {.UseShellExecute = False})
+                           For tries As Integer = 1 To 100
+                               Threading.Thread.Sleep(200)
+                               Using windows = Process.Start(New ProcessStartInfo("xwininfo", "-root -tree") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                                   named = windows.StandardOutput.ReadToEnd().Contains("""command.sss - Soft Systems Studio""")
+                               End Using
+                               If named Then Exit For
+                           Next
+                           program.Kill()
+                       End Using
+                       Assert.True(named)
                    End Sub)
     End Sub
 
@@ -167,6 +213,7 @@ Public Class ProgramTests
                                  End Sub)
                        ClickMenu("&Help", "&About...")
                        Assert.Equal("About Soft Systems Studio", about)
+                       Assert.Equal("1.0.0", Diagnostics.FileVersionInfo.GetVersionInfo(GetType(frmMain).Assembly.Location).ProductVersion)
                        ClickMenu("&Help", "&Show Wizard at Startup")
                        Assert.Equal("False", GetSetting("Calteren", "SSD", "NoWizard"))
                        Assert.False(gNoWizard)

@@ -124,6 +124,42 @@ Public Module TestSupport
     End Sub
 
     ''' <summary>
+    ''' Activates the main window as a window manager does, then presses the key (and releases it
+    ''' unless it is held) on the control that Windows Forms gave the focus, as the keyboard does.
+    ''' </summary>
+    Public Sub PressKey(ByVal key As Keys, Optional ByVal release As Boolean = True)
+        Dim main As Form = g_ofrmMain
+        main.GetType().GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main, New Object() {Message.Create(main.Handle, &H6, New IntPtr(1), IntPtr.Zero)})
+        Dim focused As Control = main
+        Do Until focused.Focused
+            focused = focused.Controls.Cast(Of Control)().First(Function(c) c.ContainsFocus)
+        Loop
+        Raise(focused, "OnKeyDown", New KeyEventArgs(key))
+        If release Then Raise(focused, "OnKeyUp", New KeyEventArgs(key))
+    End Sub
+
+    ''' <summary>
+    ''' Runs the program's message loop, as modStartup.Main does, and works the program from it.
+    ''' Returns whether the program then ended the loop itself within ten seconds.
+    ''' </summary>
+    Public Function EndsTheLoop(ByVal work As Action) As Boolean
+        Dim ended As Boolean = True
+        Dim timeout As New System.Windows.Forms.Timer With {.Interval = 10000}
+        AddHandler timeout.Tick, Sub()
+                                     ended = False
+                                     Application.ExitThread()
+                                 End Sub
+        Answers.Add(timeout)
+        WhenShown(Function(f) f Is g_ofrmMain,
+                  Sub(f)
+                      timeout.Start()
+                      work()
+                  End Sub)
+        Application.Run()
+        Return ended
+    End Function
+
+    ''' <summary>
     ''' Opens every group of the Toolbox and returns the point of each item shown, by its text.
     ''' </summary>
     Public Function ToolboxItems() As Dictionary(Of String, Point)

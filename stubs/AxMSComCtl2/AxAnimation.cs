@@ -34,6 +34,9 @@ namespace AxMSComCtl2
 
         public ContainerControl ContainingControl { get; set; }
 
+        /// <summary>An ActiveX control hosted in AxHost starts at 75 by 23.</summary>
+        protected override Size DefaultSize => new Size(75, 23);
+
         public AxHost.State OcxState { get; set; }
 
         /// <summary>

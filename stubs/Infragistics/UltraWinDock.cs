@@ -202,7 +202,7 @@ namespace Infragistics.Win.UltraWinDock
             }
             else
             {
-                var tabs = new TabControl { Dock = DockStyle.Fill, ImageList = new ImageList { ColorDepth = ColorDepth.Depth32Bit } };
+                var tabs = new PaneTabs { Dock = DockStyle.Fill, ImageList = new ImageList { ColorDepth = ColorDepth.Depth32Bit } };
                 foreach (DockableControlPane pane in panes)
                 {
                     var page = new TabPage(pane.TextTab ?? pane.Text);
@@ -255,11 +255,25 @@ namespace Infragistics.Win.UltraWinDock
         }
     }
 
+    /// <summary>The tabs of the panes that share a docking area; like the other parts of the dock manager it never takes the focus.</summary>
+    internal class PaneTabs : TabControl
+    {
+        public PaneTabs()
+        {
+            SetStyle(ControlStyles.Selectable, false);
+        }
+    }
+
     /// <summary>A side strip of the host form that holds docked panes.</summary>
     public class WindowDockingArea : Control
     {
         internal Splitter Splitter;
         private UltraDockManager owner;
+
+        public WindowDockingArea()
+        {
+            SetStyle(ControlStyles.Selectable, false);
+        }
 
         public UltraDockManager Owner
         {
@@ -288,6 +302,7 @@ namespace Infragistics.Win.UltraWinDock
         public DockableWindow()
         {
             SetStyle(ControlStyles.ResizeRedraw | ControlStyles.OptimizedDoubleBuffer | ControlStyles.AllPaintingInWmPaint, true);
+            SetStyle(ControlStyles.Selectable, false);
         }
 
         public UltraDockManager Owner { get; set; }
@@ -315,6 +330,7 @@ namespace Infragistics.Win.UltraWinDock
         public UnpinnedTabArea()
         {
             SetStyle(ControlStyles.ResizeRedraw | ControlStyles.OptimizedDoubleBuffer | ControlStyles.AllPaintingInWmPaint, true);
+            SetStyle(ControlStyles.Selectable, false);
         }
 
         public UltraDockManager Owner
@@ -388,6 +404,11 @@ namespace Infragistics.Win.UltraWinDock
     public class AutoHideControl : Control
     {
         private UltraDockManager owner;
+
+        public AutoHideControl()
+        {
+            SetStyle(ControlStyles.Selectable, false);
+        }
 
         public UltraDockManager Owner
         {

@@ -27,6 +27,8 @@ namespace Infragistics.Win.UltraWinStatusBar
         {
             SetStyle(ControlStyles.UserPaint | ControlStyles.AllPaintingInWmPaint
                 | ControlStyles.OptimizedDoubleBuffer | ControlStyles.ResizeRedraw, true);
+            // A status bar never takes the focus, so the form's keys reach the form.
+            SetStyle(ControlStyles.Selectable, false);
             Dock = DockStyle.Bottom;
         }
 
