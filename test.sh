@@ -19,8 +19,9 @@ failed=0
 for dll in 004_ValroTix/tests/bin/Debug/net48/ValroTix.Tests.dll \
            001_AxDXVUMeter3/tests/bin/Debug/net48/AxDXVUMeter3.Tests.dll; do
     # The runner starts from the tests' folder, so Application.StartupPath holds the program's files.
+    # The assemblies load in the runner's own domain: Mono can abort while it unloads a domain of their own.
     cp "$runner"/xunit.console.exe* "$runner"/xunit.runner.*.dll "$(dirname "$dll")"
-    out=$(HOME="$home" xvfb-run -a mono "$(dirname "$dll")/xunit.console.exe" "$dll" -noshadow -parallel none 2>&1)
+    out=$(HOME="$home" xvfb-run -a mono "$(dirname "$dll")/xunit.console.exe" "$dll" -noshadow -parallel none -appdomains denied 2>&1)
     echo "$out"
     line=$(echo "$out" | grep -E "Total: [0-9]+" | tail -1)
     if [ -z "$line" ]; then
