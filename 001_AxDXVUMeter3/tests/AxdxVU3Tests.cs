@@ -121,4 +121,19 @@ public class AxdxVU3Tests
         Assert.Equal(11, clicks);
         Assert.Equal(new object[] { replaced, 5, 6, StateConstants.scPlaying, 7, "changed", 8.0 }, new object[] { values, fromPos, toPos, state, number, message, bytes });
     }
+
+    [Fact]
+    public void RemovingAHandlerThatWasNeverAddedLeavesTheEventProvidersUnchanged()
+    {
+        foreach (Type provider in new[] { typeof(DXVUMeter.__dxVU_Event).Assembly.GetType("DXVUMeter.__dxVU_EventProvider"),
+                                          typeof(__CMain_Event).Assembly.GetType("DXVUMeter3.__CMain_EventProvider"),
+                                          typeof(__dxVU3_Event).Assembly.GetType("DXVUMeter3.__dxVU3_EventProvider") })
+        {
+            object events = Activator.CreateInstance(provider, new object[] { null });
+            System.Reflection.MethodInfo[] removes = provider.GetMethods().Where(m => m.Name.StartsWith("remove_")).ToArray();
+            Assert.NotEmpty(removes);
+            foreach (System.Reflection.MethodInfo remove in removes)
+                remove.Invoke(events, new object[] { null });
+        }
+    }
 }

@@ -77,7 +77,7 @@ namespace DXVUMeter {
         public void remove_MouseUp(__dxVU_MouseUpEventHandler eventToRemove)
         {
             lock (this) {
-                int helperCount = m_aEventSinkHelpers.Count;
+                int helperCount = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
                 for (int i = 0; i < helperCount; i++) {
                     __dxVU_SinkHelper sinkHelper = (__dxVU_SinkHelper)
@@ -133,7 +133,7 @@ namespace DXVUMeter {
         public void remove_MouseMove(__dxVU_MouseMoveEventHandler eventToRemove)
         {
             lock (this) {
-                int helperCount = m_aEventSinkHelpers.Count;
+                int helperCount = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
                 for (int i = 0; i < helperCount; i++) {
                     __dxVU_SinkHelper sinkHelper = (__dxVU_SinkHelper)
@@ -172,7 +172,7 @@ namespace DXVUMeter {
         public void remove_MouseDown(__dxVU_MouseDownEventHandler eventToRemove)
         {
             lock (this) {
-                int helperCount = m_aEventSinkHelpers.Count;
+                int helperCount = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
                 for (int i = 0; i < helperCount; i++) {
                     __dxVU_SinkHelper sinkHelper = (__dxVU_SinkHelper)
@@ -211,7 +211,7 @@ namespace DXVUMeter {
         public void remove_DblClick(__dxVU_DblClickEventHandler eventToRemove)
         {
             lock (this) {
-                int helperCount = m_aEventSinkHelpers.Count;
+                int helperCount = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
                 for (int i = 0; i < helperCount; i++) {
                     __dxVU_SinkHelper sinkHelper = (__dxVU_SinkHelper)
@@ -250,7 +250,7 @@ namespace DXVUMeter {
         public void remove_Click(__dxVU_ClickEventHandler eventToRemove)
         {
             lock (this) {
-                int helperCount = m_aEventSinkHelpers.Count;
+                int helperCount = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
                 for (int i = 0; i < helperCount; i++) {
                     __dxVU_SinkHelper sinkHelper = (__dxVU_SinkHelper)
@@ -299,7 +299,7 @@ namespace DXVUMeter {
         {
             lock (this)
             {
-                int helperCount = m_aEventSinkHelpers.Count;
+                int helperCount = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
                 for (int i = 0; i < helperCount; i++) {
                     __dxVU_SinkHelper sinkHelper = (__dxVU_SinkHelper)
@@ -339,7 +339,7 @@ namespace DXVUMeter {
         public void remove_StateChanged(__dxVU_StateChangedEventHandler eventToRemove)
         {
             lock (this) {
-                int helperCount = m_aEventSinkHelpers.Count;
+                int helperCount = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
                 for (int i = 0; i < helperCount; i++) {
                     __dxVU_SinkHelper sinkHelper = (__dxVU_SinkHelper)
@@ -378,7 +378,7 @@ namespace DXVUMeter {
         public void remove_Error(__dxVU_ErrorEventHandler eventToRemove)
         {
             lock (this) {
-                int helperCount = m_aEventSinkHelpers.Count;
+                int helperCount = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
                 for (int i = 0; i < helperCount; i++) {
                     __dxVU_SinkHelper sinkHelper = (__dxVU_SinkHelper)
@@ -417,7 +417,7 @@ namespace DXVUMeter {
         public void remove_SavedBytes(__dxVU_SavedBytesEventHandler eventToRemove)
         {
             lock (this) {
-                int helperCount = m_aEventSinkHelpers.Count;
+                int helperCount = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
                 for (int i = 0; i < helperCount; i++) {
                     __dxVU_SinkHelper sinkHelper = (__dxVU_SinkHelper)

@@ -77,7 +77,7 @@ namespace DXVUMeter3
 			{
 				// The count is read before any removal. The loop breaks right after RemoveAt, so
 				// it never indexes with this count once the list has shrunk.
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				int index = 0;
 				if (0 < count)
 				{
@@ -142,7 +142,7 @@ namespace DXVUMeter3
 			System.Threading.Monitor.Enter((object)this);
 			try
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				int index = 0;
 				if (0 < count)
 				{
@@ -199,7 +199,7 @@ namespace DXVUMeter3
 			System.Threading.Monitor.Enter((object)this);
 			try
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				int index = 0;
 				if (0 < count)
 				{
@@ -256,7 +256,7 @@ namespace DXVUMeter3
 			System.Threading.Monitor.Enter((object)this);
 			try
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				int index = 0;
 				if (0 < count)
 				{
@@ -313,7 +313,7 @@ namespace DXVUMeter3
 			System.Threading.Monitor.Enter((object)this);
 			try
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				int index = 0;
 				if (0 < count)
 				{
@@ -370,7 +370,7 @@ namespace DXVUMeter3
 			System.Threading.Monitor.Enter((object)this);
 			try
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				int index = 0;
 				if (0 < count)
 				{

@@ -62,7 +62,7 @@ namespace DXVUMeter3
 			System.Threading.Monitor.Enter((object)this);
 			try
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index = 0; index < count; index++)
 				{
 					__dxVU3_SinkHelper eventSinkHelper = (__dxVU3_SinkHelper)m_aEventSinkHelpers[index];
