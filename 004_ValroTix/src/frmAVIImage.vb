@@ -48,19 +48,28 @@ Public Class frmAVIImage
             ' Only the bare file name is kept, e.g. "C:\Proj\a.avi" becomes "a.avi"; it is later
             ' resolved against gWorkingFolder, which is why the folder must match.
             txtFileNameOFF.Text = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
-            Dim mIm As New System.Drawing.Bitmap(OpenFileDialog1.FileName)
-            ' A size outside the control's range, too small or too large, falls back to the
-            ' maximum, e.g. a width of 2000 becomes 1600.
+            Dim mIm As System.Drawing.Bitmap
+            Try
+                mIm = New System.Drawing.Bitmap(OpenFileDialog1.FileName)
+            Catch ex As Exception
+                MsgBox("Cannot load image - the chosen file is either not an image or is not available.", MsgBoxStyle.Critical)
+                mIm1OK = False
+                ChkImages()
+                Exit Sub
+            End Try
+            ' A size outside the control's range becomes the nearer limit, e.g. a width of 2000
+            ' becomes 1600 and a width of 3 becomes 5.
             If (mIm.Width <= nmrWidthOFF.Maximum) And (mIm.Width >= nmrWidthOFF.Minimum) Then
                 nmrWidthOFF.Value = mIm.Width
             Else
-                nmrWidthOFF.Value = nmrWidthOFF.Maximum
+                nmrWidthOFF.Value = If(mIm.Width < nmrWidthOFF.Minimum, nmrWidthOFF.Minimum, nmrWidthOFF.Maximum)
             End If
             If (mIm.Height <= nmrHeightOFF.Maximum) And (mIm.Height >= nmrHeightOFF.Minimum) Then
                 nmrHeightOFF.Value = mIm.Height
             Else
-                nmrHeightOFF.Value = nmrHeightOFF.Maximum
+                nmrHeightOFF.Value = If(mIm.Height < nmrHeightOFF.Minimum, nmrHeightOFF.Minimum, nmrHeightOFF.Maximum)
             End If
+            mIm.Dispose()
             mIm = Nothing
             mIm1OK = True
             ChkImages()

@@ -49,20 +49,28 @@ Public Class frmDualImage
             txtFileNameOFF.Text = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
 
             ' Only the OFF image sets the size; the ON image is never measured.
-            objImage = New System.Drawing.Bitmap(OpenFileDialog1.FileName)
+            Try
+                objImage = New System.Drawing.Bitmap(OpenFileDialog1.FileName)
+            Catch ex As Exception
+                MsgBox("Cannot load image - the chosen file is either not an image or is not available.", MsgBoxStyle.Critical)
+                mIm1OK = False
+                ChkImages()
+                Exit Sub
+            End Try
 
-            ' Any width outside 5 to 1600 becomes 1600, so 2000 gives 1600 and 3 also gives 1600.
+            ' A width outside 5 to 1600 becomes the nearer limit, so 2000 gives 1600 and 3 gives 5.
             If objImage.Width <= nmrWidthOFF.Maximum And objImage.Width >= nmrWidthOFF.Minimum Then
                 nmrWidthOFF.Value = objImage.Width
             Else
-                nmrWidthOFF.Value = nmrWidthOFF.Maximum
+                nmrWidthOFF.Value = If(objImage.Width < nmrWidthOFF.Minimum, nmrWidthOFF.Minimum, nmrWidthOFF.Maximum)
             End If
             If objImage.Height <= nmrHeightOFF.Maximum And objImage.Height >= nmrHeightOFF.Minimum Then
                 nmrHeightOFF.Value = objImage.Height
             Else
-                nmrHeightOFF.Value = nmrHeightOFF.Maximum
+                nmrHeightOFF.Value = If(objImage.Height < nmrHeightOFF.Minimum, nmrHeightOFF.Minimum, nmrHeightOFF.Maximum)
             End If
 
+            objImage.Dispose()
             objImage = Nothing
 
             mIm1OK = True

@@ -23,7 +23,7 @@ Partial Public Class frmHTML
 
         InitializeComponent()
         isAutoLoad = True
-        ' The URL is only stored here; this constructor does not navigate the browser.
+        ' The URL is only stored here; the browser navigates to it when the form loads.
         startURL = URL
     End Sub
 
@@ -50,6 +50,7 @@ Partial Public Class frmHTML
         ' This replaces the designer caption and size, and reads g_ofrmMain, which must be set
         ' before this form loads.
         InitializeForm()
+        If isAutoLoad Then LoadWebPage(startURL)
     End Sub
 
     Private Sub frmHTML_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing

@@ -39,7 +39,14 @@ Public Class frmImage
 
             ' Only the bare file name is kept, since the image must sit in the working folder.
             txtFileName.Text = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
-            Dim Image As New Bitmap(OpenFileDialog1.FileName)
+            Dim Image As Bitmap
+            Try
+                Image = New Bitmap(OpenFileDialog1.FileName)
+            Catch ex As Exception
+                MsgBox("Cannot load image - the chosen file is either not an image or is not available.", MsgBoxStyle.Critical)
+                btnOK.Enabled = False
+                Exit Sub
+            End Try
 
             ' Maximum is raised before Value is set, because NumericUpDown throws when Value
             ' exceeds Maximum; a 2000-pixel-wide image would exceed the default 1600.
@@ -47,6 +54,7 @@ Public Class frmImage
             If Image.Width > nmrWidth.Maximum Then nmrWidth.Maximum = Image.Width
             nmrWidth.Value = Image.Width
             nmrHeight.Value = Image.Height
+            Image.Dispose()
             Image = Nothing
 
             ' OK stays disabled until an image has loaded.

@@ -51,19 +51,27 @@ Partial Public Class frmInputImage : Inherits System.Windows.Forms.Form
             SaveSetting("Calteren", "SSD", "ImagePath", System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName))
 
             ' Set selected values based on img
-            Dim img As New System.Drawing.Bitmap(OpenFileDialog1.FileName)
+            Dim img As System.Drawing.Bitmap
+            Try
+                img = New System.Drawing.Bitmap(OpenFileDialog1.FileName)
+            Catch ex As Exception
+                MsgBox("Cannot load image - the chosen file is either not an image or is not available.", MsgBoxStyle.Critical)
+                mIm1OK = False
+                ChkImages()
+                Exit Sub
+            End Try
             ' NumericUpDown throws if Value is set outside Minimum..Maximum, so the image size is
             ' checked against the range first.
             If img.Width <= nmrWidthOFF.Maximum And img.Width >= nmrWidthOFF.Minimum Then
                 nmrWidthOFF.Value = img.Width
             Else
-                ' Any width outside 5..1600 becomes 1600; a 3-pixel-wide image also gets 1600.
-                nmrWidthOFF.Value = nmrWidthOFF.Maximum
+                ' A width outside 5..1600 becomes the nearer limit; a 3-pixel-wide image gets 5.
+                nmrWidthOFF.Value = If(img.Width < nmrWidthOFF.Minimum, nmrWidthOFF.Minimum, nmrWidthOFF.Maximum)
             End If
             If img.Height <= nmrHeightOFF.Maximum And img.Height >= nmrHeightOFF.Minimum Then
                 nmrHeightOFF.Value = img.Height
             Else
-                nmrHeightOFF.Value = nmrHeightOFF.Maximum
+                nmrHeightOFF.Value = If(img.Height < nmrHeightOFF.Minimum, nmrHeightOFF.Minimum, nmrHeightOFF.Maximum)
             End If
 
             ' A Bitmap built from a file keeps that file locked until it is disposed.

@@ -7,8 +7,9 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Reads the .SSD file chosen in OpenFileDialog1, checks that every image it names exists next
     ''' to it, fills the m_ arrays and then builds the scene controls. It returns False at the first
-    ''' missing node or missing image. Checks run in reading order, so the background and earlier
-    ''' array entries may already be changed when it returns False.
+    ''' missing node or missing image, and True once the scene is built. Checks run in reading
+    ''' order, so the background and earlier array entries may already be changed when it returns
+    ''' False.
     ''' </summary>
     Public Function LoadFile() As Boolean
         'Load a *.SSD File into the working program
@@ -1001,6 +1002,7 @@ Partial Public Class frmMain
         ClearHighlight()
 
         SetupUndo()
+        LoadFile = True
 
     End Function
 

@@ -228,6 +228,7 @@ Partial Public Class frmMain
         ' border at X 100 with the panel scrolled 30 right is drawn at 100 - 1 + 30 = 129. The -1
         ' moves the 2-pixel pen out by one pixel.
         e1.DrawRectangle(p, m_BorderPos.X - 1 - Me.frmMain_Fill_Panel.AutoScrollPosition.X, m_BorderPos.Y - 1 - Me.frmMain_Fill_Panel.AutoScrollPosition.Y, m_BorderSize.Width, m_BorderSize.Height)
+        p.Dispose()
     End Sub
     Private Sub Toolbox_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Toolbox.MouseDown
         Dim ptMouse As System.Drawing.Point
@@ -277,7 +278,8 @@ Partial Public Class frmMain
     Private Sub Toolbox_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Toolbox.MouseUp
         DragDrop_BoxFromMouseDown = Rectangle.Empty
         ' With DragDropImage cleared, MouseMove no longer starts a drag until the next press on an
-        ' item.
+        ' item. A press that was not dragged leaves its hidden preview, which is removed here.
+        If Not DragDropImage Is Nothing Then DragDropImage.Dispose()
         DragDropImage = Nothing
 
     End Sub

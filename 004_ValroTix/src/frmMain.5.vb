@@ -162,7 +162,7 @@ Partial Public Class frmMain
 
                         Case Else
 
-                            MsgBox("You have used all the available Digital Outputs (maximum 8).", SND_NOSTOP)
+                            MsgBox("You have used all the available Digital Outputs (maximum 8).", MsgBoxStyle.Critical)
 
                     End Select
 
@@ -274,7 +274,7 @@ Partial Public Class frmMain
 
                         Case Else
 
-                            MsgBox("You have used all the available Digital Outputs (maximum 8).", SND_NOSTOP)
+                            MsgBox("You have used all the available Digital Outputs (maximum 8).", MsgBoxStyle.Critical)
 
                     End Select
 
@@ -362,7 +362,7 @@ Partial Public Class frmMain
 
                         Case Else
 
-                            MsgBox("You have used all the available Motor Outputs (maximum 4).", SND_NOSTOP)
+                            MsgBox("You have used all the available Motor Outputs (maximum 4).", MsgBoxStyle.Critical)
 
                     End Select
 
@@ -473,7 +473,7 @@ Partial Public Class frmMain
 
                         Case Else
 
-                            MsgBox("You have used all the available Digital Inputs (maximum 8).", SND_NOSTOP)
+                            MsgBox("You have used all the available Digital Inputs (maximum 8).", MsgBoxStyle.Critical)
 
                     End Select
 
@@ -583,7 +583,7 @@ Partial Public Class frmMain
 
                         Case Else
 
-                            MsgBox("You have used all the available Digital Inputs (maximum 8).", SND_NOSTOP)
+                            MsgBox("You have used all the available Digital Inputs (maximum 8).", MsgBoxStyle.Critical)
 
                     End Select
 
@@ -672,7 +672,7 @@ Partial Public Class frmMain
 
                         Case Else
 
-                            MsgBox("You have used all the available Analogue Inputs (maximum 4).", SND_NOSTOP)
+                            MsgBox("You have used all the available Analogue Inputs (maximum 4).", MsgBoxStyle.Critical)
 
                     End Select
 

@@ -67,10 +67,6 @@ Partial Public Class frmMain
             'if directory not chosen then don't try to ever assign, but do not treat it as an error.
             If frmCustomBG.OpenFileDialog1.FileName <> "" Then
                 gWorkingFolder = System.IO.Path.GetDirectoryName(frmCustomBG.OpenFileDialog1.FileName)
-            Else
-                ' Unlike the other editors, the background editor applies nothing when no file was
-                ' picked, so the panel stays unchanged and is not marked dirty.
-                Exit Sub
             End If
             Try
                 ' Width and height are applied before the image loads. If FromFile throws, the new
@@ -82,9 +78,10 @@ Partial Public Class frmMain
                 SetDirty()
             Catch ex As Exception
                 'dont set dirty if invalid file selected
-                MsgBox("Chosen file is either not an image or is not available", SND_NOSTOP)
+                MsgBox("Chosen file is either not an image or is not available", MsgBoxStyle.Critical)
             End Try
         End If
+        frmCustomBG.Dispose()
         frmCustomBG = Nothing
 
     End Sub
@@ -149,9 +146,10 @@ Partial Public Class frmMain
                 PictureBox1.Invalidate()
                 UpdatePreview()
             Catch ex As Exception
-                MsgBox("Cannot load image - the chosen file is either not an image or is not available.", SND_NOSTOP)
+                MsgBox("Cannot load image - the chosen file is either not an image or is not available.", MsgBoxStyle.Critical)
             End Try
         End If
+        frmCustomOut.Dispose()
         frmCustomOut = Nothing
 
     End Sub
@@ -220,9 +218,10 @@ Partial Public Class frmMain
                 UpdatePreview()
             Catch ex As Exception
                 'dont set dirty if invalid file selected
-                MsgBox("Cannot load avi - the chosen file is either not a valid avi or is not available.", SND_NOSTOP)
+                MsgBox("Cannot load avi - the chosen file is either not a valid avi or is not available.", MsgBoxStyle.Critical)
             End Try
         End If
+        frmCustomOut.Dispose()
         frmCustomOut = Nothing
 
     End Sub
@@ -339,9 +338,10 @@ Partial Public Class frmMain
                     m_MotFeedBack(m_LastMotorClick, 3) = -1
                 End If
             Catch ex As Exception
-                MsgBox("Cannot load image - one of the chosen files is either not an image or is not available.", SND_NOSTOP)
+                MsgBox("Cannot load image - one of the chosen files is either not an image or is not available.", MsgBoxStyle.Critical)
             End Try
         End If
+        frmCustomOut.Dispose()
         frmCustomOut = Nothing
 
     End Sub
@@ -397,9 +397,10 @@ Partial Public Class frmMain
                 UpdatePreview()
             Catch ex As Exception
                 'dont set dirty if invalid file selected
-                MsgBox("Cannot load image - the chosen file is either not an image or is not available.", SND_NOSTOP)
+                MsgBox("Cannot load image - the chosen file is either not an image or is not available.", MsgBoxStyle.Critical)
             End Try
         End If
+        frmCustomIn.Dispose()
         frmCustomIn = Nothing
 
     End Sub

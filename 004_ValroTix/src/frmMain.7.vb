@@ -16,6 +16,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub UpdatePreview()
         Dim lPtr As Integer
+        On Error GoTo ErrH
 
         ' Each pass handles input lPtr and output lPtr together. For example, lPtr 3 reads row 4
         ' for input 3 and row 12 for output 3.
@@ -63,10 +64,8 @@ Partial Public Class frmMain
                         pctI7S1.Image = Nothing
                 End Select
             Else
-                ' The handler is armed the first time an input row has a name, and it stays armed
-                ' for the rest of the sub, including the outputs and motors. If every input row is
-                ' empty this line never runs, so a load error later in the sub leaves the sub
-                ' instead of being resumed.
+                ' The handler is armed from the top of the sub, so a load error anywhere in it,
+                ' including the outputs and motors, is resumed.
                 On Error GoTo ErrH
 
                 ' A missing file blanks the box without raising. A file that exists but is not a

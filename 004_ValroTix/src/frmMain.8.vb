@@ -412,6 +412,7 @@ Partial Public Class frmMain
                 'do nothing
             End Try
         End If
+        frmText.Dispose()
         frmText = Nothing
         ' Clearing the drag target stops MoveBtn from moving the button on mouse moves that follow
         ' the dialog.
@@ -428,10 +429,11 @@ Partial Public Class frmMain
             ' The indicator label shows "1" on lime while the button is held, and the mouse up
             ' turns it back to "0" on red.
             lblIn0.Text = "1" : lblIn0.BackColor = Drawing.Color.Lime : lblIn0.ForeColor = Drawing.Color.Black
-            ' mDblClick is one flag shared by all eight buttons. A second left press while it is
-            ' still True counts as a double click. The timer is stopped and the flag cleared
-            ' before the dialog opens, so the dialog is not treated as part of the next click.
-            If mDblClick Then
+            ' mDblClick is one flag shared by all eight buttons. A second left press on the same
+            ' button while it is still True counts as a double click. The timer is stopped and the
+            ' flag cleared before the dialog opens, so the dialog is not treated as part of the next
+            ' click.
+            If mDblClick And m_btnLastMouseClick Is sender Then
                 'This is a double click on a button
                 tmrDblClick.Enabled = False
                 mDblClick = False
@@ -462,7 +464,7 @@ Partial Public Class frmMain
         m_btnMouseDown = m_btnIn1
         If e.Button = Windows.Forms.MouseButtons.Left Then
             lblIn1.Text = "1" : lblIn1.BackColor = Drawing.Color.Lime : lblIn1.ForeColor = Drawing.Color.Black
-            If mDblClick Then
+            If mDblClick And m_btnLastMouseClick Is sender Then
                 'This is a double click on a button
                 tmrDblClick.Enabled = False
                 mDblClick = False
@@ -485,7 +487,7 @@ Partial Public Class frmMain
         m_btnMouseDown = m_btnIn2
         If e.Button = Windows.Forms.MouseButtons.Left Then
             lblIn2.Text = "1" : lblIn2.BackColor = Drawing.Color.Lime : lblIn2.ForeColor = Drawing.Color.Black
-            If mDblClick Then
+            If mDblClick And m_btnLastMouseClick Is sender Then
                 'This is a double click on a button
                 tmrDblClick.Enabled = False
                 mDblClick = False
@@ -508,7 +510,7 @@ Partial Public Class frmMain
         m_btnMouseDown = m_btnIn3
         If e.Button = Windows.Forms.MouseButtons.Left Then
             lblIn3.Text = "1" : lblIn3.BackColor = Drawing.Color.Lime : lblIn3.ForeColor = Drawing.Color.Black
-            If mDblClick Then
+            If mDblClick And m_btnLastMouseClick Is sender Then
                 'This is a double click on a button
                 tmrDblClick.Enabled = False
                 mDblClick = False
@@ -531,7 +533,7 @@ Partial Public Class frmMain
         m_btnMouseDown = m_btnIn4
         If e.Button = Windows.Forms.MouseButtons.Left Then
             lblIn4.Text = "1" : lblIn4.BackColor = Drawing.Color.Lime : lblIn4.ForeColor = Drawing.Color.Black
-            If mDblClick Then
+            If mDblClick And m_btnLastMouseClick Is sender Then
                 'This is a double click on a button
                 tmrDblClick.Enabled = False
                 mDblClick = False
@@ -554,7 +556,7 @@ Partial Public Class frmMain
         m_btnMouseDown = m_btnIn5
         If e.Button = Windows.Forms.MouseButtons.Left Then
             lblIn5.Text = "1" : lblIn5.BackColor = Drawing.Color.Lime : lblIn5.ForeColor = Drawing.Color.Black
-            If mDblClick Then
+            If mDblClick And m_btnLastMouseClick Is sender Then
                 'This is a double click on a button
                 tmrDblClick.Enabled = False
                 mDblClick = False
@@ -577,7 +579,7 @@ Partial Public Class frmMain
         m_btnMouseDown = m_btnIn6
         If e.Button = Windows.Forms.MouseButtons.Left Then
             lblIn6.Text = "1" : lblIn6.BackColor = Drawing.Color.Lime : lblIn6.ForeColor = Drawing.Color.Black
-            If mDblClick Then
+            If mDblClick And m_btnLastMouseClick Is sender Then
                 'This is a double click on a button
                 tmrDblClick.Enabled = False
                 mDblClick = False
@@ -600,7 +602,7 @@ Partial Public Class frmMain
         m_btnMouseDown = m_btnIn7
         If e.Button = Windows.Forms.MouseButtons.Left Then
             lblIn7.Text = "1" : lblIn7.BackColor = Drawing.Color.Lime : lblIn7.ForeColor = Drawing.Color.Black
-            If mDblClick Then
+            If mDblClick And m_btnLastMouseClick Is sender Then
                 'This is a double click on a button
                 tmrDblClick.Enabled = False
                 mDblClick = False

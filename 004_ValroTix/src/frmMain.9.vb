@@ -110,9 +110,10 @@ Partial Public Class frmMain
         ' bar as dragged. MoveTrk keeps using the last grab offset.
         m_TrkMouseDown = m_trkA0
         If e.Button = MouseButtons.Left Then
-            ' A second left press while mDblClick is still set counts as a double click and opens
-            ' the settings dialog. A first press arms the 500 ms timer and starts a drag.
-            If mDblClick Then
+            ' A second left press on the same track bar while mDblClick is still set counts as a
+            ' double click and opens the settings dialog. A first press arms the 500 ms timer and
+            ' starts a drag.
+            If mDblClick And m_TrkLastMouseClick Is sender Then
                 tmrDblClick.Enabled = False
                 mDblClick = False
                 SetTrkDetail(CType(sender, TrackBar))
@@ -140,7 +141,7 @@ Partial Public Class frmMain
     Private Sub m_TrkA1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles m_trkA1.MouseDown
         m_TrkMouseDown = m_trkA1
         If e.Button = MouseButtons.Left Then
-            If mDblClick Then
+            If mDblClick And m_TrkLastMouseClick Is sender Then
                 tmrDblClick.Enabled = False
                 mDblClick = False
                 SetTrkDetail(CType(sender, TrackBar))
@@ -168,7 +169,7 @@ Partial Public Class frmMain
     Private Sub m_TrkA2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles m_trkA2.MouseDown
         m_TrkMouseDown = m_trkA2
         If e.Button = MouseButtons.Left Then
-            If mDblClick Then
+            If mDblClick And m_TrkLastMouseClick Is sender Then
                 tmrDblClick.Enabled = False
                 mDblClick = False
                 SetTrkDetail(CType(sender, TrackBar))
@@ -196,7 +197,7 @@ Partial Public Class frmMain
     Private Sub m_TrkA3_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles m_trkA3.MouseDown
         m_TrkMouseDown = m_trkA3
         If e.Button = MouseButtons.Left Then
-            If mDblClick Then
+            If mDblClick And m_TrkLastMouseClick Is sender Then
                 tmrDblClick.Enabled = False
                 mDblClick = False
                 SetTrkDetail(CType(sender, TrackBar))
@@ -344,6 +345,7 @@ Partial Public Class frmMain
                 End If
                 ' In VB, comparing a string with Nothing treats Nothing as "", so an empty or
                 ' unset name and a missing file both blank the picture.
+                Dim shownImage As Image = m_pctLastMouseClick.Image
                 If m_pctFileNames(i, m_TestImageCount) <> Nothing Then
                     If System.IO.File.Exists(gWorkingFolder + "\" + m_pctFileNames(i, m_TestImageCount)) Then
                         m_pctLastMouseClick.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(i, m_TestImageCount)))
@@ -353,6 +355,8 @@ Partial Public Class frmMain
                 Else
                     m_pctLastMouseClick.Image = Nothing
                 End If
+                ' The image shown before is released, so its file is not kept open.
+                If shownImage IsNot Nothing Then shownImage.Dispose()
             Case Keys.PageDown
                 If (m_pctLastMouseClick Is Nothing) Then
                     Exit Sub
@@ -375,6 +379,7 @@ Partial Public Class frmMain
                 Else
                     Exit Sub
                 End If
+                Dim shownImage As Image = m_pctLastMouseClick.Image
                 If m_pctFileNames(i, m_TestImageCount) <> Nothing Then
                     If System.IO.File.Exists(gWorkingFolder + "\" + m_pctFileNames(i, m_TestImageCount)) Then
                         m_pctLastMouseClick.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(i, m_TestImageCount)))
@@ -384,6 +389,8 @@ Partial Public Class frmMain
                 Else
                     m_pctLastMouseClick.Image = Nothing
                 End If
+                ' The image shown before is released, so its file is not kept open.
+                If shownImage IsNot Nothing Then shownImage.Dispose()
             Case Keys.Left, Keys.NumPad4
                 If Not m_pctLastMouseClick Is Nothing Then 'picturebox
                     ' A nudge is one pixel, kept within 0 to the PictureBox1 width or height minus

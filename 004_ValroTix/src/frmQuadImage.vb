@@ -62,14 +62,22 @@ Public Class frmQuadImage
             txtFileName1.Text = System.IO.Path.GetFileName(Me.OpenFileDialog1.FileName)
             ' Only image 1 suggests the size. The other three browse handlers leave the numeric
             ' boxes as they are.
-            Dim bms As New Bitmap(OpenFileDialog1.FileName)
+            Dim bms As Bitmap
+            Try
+                bms = New Bitmap(OpenFileDialog1.FileName)
+            Catch ex As Exception
+                MsgBox("Cannot load image - the chosen file is either not an image or is not available.", MsgBoxStyle.Critical)
+                mIm1OK = False
+                ChkImages()
+                Exit Sub
+            End Try
 
             ' A width between 5 and 1600 is taken as is. For example, 640 stays 640, while 2000
-            ' becomes 1600.
+            ' becomes 1600 and 3 becomes 5.
             If bms.Width <= nmrWidthOFF.Maximum And bms.Width >= nmrWidthOFF.Minimum Then
                 nmrWidthOFF.Value = bms.Width
             Else
-                nmrWidthOFF.Value = nmrWidthOFF.Maximum
+                nmrWidthOFF.Value = If(bms.Width < nmrWidthOFF.Minimum, nmrWidthOFF.Minimum, nmrWidthOFF.Maximum)
             End If
 
             ' Height follows the same rule with a range of 5 to 1200. For example, 1500 becomes
@@ -77,9 +85,10 @@ Public Class frmQuadImage
             If bms.Height <= nmrHeightOFF.Maximum And bms.Height >= nmrHeightOFF.Minimum Then
                 nmrHeightOFF.Value = bms.Height
             Else
-                nmrHeightOFF.Value = nmrHeightOFF.Maximum
+                nmrHeightOFF.Value = If(bms.Height < nmrHeightOFF.Minimum, nmrHeightOFF.Minimum, nmrHeightOFF.Maximum)
             End If
 
+            bms.Dispose()
             bms = Nothing
             mIm1OK = True
             ChkImages()
@@ -205,51 +214,59 @@ Public Class frmQuadImage
 #Region "Feedback"
 
     ''' <summary>
-    ''' Rebuilds the list for feedback slot 0 of motor m_Mot. Update2 to Update4 do the same for
-    ''' slots 1 to 3.
+    ''' Rebuilds the list for feedback slot 0 of motor m_Mot and keeps its selection. Update2 to
+    ''' Update4 do the same for slots 1 to 3.
     ''' </summary>
     Private Sub Update1()
         Dim i As Integer
+        Dim selected As Object = ComboBox1.SelectedItem
         ComboBox1.Items.Clear()
         For i = 0 To 7
             If i = g_ofrmMain.m_MotFeedBack(m_Mot, 0) Then ComboBox1.Items.Add(i)
-            If Not g_ofrmMain.m_InCount(i) Then
+            If Not g_ofrmMain.m_InCount(i) And i <> g_ofrmMain.m_MotFeedBack(m_Mot, 0) Then
                 ComboBox1.Items.Add(i)
             End If
         Next
+        ComboBox1.SelectedItem = selected
     End Sub
 
     Private Sub Update2()
         Dim i As Integer
+        Dim selected As Object = ComboBox2.SelectedItem
         ComboBox2.Items.Clear()
         For i = 0 To 7
             If i = g_ofrmMain.m_MotFeedBack(m_Mot, 1) Then ComboBox2.Items.Add(i)
-            If Not g_ofrmMain.m_InCount(i) Then
+            If Not g_ofrmMain.m_InCount(i) And i <> g_ofrmMain.m_MotFeedBack(m_Mot, 1) Then
                 ComboBox2.Items.Add(i)
             End If
         Next
+        ComboBox2.SelectedItem = selected
     End Sub
 
     Private Sub Update3()
         Dim i As Integer
+        Dim selected As Object = ComboBox3.SelectedItem
         ComboBox3.Items.Clear()
         For i = 0 To 7
             If i = g_ofrmMain.m_MotFeedBack(m_Mot, 2) Then ComboBox3.Items.Add(i)
-            If Not g_ofrmMain.m_InCount(i) Then
+            If Not g_ofrmMain.m_InCount(i) And i <> g_ofrmMain.m_MotFeedBack(m_Mot, 2) Then
                 ComboBox3.Items.Add(i)
             End If
         Next
+        ComboBox3.SelectedItem = selected
     End Sub
 
     Private Sub Update4()
         Dim i As Integer
+        Dim selected As Object = ComboBox4.SelectedItem
         ComboBox4.Items.Clear()
         For i = 0 To 7
             If i = g_ofrmMain.m_MotFeedBack(m_Mot, 3) Then ComboBox4.Items.Add(i)
-            If Not g_ofrmMain.m_InCount(i) Then
+            If Not g_ofrmMain.m_InCount(i) And i <> g_ofrmMain.m_MotFeedBack(m_Mot, 3) Then
                 ComboBox4.Items.Add(i)
             End If
         Next
+        ComboBox4.SelectedItem = selected
     End Sub
 
     Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
@@ -332,7 +349,7 @@ Public Class frmQuadImage
             ' The input already assigned to this slot is listed even though it is marked as used,
             ' so the stored value can be reselected below.
             If i = g_ofrmMain.m_MotFeedBack(m_Mot, 0) Then ComboBox1.Items.Add(i)
-            If Not g_ofrmMain.m_InCount(i) Then
+            If Not g_ofrmMain.m_InCount(i) And i <> g_ofrmMain.m_MotFeedBack(m_Mot, 0) Then
                 ComboBox1.Items.Add(i)
             End If
         Next
@@ -340,7 +357,7 @@ Public Class frmQuadImage
         ComboBox2.Items.Clear()
         For i = 0 To 7
             If i = g_ofrmMain.m_MotFeedBack(m_Mot, 1) Then ComboBox2.Items.Add(i)
-            If Not g_ofrmMain.m_InCount(i) Then
+            If Not g_ofrmMain.m_InCount(i) And i <> g_ofrmMain.m_MotFeedBack(m_Mot, 1) Then
                 ComboBox2.Items.Add(i)
             End If
         Next
@@ -348,7 +365,7 @@ Public Class frmQuadImage
         ComboBox3.Items.Clear()
         For i = 0 To 7
             If i = g_ofrmMain.m_MotFeedBack(m_Mot, 2) Then ComboBox3.Items.Add(i)
-            If Not g_ofrmMain.m_InCount(i) Then
+            If Not g_ofrmMain.m_InCount(i) And i <> g_ofrmMain.m_MotFeedBack(m_Mot, 2) Then
                 ComboBox3.Items.Add(i)
             End If
         Next
@@ -356,7 +373,7 @@ Public Class frmQuadImage
         ComboBox4.Items.Clear()
         For i = 0 To 7
             If i = g_ofrmMain.m_MotFeedBack(m_Mot, 3) Then ComboBox4.Items.Add(i)
-            If Not g_ofrmMain.m_InCount(i) Then
+            If Not g_ofrmMain.m_InCount(i) And i <> g_ofrmMain.m_MotFeedBack(m_Mot, 3) Then
                 ComboBox4.Items.Add(i)
             End If
         Next
@@ -370,8 +387,9 @@ Public Class frmQuadImage
     Private Sub frmQuadImage_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
 
         ' This runs before the marks below, so the checked inputs are flagged on top of whatever
-        ' UpdateInputUse sets. Closing runs for both OK and Cancel.
+        ' UpdateInputUse sets. Closing runs for both OK and Cancel; only OK marks the inputs.
         g_ofrmMain.UpdateInputUse()
+        If Me.DialogResult <> DialogResult.OK Then Exit Sub
 
         ' SelectedItem holds the Integer added in Update1 or Load and is used directly as the
         ' input index.

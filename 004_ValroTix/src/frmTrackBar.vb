@@ -30,10 +30,10 @@ Public Class frmTrackBar
         Else
             TrackBar3.Orientation = Orientation.Horizontal
         End If
-        ' Re-sync both sliders to the preview's size. Height must stay 10–190 and width 10–200, or
-        ' setting Value throws.
-        trkY.Value = trkY.Maximum - TrackBar3.Height
-        trkX.Value = TrackBar3.Width
+        ' Re-sync both sliders to the preview's size, which the new orientation swaps. A size
+        ' outside the sliders' range sets them to their nearer end, as setting Value there throws.
+        trkY.Value = Math.Min(Math.Max(trkY.Maximum - TrackBar3.Height, trkY.Minimum), trkY.Maximum)
+        trkX.Value = Math.Min(Math.Max(TrackBar3.Width, trkX.Minimum), trkX.Maximum)
     End Sub
 
     Private Sub btnFore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFore.Click
@@ -53,8 +53,8 @@ Public Class frmTrackBar
     Private Sub frmTrackBar_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         TrackBar3.BackColor = btnFore.BackColor
-        trkY.Value = trkY.Maximum - TrackBar3.Height
-        trkX.Value = TrackBar3.Width
+        trkY.Value = Math.Min(Math.Max(trkY.Maximum - TrackBar3.Height, trkY.Minimum), trkY.Maximum)
+        trkX.Value = Math.Min(Math.Max(TrackBar3.Width, trkX.Minimum), trkX.Maximum)
 
     End Sub
 End Class

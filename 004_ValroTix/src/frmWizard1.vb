@@ -96,9 +96,10 @@ Partial Public Class frmWizard1
                         Me.Text = System.IO.Path.GetFileName(gSSDFileName) + " - Soft Systems Studio"
                         g_ofrmMain.UpdateRecFile()
                     End If
+                Else
+                    ' A cancelled dialog keeps the wizard at this stage.
+                    Exit Sub
                 End If
-                ' Runs even if the dialog was cancelled, using whatever gSSDFileName already
-                ' holds.
                 g_ofrmMain.Text = System.IO.Path.GetFileName(gSSDFileName) + " - Soft Systems Studio"
                 Label1.Height = 140
                 Label1.Text = "If you have not already done so, copy the pictures or image files that you are going to use for your VellaNex into the project folder." + vbCrLf + vbCrLf + "Double click the canvas to set the background image to use, then add the inputs and outputs that you want in your VellaNex."

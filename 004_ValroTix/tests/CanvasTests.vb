@@ -68,9 +68,14 @@ Public Class CanvasTests
                        PressKey(Keys.Left)
                        Assert.Equal(left - 1, picture.Left)
                        Dim edited As Boolean
+                       File.WriteAllText(Path.Combine(gWorkingFolder, "notes.png"), "no image")
                        WhenShown(Function(f) TypeOf f Is frmDualImage,
                                  Sub(f)
-                                     edited = True
+                                     ' The editor refuses a file that is no image.
+                                     AnswerFileDialog(Path.Combine(gWorkingFolder, "notes.png"))
+                                     AnswerMessage(DialogResult.OK)
+                                     CType(f, frmDualImage).btnBrowse.PerformClick()
+                                     edited = Not CType(f, frmDualImage).btnOK.Enabled
                                      f.Close()
                                  End Sub)
                        PressKey(Keys.Enter)
@@ -101,6 +106,13 @@ Public Class CanvasTests
                        Raise(main.PictureBox1, "OnDoubleClick", EventArgs.Empty)
                        Assert.Equal("back.png", chosen)
                        Assert.Equal(Color.Green.ToArgb(), Shown(main.PictureBox1).ToArgb())
+                       WhenShown(Function(f) TypeOf f Is frmImage,
+                                 Sub(f)
+                                     CType(f, frmImage).nmrWidth.Value = 300
+                                     CType(f, frmImage).btnOK.PerformClick()
+                                 End Sub)
+                       Raise(main.PictureBox1, "OnDoubleClick", EventArgs.Empty)
+                       Assert.Equal(300, main.PictureBox1.Width)
                    End Sub)
     End Sub
 
@@ -120,12 +132,15 @@ Public Class CanvasTests
                        WhenShown(Function(f) TypeOf f Is frmQuadImage,
                                  Sub(f)
                                      Dim edit = CType(f, frmQuadImage)
-                                     seen = String.Join("|", edit.ComboBox1.SelectedItem, edit.txtFileName3.Text, edit.txtFileName4.Text, edit.btnOK.Enabled)
+                                     seen = String.Join("|", edit.ComboBox1.SelectedItem, edit.txtFileName3.Text, edit.txtFileName4.Text, edit.btnOK.Enabled, edit.ComboBox1.Items.Count)
+                                     edit.ComboBox1.SelectedItem = 6
+                                     GetType(Control).GetMethod("OnMouseEnter", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(edit.ComboBox1, {EventArgs.Empty})
+                                     seen &= "|" & edit.ComboBox1.SelectedItem
                                      edit.btnCancel.PerformClick()
                                  End Sub)
                        Raise(main.m_pctMot1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
                        ClickMenu("&Edit", "&Properties")
-                       Assert.Equal("5|m2.png|m3.png|True", seen)
+                       Assert.Equal("5|m2.png|m3.png|True|8|6", seen)
                        Assert.Equal({False, False, False, False, False, True, False, False}, main.m_InCount)
                    End Sub)
     End Sub
@@ -156,7 +171,7 @@ Public Class CanvasTests
     End Sub
 
     <Fact>
-    Public Sub VerticalTrackBarOpensWithItsSavedSize()
+    Public Sub VerticalTrackBarOpensWithItsSavedSizeAndTurnsInItsEditor()
         OnUiThread(Sub()
                        Dim main = MainWindow()
                        Drop("Track Bar", 100, 100)
@@ -166,11 +181,23 @@ Public Class CanvasTests
                                            SetNode(doc, "InputTRKDetails/TRKIn0Height", 150)
                                        End Sub)
                        Assert.Equal(New Size(56, 150), main.m_trkA0.Size)
+                       WhenShown(Function(f) TypeOf f Is frmTrackBar,
+                                 Sub(f)
+                                     Dim edit = CType(f, frmTrackBar)
+                                     edit.trkX.Value = 200
+                                     Raise(edit.trkX, "OnScroll", EventArgs.Empty)
+                                     edit.CheckBox1.Checked = False
+                                     edit.btnOK.PerformClick()
+                                 End Sub)
+                       Raise(main.m_trkA0, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
+                       Raise(main.m_trkA0, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
+                       Assert.Equal(Orientation.Horizontal, main.m_trkA0.Orientation)
+                       Assert.Equal(200, main.m_trkA0.Height)
                    End Sub)
     End Sub
 
     <Fact>
-    Public Sub InputEditorReopensWithTheImagesOfTheDesignFolder()
+    Public Sub InputEditorReopensWithTheImagesOfTheDesignFolderAndRefusesOtherFiles()
         OnUiThread(Sub()
                        Dim main = MainWindow()
                        Drop("Input Picture", 100, 100)
@@ -190,6 +217,18 @@ Public Class CanvasTests
                        Raise(main.m_pctIn0, "OnDoubleClick", EventArgs.Empty)
                        Assert.True(ready)
                        Assert.Equal(Color.Blue.ToArgb(), Shown(main.m_pctIn0).ToArgb())
+                       File.WriteAllText(Path.Combine(gWorkingFolder, "notes.png"), "no image")
+                       WhenShown(Function(f) TypeOf f Is frmInputImage,
+                                 Sub(f)
+                                     Dim edit = CType(f, frmInputImage)
+                                     AnswerFileDialog(Path.Combine(gWorkingFolder, "notes.png"))
+                                     AnswerMessage(DialogResult.OK)
+                                     edit.btnBrowse.PerformClick()
+                                     ready = edit.btnOK.Enabled
+                                     edit.btnCancel.PerformClick()
+                                 End Sub)
+                       Raise(main.m_pctIn0, "OnDoubleClick", EventArgs.Empty)
+                       Assert.False(ready)
                    End Sub)
     End Sub
 

@@ -111,22 +111,30 @@ Public Class DigitalPanelTests
                        Dim main = MainWindow()
                        Drop("Button", 100, 100)
                        Dim button = main.m_btnIn0
-                       Dim opened As Integer
-                       WhenShown(Function(f) TypeOf f Is frmBtnText,
-                                 Sub(f)
-                                     opened += 1
-                                     f.Close()
-                                 End Sub)
-                       Dim click = Sub()
-                                       Raise(button, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
-                                       Raise(button, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
+                       Drop("Button", 250, 100)
+                       Dim opened As New List(Of String)
+                       Dim answer = Sub() WhenShown(Function(f) TypeOf f Is frmBtnText,
+                                                    Sub(f)
+                                                        opened.Add(f.Text)
+                                                        f.Close()
+                                                    End Sub)
+                       answer()
+                       Dim click = Sub(b As Button)
+                                       Raise(b, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
+                                       Raise(b, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
                                    End Sub
-                       click()
+                       click(button)
                        Wait(700)
-                       click()
-                       Assert.Equal(0, opened)
-                       click()
-                       Assert.Equal(1, opened)
+                       click(button)
+                       Assert.Empty(opened)
+                       click(button)
+                       Assert.Equal({"Edit Input Button 0"}, opened)
+                       answer()
+                       click(button)
+                       click(main.m_btnIn1)
+                       Assert.Single(opened)
+                       click(main.m_btnIn1)
+                       Assert.Equal({"Edit Input Button 0", "Edit Input Button 1"}, opened)
                    End Sub)
     End Sub
 End Class

@@ -82,13 +82,20 @@ Public Class ProgramTests
         OnUiThread(Sub()
                        Dim main = MainWindow()
                        Drop("Output Picture", 100, 100)
+                       Drop("Motor Output", 250, 100)
                        Dim folder As String = gWorkingFolder
-                       SaveEditAndOpen(Sub(doc) SetNode(doc, "OutputPCTs/pct0_OFF", MakeImage("off.png", Color.Blue)))
+                       File.WriteAllText(Path.Combine(folder, "notes.png"), "no image")
+                       SaveEditAndOpen(Sub(doc)
+                                           SetNode(doc, "OutputPCTs/pct0_OFF", MakeImage("off.png", Color.Blue))
+                                           SetNode(doc, "MotorPCTs/pctMotor01", "notes.png")
+                                       End Sub)
                        main.Initialise()
                        AnswerFileDialog(Path.Combine(folder, "design.sss"))
                        ClickMenu("&File", "&Open...")
                        Assert.Equal(Color.Blue.ToArgb(), Shown(main.m_pctOut0).ToArgb())
                        Assert.Equal(folder, gWorkingFolder)
+                       main.Initialise()
+                       Assert.True(main.LoadFile())
                    End Sub)
     End Sub
 
@@ -198,6 +205,11 @@ Public Class ProgramTests
                        Assert.Equal("Other page", help.Text)
                        help.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)().First(Function(i) i.Text = "&File").DropDownItems.OfType(Of ToolStripMenuItem)().First(Function(i) i.Text = "E&xit").PerformClick()
                        Assert.False(help.Visible)
+                       Using direct As New frmHTML(other)
+                           direct.Show()
+                           Wait(300)
+                           Assert.Equal("Other page", direct.Text)
+                       End Using
                    End Sub)
     End Sub
 
