@@ -13,4 +13,17 @@ Public Module [Global]
     ''' </summary>
     Public gNoWizard As Boolean
 
+    ''' <summary>
+    ''' The image in the file that an editor's Browse picked, or Nothing, once the user is told,
+    ''' when the file is not an image.
+    ''' </summary>
+    Public Function LoadChosenImage(ByVal FileName As String) As System.Drawing.Bitmap
+        Try
+            Return New System.Drawing.Bitmap(FileName)
+        Catch ex As Exception
+            MsgBox("Cannot load image - the chosen file is either not an image or is not available.", MsgBoxStyle.Critical)
+            Return Nothing
+        End Try
+    End Function
+
 End Module

@@ -48,15 +48,12 @@ Public Class frmAVIImage
             ' Only the bare file name is kept, e.g. "C:\Proj\a.avi" becomes "a.avi"; it is later
             ' resolved against gWorkingFolder, which is why the folder must match.
             txtFileNameOFF.Text = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
-            Dim mIm As System.Drawing.Bitmap
-            Try
-                mIm = New System.Drawing.Bitmap(OpenFileDialog1.FileName)
-            Catch ex As Exception
-                MsgBox("Cannot load image - the chosen file is either not an image or is not available.", MsgBoxStyle.Critical)
+            Dim mIm As System.Drawing.Bitmap = LoadChosenImage(OpenFileDialog1.FileName)
+            If mIm Is Nothing Then
                 mIm1OK = False
                 ChkImages()
                 Exit Sub
-            End Try
+            End If
             ' A size outside the control's range becomes the nearer limit, e.g. a width of 2000
             ' becomes 1600 and a width of 3 becomes 5.
             If (mIm.Width <= nmrWidthOFF.Maximum) And (mIm.Width >= nmrWidthOFF.Minimum) Then

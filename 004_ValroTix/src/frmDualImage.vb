@@ -49,14 +49,12 @@ Public Class frmDualImage
             txtFileNameOFF.Text = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
 
             ' Only the OFF image sets the size; the ON image is never measured.
-            Try
-                objImage = New System.Drawing.Bitmap(OpenFileDialog1.FileName)
-            Catch ex As Exception
-                MsgBox("Cannot load image - the chosen file is either not an image or is not available.", MsgBoxStyle.Critical)
+            objImage = LoadChosenImage(OpenFileDialog1.FileName)
+            If objImage Is Nothing Then
                 mIm1OK = False
                 ChkImages()
                 Exit Sub
-            End Try
+            End If
 
             ' A width outside 5 to 1600 becomes the nearer limit, so 2000 gives 1600 and 3 gives 5.
             If objImage.Width <= nmrWidthOFF.Maximum And objImage.Width >= nmrWidthOFF.Minimum Then

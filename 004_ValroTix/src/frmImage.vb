@@ -39,14 +39,11 @@ Public Class frmImage
 
             ' Only the bare file name is kept, since the image must sit in the working folder.
             txtFileName.Text = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
-            Dim Image As Bitmap
-            Try
-                Image = New Bitmap(OpenFileDialog1.FileName)
-            Catch ex As Exception
-                MsgBox("Cannot load image - the chosen file is either not an image or is not available.", MsgBoxStyle.Critical)
+            Dim Image As Bitmap = LoadChosenImage(OpenFileDialog1.FileName)
+            If Image Is Nothing Then
                 btnOK.Enabled = False
                 Exit Sub
-            End Try
+            End If
 
             ' Maximum is raised before Value is set, because NumericUpDown throws when Value
             ' exceeds Maximum; a 2000-pixel-wide image would exceed the default 1600.

@@ -51,15 +51,12 @@ Partial Public Class frmInputImage : Inherits System.Windows.Forms.Form
             SaveSetting("Calteren", "SSD", "ImagePath", System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName))
 
             ' Set selected values based on img
-            Dim img As System.Drawing.Bitmap
-            Try
-                img = New System.Drawing.Bitmap(OpenFileDialog1.FileName)
-            Catch ex As Exception
-                MsgBox("Cannot load image - the chosen file is either not an image or is not available.", MsgBoxStyle.Critical)
+            Dim img As System.Drawing.Bitmap = LoadChosenImage(OpenFileDialog1.FileName)
+            If img Is Nothing Then
                 mIm1OK = False
                 ChkImages()
                 Exit Sub
-            End Try
+            End If
             ' NumericUpDown throws if Value is set outside Minimum..Maximum, so the image size is
             ' checked against the range first.
             If img.Width <= nmrWidthOFF.Maximum And img.Width >= nmrWidthOFF.Minimum Then

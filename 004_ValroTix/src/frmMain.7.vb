@@ -16,6 +16,8 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub UpdatePreview()
         Dim lPtr As Integer
+        ' The handler is armed for the whole sub, so a load error in the inputs, outputs or motors
+        ' is resumed.
         On Error GoTo ErrH
 
         ' Each pass handles input lPtr and output lPtr together. For example, lPtr 3 reads row 4
@@ -64,10 +66,6 @@ Partial Public Class frmMain
                         pctI7S1.Image = Nothing
                 End Select
             Else
-                ' The handler is armed from the top of the sub, so a load error anywhere in it,
-                ' including the outputs and motors, is resumed.
-                On Error GoTo ErrH
-
                 ' A missing file blanks the box without raising. A file that exists but is not a
                 ' readable image raises, goes to ErrH, and the box keeps whatever image it had
                 ' before.

@@ -62,15 +62,12 @@ Public Class frmQuadImage
             txtFileName1.Text = System.IO.Path.GetFileName(Me.OpenFileDialog1.FileName)
             ' Only image 1 suggests the size. The other three browse handlers leave the numeric
             ' boxes as they are.
-            Dim bms As Bitmap
-            Try
-                bms = New Bitmap(OpenFileDialog1.FileName)
-            Catch ex As Exception
-                MsgBox("Cannot load image - the chosen file is either not an image or is not available.", MsgBoxStyle.Critical)
+            Dim bms As Bitmap = LoadChosenImage(OpenFileDialog1.FileName)
+            If bms Is Nothing Then
                 mIm1OK = False
                 ChkImages()
                 Exit Sub
-            End Try
+            End If
 
             ' A width between 5 and 1600 is taken as is. For example, 640 stays 640, while 2000
             ' becomes 1600 and 3 becomes 5.
