@@ -16,8 +16,8 @@ home=$(mktemp -d)
 trap 'rm -rf "$home"' EXIT
 passed=0
 failed=0
-for dll in 004_ValroTix/tests/bin/Debug/net48/ValroTix.Tests.dll \
-           001_AxDXVUMeter3/tests/bin/Debug/net48/AxDXVUMeter3.Tests.dll; do
+for dll in ValroTix/tests/bin/Debug/net48/ValroTix.Tests.dll \
+           AxDXVUMeter3/tests/bin/Debug/net48/AxDXVUMeter3.Tests.dll; do
     # The runner starts from the tests' folder, so Application.StartupPath holds the program's files.
     # The assemblies load in the runner's own domain: Mono can abort while it unloads a domain of their own.
     cp "$runner"/xunit.console.exe* "$runner"/xunit.runner.*.dll "$(dirname "$dll")"
