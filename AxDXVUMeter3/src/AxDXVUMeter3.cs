@@ -134,8 +134,7 @@ namespace AxDXVUMeter3
 				{
 					throw new AxHost.InvalidActiveXStateException("SoundDriver", AxHost.ActiveXInvokeKind.PropertySet);
 				}
-				// The cast does nothing, because value is already an int.
-				ocx.SoundDriver = (int)value;
+				ocx.SoundDriver = value;
 			}
 		}
 
