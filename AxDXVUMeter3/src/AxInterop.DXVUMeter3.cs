@@ -34,8 +34,7 @@ namespace AxDXVUMeter3
 
         public virtual void MouseMove(ref short button, ref short shift, ref float x, ref float y)
         {
-            __dxVU3_MouseMoveEvent stcEvent = new __dxVU3_MouseMoveEvent(
-									   button,  shift,  x,  y);
+            __dxVU3_MouseMoveEvent stcEvent = new __dxVU3_MouseMoveEvent(button, shift, x, y);
             parent.RaiseOnMouseMoveEvent(parent, stcEvent);
 
             button = stcEvent.button;
