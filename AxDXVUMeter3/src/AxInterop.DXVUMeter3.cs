@@ -58,14 +58,12 @@ namespace AxDXVUMeter3
         {
             // Click and DblClick carry no data, so an empty EventArgs is raised and nothing is
             // written back.
-            System.EventArgs e = new System.EventArgs();
-            parent.RaiseOnDblClick(parent, e);
+            parent.RaiseOnDblClick(parent, new System.EventArgs());
         }
 
         public virtual void Click()
         {
-            System.EventArgs e = new System.EventArgs();
-            parent.RaiseOnClickEvent(parent, e);
+            parent.RaiseOnClickEvent(parent, new System.EventArgs());
         }
 
         public virtual void PeakValues(ref System.Array values, ref int fromPos, ref int toPos)
