@@ -22,14 +22,14 @@ namespace DXVUMeter {
 
         private void Init()
         {
-            System.Runtime.InteropServices.UCOMIConnectionPoint tp = null;
+            System.Runtime.InteropServices.UCOMIConnectionPoint connectionPoint = null;
             // Interface ID of the control's outgoing event interface; FindConnectionPoint uses it
             // to choose which connection point to return.
-            System.Guid tmp = new System.Guid(new byte[] {0xac,0xfd,0x1a,0x4b,0xfd,0x11,0xe2,0x45,0x8e,0x0a,0xea,0x43,0x90,0xdf,0xb5,0x1a}); ;
+            System.Guid eventsInterfaceId = new System.Guid(new byte[] {0xac,0xfd,0x1a,0x4b,0xfd,0x11,0xe2,0x45,0x8e,0x0a,0xea,0x43,0x90,0xdf,0xb5,0x1a});
             // A failing HRESULT surfaces here as an exception, leaving m_ConnectionPoint null and
             // the list untouched.
-            m_ConnectionPointContainer.FindConnectionPoint(ref tmp, out tp);
-            m_ConnectionPoint = (System.Runtime.InteropServices.UCOMIConnectionPoint)tp;
+            m_ConnectionPointContainer.FindConnectionPoint(ref eventsInterfaceId, out connectionPoint);
+            m_ConnectionPoint = connectionPoint;
 
             // A fresh list on every Init; the previous one was set to null when the last handler
             // was removed.
