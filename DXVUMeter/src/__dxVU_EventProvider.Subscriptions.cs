@@ -65,12 +65,12 @@ namespace DXVUMeter {
                 int cookie = 0;
                 // Advise runs before the helper is recorded, so if it throws, nothing is added to
                 // the list.
-                m_ConnectionPoint.Advise((object)sinkHelper, out cookie);
+                m_ConnectionPoint.Advise(sinkHelper, out cookie);
                 // The cookie is stored on the helper because Unadvise needs exactly this value to
                 // disconnect that one sink.
                 sinkHelper.m_dwCookie = cookie;
                 sinkHelper.m_MouseUpDelegate = newEvent;
-                m_aEventSinkHelpers.Add((object) sinkHelper);
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
         }
 
@@ -119,10 +119,10 @@ namespace DXVUMeter {
 
                 __dxVU_SinkHelper sinkHelper = new __dxVU_SinkHelper();
                 int cookie = 0;
-                m_ConnectionPoint.Advise((object)sinkHelper, out cookie);
+                m_ConnectionPoint.Advise(sinkHelper, out cookie);
                 sinkHelper.m_dwCookie = cookie;
                 sinkHelper.m_MouseMoveDelegate = newEvent;
-                m_aEventSinkHelpers.Add((object) sinkHelper);
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
         }
 
@@ -162,10 +162,10 @@ namespace DXVUMeter {
 
                 __dxVU_SinkHelper sinkHelper = new __dxVU_SinkHelper();
                 int cookie = 0;
-                m_ConnectionPoint.Advise((object)sinkHelper, out cookie);
+                m_ConnectionPoint.Advise(sinkHelper, out cookie);
                 sinkHelper.m_dwCookie = cookie;
                 sinkHelper.m_MouseDownDelegate = newEvent;
-                m_aEventSinkHelpers.Add((object) sinkHelper);
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
         }
 
@@ -201,10 +201,10 @@ namespace DXVUMeter {
 
                 __dxVU_SinkHelper sinkHelper = new __dxVU_SinkHelper();
                 int cookie = 0;
-                m_ConnectionPoint.Advise((object)sinkHelper, out cookie);
+                m_ConnectionPoint.Advise(sinkHelper, out cookie);
                 sinkHelper.m_dwCookie = cookie;
                 sinkHelper.m_DblClickDelegate = newEvent;
-                m_aEventSinkHelpers.Add((object) sinkHelper);
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
         }
 
@@ -240,10 +240,10 @@ namespace DXVUMeter {
 
                 __dxVU_SinkHelper sinkHelper = new __dxVU_SinkHelper();
                 int cookie = 0;
-                m_ConnectionPoint.Advise((object)sinkHelper, out cookie);
+                m_ConnectionPoint.Advise(sinkHelper, out cookie);
                 sinkHelper.m_dwCookie = cookie;
                 sinkHelper.m_ClickDelegate = newEvent;
-                m_aEventSinkHelpers.Add((object) sinkHelper);
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
         }
 
@@ -284,10 +284,10 @@ namespace DXVUMeter {
 
                 __dxVU_SinkHelper sinkHelper = new __dxVU_SinkHelper();
                 int cookie = 0;
-                m_ConnectionPoint.Advise((object)sinkHelper, out cookie);
+                m_ConnectionPoint.Advise(sinkHelper, out cookie);
                 sinkHelper.m_dwCookie = cookie;
                 sinkHelper.m_PeakValuesDelegate = newEvent;
-                m_aEventSinkHelpers.Add((object) sinkHelper);
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
         }
 
@@ -329,10 +329,10 @@ namespace DXVUMeter {
 
                 __dxVU_SinkHelper sinkHelper = new __dxVU_SinkHelper();
                 int cookie = 0;
-                m_ConnectionPoint.Advise((object)sinkHelper, out cookie);
+                m_ConnectionPoint.Advise(sinkHelper, out cookie);
                 sinkHelper.m_dwCookie = cookie;
                 sinkHelper.m_StateChangedDelegate = newEvent;
-                m_aEventSinkHelpers.Add((object) sinkHelper);
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
         }
 
@@ -368,10 +368,10 @@ namespace DXVUMeter {
 
                 __dxVU_SinkHelper sinkHelper = new __dxVU_SinkHelper();
                 int cookie = 0;
-                m_ConnectionPoint.Advise((object)sinkHelper, out cookie);
+                m_ConnectionPoint.Advise(sinkHelper, out cookie);
                 sinkHelper.m_dwCookie = cookie;
                 sinkHelper.m_ErrorDelegate = newEvent;
-                m_aEventSinkHelpers.Add((object) sinkHelper);
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
         }
 
@@ -407,10 +407,10 @@ namespace DXVUMeter {
 
                 __dxVU_SinkHelper sinkHelper = new __dxVU_SinkHelper();
                 int cookie = 0;
-                m_ConnectionPoint.Advise((object)sinkHelper, out cookie);
+                m_ConnectionPoint.Advise(sinkHelper, out cookie);
                 sinkHelper.m_dwCookie = cookie;
                 sinkHelper.m_SavedBytesDelegate = newEvent;
-                m_aEventSinkHelpers.Add((object) sinkHelper);
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
         }
 
