@@ -8,7 +8,7 @@ namespace DXVUMeter {
     /// </summary>
     [System.Runtime.InteropServices.ComImport()]
     [System.Runtime.InteropServices.GuidAttribute("68266C62-71B0-4D73-ACD9-1938EE267314")]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(36)))]
+    [System.Runtime.InteropServices.TypeLibTypeAttribute(36)]
     [System.Runtime.InteropServices.ClassInterfaceAttribute(((System.Int16)(0)))]
     [System.Runtime.InteropServices.ComSourceInterfacesAttribute("DXVUMeter.__dxVU\0\0")]
     public class dxVUClass : object, DXVUMeter._dxVU, DXVUMeter.dxVU, DXVUMeter.__dxVU_Event, DxVBLibA.DirectXEvent8 {

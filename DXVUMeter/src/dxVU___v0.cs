@@ -9,7 +9,7 @@ namespace DXVUMeter
     /// COM import of the control's interface; TypeLibType 0x10 is the hidden flag. Each member's
     /// position fixes its vtable slot, so members must not be reordered, removed or inserted.
     /// </summary>
-    [ComImport, Guid("7BE87881-E673-4866-8650-99920D85FADF"), TypeLibType((short)0x10)]
+    [ComImport, Guid("7BE87881-E673-4866-8650-99920D85FADF"), TypeLibType(0x10)]
     public interface dxVU___v0
     {
         /// <summary>
