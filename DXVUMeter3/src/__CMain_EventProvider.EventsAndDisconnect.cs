@@ -23,7 +23,7 @@ namespace DXVUMeter3
 		/// </summary>
 		private void Disconnect()
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				if (m_ConnectionPoint == null)
@@ -34,14 +34,14 @@ namespace DXVUMeter3
 				{
 					m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 				}
-				System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+				System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 			}
 			catch (System.Exception)
 			{
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 	}

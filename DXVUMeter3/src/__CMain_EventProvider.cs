@@ -30,7 +30,7 @@ namespace DXVUMeter3
 			// Interface ID of the component's event interface, given as its 16 raw bytes.
 			System.Guid interface_guid = new System.Guid(new byte[] { 60, 56, 252, 22, 169, 240, 54, 78, 181, 154, 10, 60, 154, 60, 155, 222 });
 			m_ConnectionPointContainer.FindConnectionPoint(ref interface_guid, out eventInterfaceConnectionPoint);
-			this.m_ConnectionPoint = (System.Runtime.InteropServices.UCOMIConnectionPoint)eventInterfaceConnectionPoint;
+			this.m_ConnectionPoint = eventInterfaceConnectionPoint;
 			this.m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
 
@@ -42,7 +42,7 @@ namespace DXVUMeter3
 		{
 			// All add and remove methods lock on this instance, so the list, the cookie and the
 			// connection point change together.
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				// True on the first subscription and after the last one was removed.
@@ -62,7 +62,7 @@ namespace DXVUMeter3
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -72,7 +72,7 @@ namespace DXVUMeter3
 		/// </summary>
 		public void remove_eDisplayBars(__CMain_eDisplayBarsEventHandler eDisplayBarsDelegate)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				// The count is read before any removal. The loop breaks right after RemoveAt, so
@@ -98,7 +98,7 @@ namespace DXVUMeter3
 								// Releases the runtime wrapper's reference to the connection
 								// point. The null assignments that follow make the next add call
 								// Init again.
-								System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+								System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 								m_ConnectionPoint = null;
 								m_aEventSinkHelpers = null;
 							}
@@ -111,13 +111,13 @@ namespace DXVUMeter3
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
 		public void add_ePeakValues(__CMain_ePeakValuesEventHandler ePeakValuesDelegate)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				if (m_ConnectionPoint == null)
@@ -133,13 +133,13 @@ namespace DXVUMeter3
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
 		public void remove_ePeakValues(__CMain_ePeakValuesEventHandler ePeakValuesDelegate)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
@@ -155,7 +155,7 @@ namespace DXVUMeter3
 							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 							if (count <= 1)
 							{
-								System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+								System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 								m_ConnectionPoint = null;
 								m_aEventSinkHelpers = null;
 							}
@@ -168,13 +168,13 @@ namespace DXVUMeter3
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
 		public void add_eRaiseErrHandler(__CMain_eRaiseErrHandlerEventHandler eRaiseErrHandlerDelegate)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				if (m_ConnectionPoint == null)
@@ -190,13 +190,13 @@ namespace DXVUMeter3
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
 		public void remove_eRaiseErrHandler(__CMain_eRaiseErrHandlerEventHandler eRaiseErrHandlerDelegate)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
@@ -212,7 +212,7 @@ namespace DXVUMeter3
 							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 							if (count <= 1)
 							{
-								System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+								System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 								m_ConnectionPoint = null;
 								m_aEventSinkHelpers = null;
 							}
@@ -225,13 +225,13 @@ namespace DXVUMeter3
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
 		public void add_eStopRecording(__CMain_eStopRecordingEventHandler eStopRecordingDelegate)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				if (m_ConnectionPoint == null)
@@ -247,13 +247,13 @@ namespace DXVUMeter3
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
 		public void remove_eStopRecording(__CMain_eStopRecordingEventHandler eStopRecordingDelegate)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
@@ -269,7 +269,7 @@ namespace DXVUMeter3
 							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 							if (count <= 1)
 							{
-								System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+								System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 								m_ConnectionPoint = null;
 								m_aEventSinkHelpers = null;
 							}
@@ -282,13 +282,13 @@ namespace DXVUMeter3
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
 		public void add_eStopPlaying(__CMain_eStopPlayingEventHandler eStopPlayingDelegate)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				if (m_ConnectionPoint == null)
@@ -304,13 +304,13 @@ namespace DXVUMeter3
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
 		public void remove_eStopPlaying(__CMain_eStopPlayingEventHandler eStopPlayingDelegate)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
@@ -326,7 +326,7 @@ namespace DXVUMeter3
 							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 							if (count <= 1)
 							{
-								System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+								System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 								m_ConnectionPoint = null;
 								m_aEventSinkHelpers = null;
 							}
@@ -339,13 +339,13 @@ namespace DXVUMeter3
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
 		public void add_eSavedBytes(__CMain_eSavedBytesEventHandler eSavedBytesDelegate)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				if (m_ConnectionPoint == null)
@@ -361,13 +361,13 @@ namespace DXVUMeter3
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
 		public void remove_eSavedBytes(__CMain_eSavedBytesEventHandler eSavedBytesDelegate)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
@@ -383,7 +383,7 @@ namespace DXVUMeter3
 							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 							if (count <= 1)
 							{
-								System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+								System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 								m_ConnectionPoint = null;
 								m_aEventSinkHelpers = null;
 							}
@@ -396,7 +396,7 @@ namespace DXVUMeter3
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -413,7 +413,7 @@ namespace DXVUMeter3
 			Disconnect();
 			// Stops the garbage collector from running the finalizer again after Dispose has
 			// called it.
-			System.GC.SuppressFinalize((object)this);
+			System.GC.SuppressFinalize(this);
 		}
 	}
 }

@@ -34,7 +34,7 @@ namespace DXVUMeter3
 		/// </summary>
 		private void Add(System.Action<__dxVU3_SinkHelper> set)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				if (m_ConnectionPoint == null)
@@ -50,7 +50,7 @@ namespace DXVUMeter3
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -59,7 +59,7 @@ namespace DXVUMeter3
 		/// </summary>
 		private void Remove(System.Func<__dxVU3_SinkHelper, System.Delegate> get, System.Delegate eventDelegate)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
@@ -72,7 +72,7 @@ namespace DXVUMeter3
 						m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 						}
@@ -82,7 +82,7 @@ namespace DXVUMeter3
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -99,7 +99,7 @@ namespace DXVUMeter3
 		public void Dispose()
 		{
 			Disconnect();
-			System.GC.SuppressFinalize((object)this);
+			System.GC.SuppressFinalize(this);
 		}
 
 		~__dxVU3_EventProvider()
@@ -113,7 +113,7 @@ namespace DXVUMeter3
 		/// </summary>
 		private void Disconnect()
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				if (m_ConnectionPoint == null)
@@ -124,14 +124,14 @@ namespace DXVUMeter3
 				{
 					m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
 				}
-				Marshal.ReleaseComObject((object)m_ConnectionPoint);
+				Marshal.ReleaseComObject(m_ConnectionPoint);
 			}
 			catch (System.Exception)
 			{
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 	}
