@@ -22,11 +22,11 @@ namespace DXVUMeter3
 
         public DXVUMeter3.__CMain_eDisplayBarsEventHandler m_eDisplayBarsDelegate = null;
 
-        public void eDisplayBars(ref int a, ref int b)
+        public void eDisplayBars(ref int l, ref int r)
         {
             // Arguments are passed by ref, so a handler can change values the caller sees after
             // the event returns.
-            if (m_eDisplayBarsDelegate != null) m_eDisplayBarsDelegate(ref a, ref b);
+            if (m_eDisplayBarsDelegate != null) m_eDisplayBarsDelegate(ref l, ref r);
         }
 
         public DXVUMeter3.__CMain_ePeakValuesEventHandler m_ePeakValuesDelegate = null;
@@ -35,16 +35,16 @@ namespace DXVUMeter3
         /// The peak array arrives untyped; its element type and length are whatever the source
         /// sends.
         /// </summary>
-        public void ePeakValues(ref System.Array a, ref int b, ref int c)
+        public void ePeakValues(ref System.Array Values, ref int FromPos, ref int ToPos)
         {
-            if (m_ePeakValuesDelegate != null) m_ePeakValuesDelegate(ref a, ref b, ref c);
+            if (m_ePeakValuesDelegate != null) m_ePeakValuesDelegate(ref Values, ref FromPos, ref ToPos);
         }
 
         public DXVUMeter3.__CMain_eRaiseErrHandlerEventHandler m_eRaiseErrHandlerDelegate = null;
 
-        public void eRaiseErrHandler(ref int a, ref string b)
+        public void eRaiseErrHandler(ref int Number, ref string Message)
         {
-            if (m_eRaiseErrHandlerDelegate != null) m_eRaiseErrHandlerDelegate(ref a, ref b);
+            if (m_eRaiseErrHandlerDelegate != null) m_eRaiseErrHandlerDelegate(ref Number, ref Message);
         }
 
         public DXVUMeter3.__CMain_eStopRecordingEventHandler m_eStopRecordingDelegate = null;
@@ -63,9 +63,9 @@ namespace DXVUMeter3
 
         public DXVUMeter3.__CMain_eSavedBytesEventHandler m_eSavedBytesDelegate = null;
 
-        public void eSavedBytes(ref double a)
+        public void eSavedBytes(ref double FileSize)
         {
-            if (m_eSavedBytesDelegate != null) m_eSavedBytesDelegate(ref a);
+            if (m_eSavedBytesDelegate != null) m_eSavedBytesDelegate(ref FileSize);
         }
     }
 }

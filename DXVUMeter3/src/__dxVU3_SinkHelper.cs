@@ -26,23 +26,23 @@ namespace DXVUMeter3
         /// Button and shift state arrive as shorts and coordinates as floats. Each is by ref, so
         /// handler changes reach the caller.
         /// </summary>
-        public void MouseUp(ref short a, ref short b, ref float c, ref float d)
+        public void MouseUp(ref short Button, ref short Shift, ref float x, ref float y)
         {
-            if (m_MouseUpDelegate != null) m_MouseUpDelegate(ref a, ref b, ref c, ref d);
+            if (m_MouseUpDelegate != null) m_MouseUpDelegate(ref Button, ref Shift, ref x, ref y);
         }
 
         public DXVUMeter3.__dxVU3_MouseMoveEventHandler m_MouseMoveDelegate = null;
 
-        public void MouseMove(ref short a, ref short b, ref float c, ref float d)
+        public void MouseMove(ref short Button, ref short Shift, ref float x, ref float y)
         {
-            if (m_MouseMoveDelegate != null) m_MouseMoveDelegate(ref a, ref b, ref c, ref d);
+            if (m_MouseMoveDelegate != null) m_MouseMoveDelegate(ref Button, ref Shift, ref x, ref y);
         }
 
         public DXVUMeter3.__dxVU3_MouseDownEventHandler m_MouseDownDelegate = null;
 
-        public void MouseDown(ref short a, ref short b, ref float c, ref float d)
+        public void MouseDown(ref short Button, ref short Shift, ref float x, ref float y)
         {
-            if (m_MouseDownDelegate != null) m_MouseDownDelegate(ref a, ref b, ref c, ref d);
+            if (m_MouseDownDelegate != null) m_MouseDownDelegate(ref Button, ref Shift, ref x, ref y);
         }
 
         public DXVUMeter3.__dxVU3_DblClickEventHandler m_DblClickDelegate = null;
@@ -61,9 +61,9 @@ namespace DXVUMeter3
 
         public DXVUMeter3.__dxVU3_PeakValuesEventHandler m_PeakValuesDelegate = null;
 
-        public void PeakValues(ref System.Array a, ref int b, ref int c)
+        public void PeakValues(ref System.Array Values, ref int FromPos, ref int ToPos)
         {
-            if (m_PeakValuesDelegate != null) m_PeakValuesDelegate(ref a, ref b, ref c);
+            if (m_PeakValuesDelegate != null) m_PeakValuesDelegate(ref Values, ref FromPos, ref ToPos);
         }
 
         public DXVUMeter3.__dxVU3_StateChangedEventHandler m_StateChangedDelegate = null;
@@ -71,9 +71,9 @@ namespace DXVUMeter3
         /// <summary>
         /// The handler may overwrite the new state through the ref argument.
         /// </summary>
-        public void StateChanged(ref DXVUMeter3.StateConstants a)
+        public void StateChanged(ref DXVUMeter3.StateConstants NewState)
         {
-            if (m_StateChangedDelegate != null) m_StateChangedDelegate(ref a);
+            if (m_StateChangedDelegate != null) m_StateChangedDelegate(ref NewState);
         }
 
         public DXVUMeter3.__dxVU3_ErrorEventHandler m_ErrorDelegate = null;
@@ -81,16 +81,16 @@ namespace DXVUMeter3
         /// <summary>
         /// The error code and message are by ref, so the handler can change what the caller sees.
         /// </summary>
-        public void Error(ref int a, ref string b)
+        public void Error(ref int Number, ref string Message)
         {
-            if (m_ErrorDelegate != null) m_ErrorDelegate(ref a, ref b);
+            if (m_ErrorDelegate != null) m_ErrorDelegate(ref Number, ref Message);
         }
 
         public DXVUMeter3.__dxVU3_SavedBytesEventHandler m_SavedBytesDelegate = null;
 
-        public void SavedBytes(ref double a)
+        public void SavedBytes(ref double Bytes)
         {
-            if (m_SavedBytesDelegate != null) m_SavedBytesDelegate(ref a);
+            if (m_SavedBytesDelegate != null) m_SavedBytesDelegate(ref Bytes);
         }
     }
 }
