@@ -27,8 +27,8 @@ namespace DXVUMeter3
 		private void Init()
 		{
 			System.Runtime.InteropServices.UCOMIConnectionPoint eventInterfaceConnectionPoint = null;
-			// Interface ID of the component's event interface, given as its 16 raw bytes.
-			System.Guid interface_guid = new System.Guid(new byte[] { 60, 56, 252, 22, 169, 240, 54, 78, 181, 154, 10, 60, 154, 60, 155, 222 });
+			// Interface ID of the component's event interface.
+			System.Guid interface_guid = typeof(__CMain).GUID;
 			m_ConnectionPointContainer.FindConnectionPoint(ref interface_guid, out eventInterfaceConnectionPoint);
 			this.m_ConnectionPoint = eventInterfaceConnectionPoint;
 			this.m_aEventSinkHelpers = new System.Collections.ArrayList();
