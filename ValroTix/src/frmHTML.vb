@@ -46,7 +46,7 @@ Partial Public Class frmHTML
     End Sub
 #End Region
 
-    Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmHTML_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' This replaces the designer caption and size, and reads g_ofrmMain, which must be set
         ' before this form loads.
         InitializeForm()
