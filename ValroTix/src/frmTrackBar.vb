@@ -14,11 +14,11 @@ Public Class frmTrackBar
 
 #End Region
 
-    Private Sub TrackBar1_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles trkX.Scroll
+    Private Sub trkX_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles trkX.Scroll
         TrackBar3.Width = trkX.Value
     End Sub
 
-    Private Sub TrackBar2_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles trkY.Scroll
+    Private Sub trkY_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles trkY.Scroll
         ' Vertical sliders run upward, so height is Maximum minus Value: the starting Value 155
         ' gives 200 - 155 = 45, the preview's designed height.
         TrackBar3.Height = trkY.Maximum - trkY.Value
