@@ -10,8 +10,8 @@ Partial Public Class frmWizard1
 
     End Sub
 
-    Private rd1 As New System.Windows.Forms.RadioButton
-    Private rd2 As New System.Windows.Forms.RadioButton
+    Private rdNew As New System.Windows.Forms.RadioButton
+    Private rdOpen As New System.Windows.Forms.RadioButton
     ''' <summary>
     ''' 1 asks whether to create or open, 2 shows the save dialog for a new project, and any later
     ''' press closes the form.
@@ -36,25 +36,25 @@ Partial Public Class frmWizard1
 
     Private Sub frmWizard1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Label1.Text = "What do you want to do?"
-        rd1.Text = "Create a new VellaNex"
-        rd2.Text = "Open a VellaNex"
-        rd1.Width = 175
-        rd2.Width = 175
+        rdNew.Text = "Create a new VellaNex"
+        rdOpen.Text = "Open a VellaNex"
+        rdNew.Width = 175
+        rdOpen.Width = 175
         ' The radio buttons are built here rather than in the designer, so stage 1 can take them
         ' off the panel.
-        Panel1.Controls.Add(rd1)
-        Panel1.Controls.Add(rd2)
-        rd1.Location = New System.Drawing.Point(50, 100)
-        rd2.Location = New System.Drawing.Point(50, 130)
-        rd1.Checked = True
+        Panel1.Controls.Add(rdNew)
+        Panel1.Controls.Add(rdOpen)
+        rdNew.Location = New System.Drawing.Point(50, 100)
+        rdOpen.Location = New System.Drawing.Point(50, 130)
+        rdNew.Checked = True
     End Sub
 
     Private Sub UltraButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UltraButton1.Click
         Select Case mStage
             Case 1
-                If rd1.Checked Then
-                    Panel1.Controls.Remove(rd1)
-                    Panel1.Controls.Remove(rd2)
+                If rdNew.Checked Then
+                    Panel1.Controls.Remove(rdNew)
+                    Panel1.Controls.Remove(rdOpen)
                     ' The label is 23 high from the designer, too short for the multi-line text.
                     Label1.Height = 140
                     Label1.Text = "Your VellaNex saved file and the pictures that are used in it must all reside in the same folder on your computer." + vbCrLf + vbCrLf + "Click Next to create a new VellaNex project."
