@@ -48,26 +48,26 @@ Public Class frmAVIImage
             ' Only the bare file name is kept, e.g. "C:\Proj\a.avi" becomes "a.avi"; it is later
             ' resolved against gWorkingFolder, which is why the folder must match.
             txtFileNameOFF.Text = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
-            Dim mIm As System.Drawing.Bitmap = LoadChosenImage(OpenFileDialog1.FileName)
-            If mIm Is Nothing Then
+            Dim img As System.Drawing.Bitmap = LoadChosenImage(OpenFileDialog1.FileName)
+            If img Is Nothing Then
                 mIm1OK = False
                 ChkImages()
                 Exit Sub
             End If
             ' A size outside the control's range becomes the nearer limit, e.g. a width of 2000
             ' becomes 1600 and a width of 3 becomes 5.
-            If (mIm.Width <= nmrWidthOFF.Maximum) And (mIm.Width >= nmrWidthOFF.Minimum) Then
-                nmrWidthOFF.Value = mIm.Width
+            If (img.Width <= nmrWidthOFF.Maximum) And (img.Width >= nmrWidthOFF.Minimum) Then
+                nmrWidthOFF.Value = img.Width
             Else
-                nmrWidthOFF.Value = If(mIm.Width < nmrWidthOFF.Minimum, nmrWidthOFF.Minimum, nmrWidthOFF.Maximum)
+                nmrWidthOFF.Value = If(img.Width < nmrWidthOFF.Minimum, nmrWidthOFF.Minimum, nmrWidthOFF.Maximum)
             End If
-            If (mIm.Height <= nmrHeightOFF.Maximum) And (mIm.Height >= nmrHeightOFF.Minimum) Then
-                nmrHeightOFF.Value = mIm.Height
+            If (img.Height <= nmrHeightOFF.Maximum) And (img.Height >= nmrHeightOFF.Minimum) Then
+                nmrHeightOFF.Value = img.Height
             Else
-                nmrHeightOFF.Value = If(mIm.Height < nmrHeightOFF.Minimum, nmrHeightOFF.Minimum, nmrHeightOFF.Maximum)
+                nmrHeightOFF.Value = If(img.Height < nmrHeightOFF.Minimum, nmrHeightOFF.Minimum, nmrHeightOFF.Maximum)
             End If
-            mIm.Dispose()
-            mIm = Nothing
+            img.Dispose()
+            img = Nothing
             mIm1OK = True
             ChkImages()
         End If

@@ -62,8 +62,8 @@ Public Class frmQuadImage
             txtFileName1.Text = System.IO.Path.GetFileName(Me.OpenFileDialog1.FileName)
             ' Only image 1 suggests the size. The other three browse handlers leave the numeric
             ' boxes as they are.
-            Dim bms As Bitmap = LoadChosenImage(OpenFileDialog1.FileName)
-            If bms Is Nothing Then
+            Dim img As Bitmap = LoadChosenImage(OpenFileDialog1.FileName)
+            If img Is Nothing Then
                 mIm1OK = False
                 ChkImages()
                 Exit Sub
@@ -71,22 +71,22 @@ Public Class frmQuadImage
 
             ' A width between 5 and 1600 is taken as is. For example, 640 stays 640, while 2000
             ' becomes 1600 and 3 becomes 5.
-            If bms.Width <= nmrWidthOFF.Maximum And bms.Width >= nmrWidthOFF.Minimum Then
-                nmrWidthOFF.Value = bms.Width
+            If img.Width <= nmrWidthOFF.Maximum And img.Width >= nmrWidthOFF.Minimum Then
+                nmrWidthOFF.Value = img.Width
             Else
-                nmrWidthOFF.Value = If(bms.Width < nmrWidthOFF.Minimum, nmrWidthOFF.Minimum, nmrWidthOFF.Maximum)
+                nmrWidthOFF.Value = If(img.Width < nmrWidthOFF.Minimum, nmrWidthOFF.Minimum, nmrWidthOFF.Maximum)
             End If
 
             ' Height follows the same rule with a range of 5 to 1200. For example, 1500 becomes
             ' 1200.
-            If bms.Height <= nmrHeightOFF.Maximum And bms.Height >= nmrHeightOFF.Minimum Then
-                nmrHeightOFF.Value = bms.Height
+            If img.Height <= nmrHeightOFF.Maximum And img.Height >= nmrHeightOFF.Minimum Then
+                nmrHeightOFF.Value = img.Height
             Else
-                nmrHeightOFF.Value = If(bms.Height < nmrHeightOFF.Minimum, nmrHeightOFF.Minimum, nmrHeightOFF.Maximum)
+                nmrHeightOFF.Value = If(img.Height < nmrHeightOFF.Minimum, nmrHeightOFF.Minimum, nmrHeightOFF.Maximum)
             End If
 
-            bms.Dispose()
-            bms = Nothing
+            img.Dispose()
+            img = Nothing
             mIm1OK = True
             ChkImages()
         End If
