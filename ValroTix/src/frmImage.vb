@@ -14,15 +14,11 @@ Public Class frmImage
 
     Private Sub Browse_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
 
-        Dim Result As DialogResult
-
         OpenFileDialog1.InitialDirectory = gWorkingFolder
         OpenFileDialog1.Filter = "Image Files |*.jpg;*.jpeg;*.gif;*.tif;*.tiff;*.bmp;|" & _
                                  "All Files (*.*)|*.*"
 
-        Result = OpenFileDialog1.ShowDialog
-
-        If Result = DialogResult.OK Then
+        If OpenFileDialog1.ShowDialog = DialogResult.OK Then
 
             ' With no working folder set, an image from any folder is accepted.
             If gWorkingFolder <> "" Then
