@@ -126,13 +126,10 @@ Partial Public Class frmHTML
     Private Sub RefreshWebPage()
         ' This refresh command gets the URL from the browser and then 
         ' reloads the page.
-        Dim URL As String
-
         With Me.browser
             ' With no document loaded there is no URL to reload, and refresh does nothing.
             If Not (.Document Is Nothing) Then
-                URL = .LocationURL
-                .Navigate(URL)
+                .Navigate(.LocationURL)
             End If
         End With  'BROWSER
     End Sub
