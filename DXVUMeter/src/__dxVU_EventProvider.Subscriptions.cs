@@ -25,7 +25,7 @@ namespace DXVUMeter {
             System.Runtime.InteropServices.UCOMIConnectionPoint connectionPoint = null;
             // Interface ID of the control's outgoing event interface; FindConnectionPoint uses it
             // to choose which connection point to return.
-            System.Guid eventsInterfaceId = new System.Guid(new byte[] {0xac,0xfd,0x1a,0x4b,0xfd,0x11,0xe2,0x45,0x8e,0x0a,0xea,0x43,0x90,0xdf,0xb5,0x1a});
+            System.Guid eventsInterfaceId = typeof(__dxVU).GUID;
             // A failing HRESULT surfaces here as an exception, leaving m_ConnectionPoint null and
             // the list untouched.
             m_ConnectionPointContainer.FindConnectionPoint(ref eventsInterfaceId, out connectionPoint);
