@@ -739,7 +739,7 @@ Partial Public Class frmMain
     Private Sub CreateNewPCT(ByRef PictureBox As PictureBox, ByVal Location As Point, ByVal Type As String, ByVal Number As Integer)
 
         Dim I As Integer
-        Dim siderFile As String
+        Dim MotorLetter As String
 
         PictureBox = New PictureBox
 
@@ -753,29 +753,29 @@ Partial Public Class frmMain
 
             Case "Motor"
 
-                ' If Number is not 0 to 3, siderFile stays Nothing and the tooltip reads "Motor .
+                ' If Number is not 0 to 3, MotorLetter stays Nothing and the tooltip reads "Motor .
                 ' Double click to Edit."
                 Select Case Number
 
                     Case 0
 
-                        siderFile = "A"
+                        MotorLetter = "A"
 
                     Case 1
 
-                        siderFile = "B"
+                        MotorLetter = "B"
 
                     Case 2
 
-                        siderFile = "C"
+                        MotorLetter = "C"
 
                     Case 3
 
-                        siderFile = "D"
+                        MotorLetter = "D"
 
                 End Select
 
-                ToolTip1.SetToolTip(PictureBox, "Motor " & siderFile & ". Double click to Edit.")
+                ToolTip1.SetToolTip(PictureBox, "Motor " & MotorLetter & ". Double click to Edit.")
 
             Case "Input"
 
@@ -806,59 +806,59 @@ Partial Public Class frmMain
     ''' Output" instead of "Digital Output". The new animation becomes the last-clicked item, and
     ''' its bounds go into m_BorderSize and m_BorderPos.
     ''' </summary>
-    Private Sub CreateNewAVI(ByRef PictureBox2 As AxMSComCtl2.AxAnimation, ByVal Location As Point, ByVal Type As String, ByVal Number As Integer)
+    Private Sub CreateNewAVI(ByRef Animation As AxMSComCtl2.AxAnimation, ByVal Location As Point, ByVal Type As String, ByVal Number As Integer)
 
         Dim I As Integer
-        Dim siderFile As String
+        Dim MotorLetter As String
 
-        PictureBox2 = New AxMSComCtl2.AxAnimation
+        Animation = New AxMSComCtl2.AxAnimation
 
-        PictureBox2.Location = Location
-        frmMain_Fill_Panel.Controls.Add(PictureBox2)
-        PictureBox2.Visible = True
-        PictureBox2.BringToFront()
+        Animation.Location = Location
+        frmMain_Fill_Panel.Controls.Add(Animation)
+        Animation.Visible = True
+        Animation.BringToFront()
 
         Select Case Type
 
             Case "Motor"
 
-                ' If Number is not 0 to 3, siderFile stays Nothing and the motor tooltip has no
+                ' If Number is not 0 to 3, MotorLetter stays Nothing and the motor tooltip has no
                 ' letter.
                 Select Case Number
 
                     Case 0
 
-                        siderFile = "A"
+                        MotorLetter = "A"
 
                     Case 1
 
-                        siderFile = "B"
+                        MotorLetter = "B"
 
                     Case 2
 
-                        siderFile = "C"
+                        MotorLetter = "C"
 
                     Case 3
 
-                        siderFile = "D"
+                        MotorLetter = "D"
 
                 End Select
 
-                ToolTip1.SetToolTip(PictureBox2, "Motor " & siderFile & ". Double click to Edit.")
+                ToolTip1.SetToolTip(Animation, "Motor " & MotorLetter & ". Double click to Edit.")
 
             Case "Input"
 
-                ToolTip1.SetToolTip(PictureBox2, "Digital Input " & Number & ". Double click to Edit.")
+                ToolTip1.SetToolTip(Animation, "Digital Input " & Number & ". Double click to Edit.")
 
             Case "Output"
 
-                ToolTip1.SetToolTip(PictureBox2, "AVI Output " & Number & ". Double click to Edit.")
+                ToolTip1.SetToolTip(Animation, "AVI Output " & Number & ". Double click to Edit.")
 
         End Select
 
         m_pctLastMouseClick = Nothing
-        m_aviMouseDown = PictureBox2
-        m_aviLastMouseClick = PictureBox2
+        m_aviMouseDown = Animation
+        m_aviLastMouseClick = Animation
         m_btnLastMouseClick = Nothing
         m_TrkLastMouseClick = Nothing
         m_BorderSize = m_aviMouseDown.Size

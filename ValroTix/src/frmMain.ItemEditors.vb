@@ -154,7 +154,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub LoadandDisplayAVIImage(ByRef PictureBox2 As AxMSComCtl2.AxAnimation)
+    Private Sub LoadandDisplayAVIImage(ByRef Animation As AxMSComCtl2.AxAnimation)
 
         SetupUndo()
 
@@ -163,8 +163,8 @@ Partial Public Class frmMain
         If m_pctFileNames(m_LastOutClick + 9, 0) <> Nothing Then
             If IO.File.Exists(gWorkingFolder & "\" & m_pctFileNames(m_LastOutClick + 9, 0)) Then
                 frmCustomOut.txtFileNameOFF.Text = m_pctFileNames(m_LastOutClick + 9, 0)
-                frmCustomOut.nmrWidthOFF.Value = PictureBox2.Width
-                frmCustomOut.nmrHeightOFF.Value = PictureBox2.Height
+                frmCustomOut.nmrWidthOFF.Value = Animation.Width
+                frmCustomOut.nmrHeightOFF.Value = Animation.Height
                 frmCustomOut.btnOK.Enabled = True
             End If
         End If
@@ -194,9 +194,9 @@ Partial Public Class frmMain
                 gWorkingFolder = System.IO.Path.GetDirectoryName(frmCustomOut.OpenFileDialog1.FileName)
             End If
             Try
-                PictureBox2.Width = frmCustomOut.nmrWidthOFF.Value
-                PictureBox2.Height = frmCustomOut.nmrHeightOFF.Value
-                PictureBox2.Open(gWorkingFolder & "\" & frmCustomOut.txtFileNameON.Text)
+                Animation.Width = frmCustomOut.nmrWidthOFF.Value
+                Animation.Height = frmCustomOut.nmrHeightOFF.Value
+                Animation.Open(gWorkingFolder & "\" & frmCustomOut.txtFileNameON.Text)
                 ' Both OFF and ON slots get the ON text box name, and the same file is opened
                 ' above.
                 m_pctFileNames(m_LastOutClick + 9, 0) = frmCustomOut.txtFileNameON.Text
@@ -210,10 +210,10 @@ Partial Public Class frmMain
                 m_OutAVIoff(m_LastOutClick) = frmCustomOut.nmrFrame.Value
                 ' Start and end are both the stored frame, so the control rests on that one frame.
                 ' For example, frame 5 gives Play(1, 5, 5).
-                PictureBox2.Play(1, m_OutAVIoff(m_LastOutClick), m_OutAVIoff(m_LastOutClick)) ' play through one cycle of animation and stop at end (until move to ON) 
+                Animation.Play(1, m_OutAVIoff(m_LastOutClick), m_OutAVIoff(m_LastOutClick)) ' play through one cycle of animation and stop at end (until move to ON) 
                 SetDirty()
-                m_BorderSize = PictureBox2.Size
-                m_BorderPos = PictureBox2.Location
+                m_BorderSize = Animation.Size
+                m_BorderPos = Animation.Location
                 PictureBox1.Invalidate()
                 UpdatePreview()
             Catch ex As Exception
@@ -506,14 +506,14 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub HandleAVIMouseDown(ByRef sender As Object, ByVal e As AxMSComCtl2.DAnimationEvents_MouseDownEvent)
-        Dim pct2 As AxMSComCtl2.AxAnimation
+        Dim avi As AxMSComCtl2.AxAnimation
 
-        pct2 = sender
+        avi = sender
 
         ' Mirrors HandlePCTMouseDown: the AVI becomes the only selection and picture box, button
         ' and track bar selections are cleared.
-        m_aviMouseDown = pct2
-        m_aviLastMouseClick = pct2
+        m_aviMouseDown = avi
+        m_aviLastMouseClick = avi
         m_pctMouseDown = Nothing
         m_pctLastMouseClick = Nothing
         m_btnLastMouseClick = Nothing
