@@ -10,7 +10,6 @@ Partial Public Class frmMain
 
     Private Sub picturebox1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles PictureBox1.DragDrop
 
-        Dim stringPresent As Object
         Dim newLoc As Point
         Dim H As Integer
 
@@ -19,7 +18,6 @@ Partial Public Class frmMain
 
         ' See if we can find a string on the drop.
         If e.Data.GetDataPresent(GetType(System.String)) Then
-            stringPresent = e.Data.GetDataPresent(GetType(System.String))
 
             ' Clear the PictureBox.
             If Not (DragDropImage Is Nothing) Then
@@ -738,7 +736,6 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub CreateNewPCT(ByRef PictureBox As PictureBox, ByVal Location As Point, ByVal Type As String, ByVal Number As Integer)
 
-        Dim I As Integer
         Dim MotorLetter As String
 
         PictureBox = New PictureBox
@@ -808,7 +805,6 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub CreateNewAVI(ByRef Animation As AxMSComCtl2.AxAnimation, ByVal Location As Point, ByVal Type As String, ByVal Number As Integer)
 
-        Dim I As Integer
         Dim MotorLetter As String
 
         Animation = New AxMSComCtl2.AxAnimation

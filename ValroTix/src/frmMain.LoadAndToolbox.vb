@@ -201,10 +201,8 @@ Partial Public Class frmMain
 
     Private Sub statBar_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles statBar.TextChanged
 
-        Dim s As String
-        s = statBar.Text
         ' The info label always shows the same text as the status bar.
-        lblInfoBox.Text = s
+        lblInfoBox.Text = statBar.Text
 
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick

@@ -43,10 +43,10 @@ Partial Public Class frmMain
 			If (SaveFileDialog1.ShowDialog() = DialogResult.OK) Then	  'ie. folder selected successfully
 				' The folder is stored and gWorkingFolder is set before the filename is checked.
 				' Both are based on the chosen path.
-				SaveSetting("Calteren", "SSD", "SavePath", Path.GetDirectoryName(CType(SaveFileDialog1, SaveFileDialog).FileName))
-				gWorkingFolder = Path.GetDirectoryName(CType(SaveFileDialog1, SaveFileDialog).FileName)
-				If ((CType(SaveFileDialog1, SaveFileDialog)).FileName) <> "" Then
-					gSSDFileName = CType(SaveFileDialog1, SaveFileDialog).FileName
+				SaveSetting("Calteren", "SSD", "SavePath", Path.GetDirectoryName(SaveFileDialog1.FileName))
+				gWorkingFolder = Path.GetDirectoryName(SaveFileDialog1.FileName)
+				If SaveFileDialog1.FileName <> "" Then
+					gSSDFileName = SaveFileDialog1.FileName
 					SerialiseSSD()
 					' The title shows only the file name, without its folder.
 					Me.Text = Path.GetFileName(gSSDFileName) + " - Soft Systems Studio"
@@ -97,7 +97,7 @@ Partial Public Class frmMain
 		'*  forms details into an xml file    *
 		'**************************************
 
-		Dim xSSD As New XmlTextWriter(CType(SaveFileDialog1, SaveFileDialog).FileName, System.Text.Encoding.UTF8)
+		Dim xSSD As New XmlTextWriter(SaveFileDialog1.FileName, System.Text.Encoding.UTF8)
 
 		Dim xCnt As Integer
 		Dim xCnt2 As Integer
