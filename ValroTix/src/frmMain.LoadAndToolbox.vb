@@ -344,9 +344,9 @@ Partial Public Class frmMain
             Dim p As Point
             p = PictureBox1.PointToClient(New System.Drawing.Point(e.X, e.Y))
 
-            ' Puts the preview 60 pixels left of and SND_NOSTOP (&H10, 16) pixels above the
+            ' Puts the preview 60 pixels left of and 16 pixels above the
             ' pointer.
-            DragDropImage.Location = New System.Drawing.Point(p.X - 60, p.Y - SND_NOSTOP)
+            DragDropImage.Location = New System.Drawing.Point(p.X - 60, p.Y - 16)
 
             DragDropImage.Visible = True
             ' Lets the moved preview repaint while the drag loop is running.

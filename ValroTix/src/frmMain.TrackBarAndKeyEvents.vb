@@ -225,12 +225,12 @@ Partial Public Class frmMain
 
 #Region "Get Key Code"
 
-    Private Sub MyKeyDown(ByVal e As Keys)
+    Private Sub MyKeyDown(ByVal KeyCode As Keys)
         Dim i As Integer
-        ' 17 is Keys.ControlKey. The flag is set before the Select, and no case matches it. It is
+        ' The flag is set before the Select, and no case matches Keys.ControlKey. It is
         ' cleared again in the KeyUp handlers.
-        If e = 17 Then m_CTRLDown = True
-        Select Case e
+        If KeyCode = Keys.ControlKey Then m_CTRLDown = True
+        Select Case KeyCode
             Case Keys.Back, Keys.Delete
                 SetupUndo()
                 ' Only the first non-empty selection is acted on, in the order picture, avi,
@@ -519,12 +519,12 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub Toolbox_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Toolbox.KeyUp
-        If e.KeyCode = 17 Then m_CTRLDown = False
+        If e.KeyCode = Keys.ControlKey Then m_CTRLDown = False
         m_DropNumber = -1
     End Sub
 
     Private Sub Preview_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles pnlPreview.KeyUp
-        If e.KeyCode = 17 Then m_CTRLDown = False
+        If e.KeyCode = Keys.ControlKey Then m_CTRLDown = False
         m_DropNumber = -1
     End Sub
 
@@ -533,7 +533,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub pnlDigi_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles pnlDigi.KeyUp
-        If e.KeyCode = 17 Then m_CTRLDown = False
+        If e.KeyCode = Keys.ControlKey Then m_CTRLDown = False
         m_DropNumber = -1
     End Sub
 
@@ -542,17 +542,17 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub pnlInfo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles pnlInfo.KeyUp
-        If e.KeyCode = 17 Then m_CTRLDown = False
+        If e.KeyCode = Keys.ControlKey Then m_CTRLDown = False
         m_DropNumber = -1
     End Sub
 
     Private Sub frmMain_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
-        If e.KeyCode = 17 Then m_CTRLDown = False
+        If e.KeyCode = Keys.ControlKey Then m_CTRLDown = False
         m_DropNumber = -1
     End Sub
 
     Private Sub m_btnIn0_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles m_btnIn0.KeyUp
-        If e.KeyCode = 17 Then m_CTRLDown = False
+        If e.KeyCode = Keys.ControlKey Then m_CTRLDown = False
         ' Input buttons act on keys when they are released. The key is marked handled, and the
         ' drop slot resets once the action has run.
         MyKeyDown(e.KeyCode)
@@ -563,7 +563,7 @@ Partial Public Class frmMain
     Private Sub m_btnIn1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles m_btnIn1.KeyUp
         ' Control pane 0 is activated before the key is processed.
         UltraDockManager1.ControlPanes(0).Activate()
-        If e.KeyCode = 17 Then m_CTRLDown = False
+        If e.KeyCode = Keys.ControlKey Then m_CTRLDown = False
         MyKeyDown(e.KeyCode)
         e.Handled = True
         m_DropNumber = -1
@@ -571,7 +571,7 @@ Partial Public Class frmMain
 
     Private Sub m_btnIn2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles m_btnIn2.KeyUp
         UltraDockManager1.ControlPanes(0).Activate()
-        If e.KeyCode = 17 Then m_CTRLDown = False
+        If e.KeyCode = Keys.ControlKey Then m_CTRLDown = False
         MyKeyDown(e.KeyCode)
         e.Handled = True
         m_DropNumber = -1
@@ -579,7 +579,7 @@ Partial Public Class frmMain
 
     Private Sub m_btnIn3_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles m_btnIn3.KeyUp
         UltraDockManager1.ControlPanes(0).Activate()
-        If e.KeyCode = 17 Then m_CTRLDown = False
+        If e.KeyCode = Keys.ControlKey Then m_CTRLDown = False
         MyKeyDown(e.KeyCode)
         e.Handled = True
         m_DropNumber = -1
@@ -587,7 +587,7 @@ Partial Public Class frmMain
 
     Private Sub m_btnIn4_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles m_btnIn4.KeyUp
         UltraDockManager1.ControlPanes(0).Activate()
-        If e.KeyCode = 17 Then m_CTRLDown = False
+        If e.KeyCode = Keys.ControlKey Then m_CTRLDown = False
         MyKeyDown(e.KeyCode)
         e.Handled = True
         m_DropNumber = -1
@@ -595,7 +595,7 @@ Partial Public Class frmMain
 
     Private Sub m_btnIn5_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles m_btnIn5.KeyUp
         UltraDockManager1.ControlPanes(0).Activate()
-        If e.KeyCode = 17 Then m_CTRLDown = False
+        If e.KeyCode = Keys.ControlKey Then m_CTRLDown = False
         MyKeyDown(e.KeyCode)
         e.Handled = True
         m_DropNumber = -1
@@ -603,7 +603,7 @@ Partial Public Class frmMain
 
     Private Sub m_btnIn6_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles m_btnIn6.KeyUp
         UltraDockManager1.ControlPanes(0).Activate()
-        If e.KeyCode = 17 Then m_CTRLDown = False
+        If e.KeyCode = Keys.ControlKey Then m_CTRLDown = False
         MyKeyDown(e.KeyCode)
         e.Handled = True
         m_DropNumber = -1
@@ -611,7 +611,7 @@ Partial Public Class frmMain
 
     Private Sub m_btnIn7_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles m_btnIn7.KeyUp
         UltraDockManager1.ControlPanes(0).Activate()
-        If e.KeyCode = 17 Then m_CTRLDown = False
+        If e.KeyCode = Keys.ControlKey Then m_CTRLDown = False
         MyKeyDown(e.KeyCode)
         e.Handled = True
         m_DropNumber = -1
