@@ -59,15 +59,15 @@ Partial Public Class frmMain
             Next j
         Next i
 
-        Dim strTmp As String = Command()
-        If strTmp.Length > 0 Then
+        Dim commandLine As String = Command()
+        If commandLine.Length > 0 Then
             ' The argument is one path. A path that arrives wrapped in quotes loses them, so a
             ' quoted C:\a.ssd becomes C:\a.ssd; an unquoted path is taken as it is.
-            If strTmp.StartsWith("""") Then
-                strTmp = strTmp.Substring(1)
-                strTmp = strTmp.Substring(0, strTmp.Length - 1)
+            If commandLine.StartsWith("""") Then
+                commandLine = commandLine.Substring(1)
+                commandLine = commandLine.Substring(0, commandLine.Length - 1)
             End If
-            Me.OpenFileDialog1.FileName = strTmp
+            Me.OpenFileDialog1.FileName = commandLine
             LoadFile()
             gSSDFileName = OpenFileDialog1.FileName
             Me.Text = (IO.Path.GetFileName(gSSDFileName) & " - Soft Systems Studio")
@@ -218,7 +218,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub frmMain_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox1.Paint
+    Private Sub PictureBox1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox1.Paint
         Dim e1 As Graphics = e.Graphics
         Dim p As Pen
         p = New Pen(System.Drawing.Color.Red, 2)

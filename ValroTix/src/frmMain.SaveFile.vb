@@ -65,19 +65,19 @@ Partial Public Class frmMain
 	Public Sub UpdateRecFile()
 		'Me function is called when saving a file to make sure its moves to top of file list
 
-		Dim xRecFile As Integer = -1
+		Dim xFound As Integer = -1
 		Dim xCnt As Integer = 0
 		While xCnt <= 3
 			' All four slots are checked. A name already in the list leaves the list and
 			' SetupRecFile untouched.
 			If (m_RecFile(xCnt) = gSSDFileName) Then
 				'Filename exists in list
-				xRecFile = 1
+				xFound = 1
 			End If
 			xCnt += 1
 		End While
 
-		If xRecFile = -1 Then
+		If xFound = -1 Then
 			'File hasn't been opened before so move everything down one
 			'and put latest on the top
 			m_RecFile(3) = m_RecFile(2)

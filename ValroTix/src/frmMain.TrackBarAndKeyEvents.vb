@@ -9,7 +9,7 @@ Partial Public Class frmMain
     ''' Shared by every picture, so a motor's PageUp/PageDown cycle continues from whatever value
     ''' the previous selection left here.
     ''' </summary>
-    Private m_TestImageCount As Integer
+    Private m_TestImageColumn As Integer
 
 #Region "Move Button"
     Private Sub m_btnIn7_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles m_btnIn7.MouseUp
@@ -327,18 +327,18 @@ Partial Public Class frmMain
                     ' Only pictures take test images. Any other selection, or status text naming
                     ' no kind, leaves without changing anything.
                     i = m_LastInClick + 1
-                    m_TestImageCount = 1
+                    m_TestImageColumn = 1
                 ElseIf Me.statBar.Text.IndexOf("Output") <> -1 Then 'Output
                     i = m_LastOutClick + 9
-                    m_TestImageCount = 1
+                    m_TestImageColumn = 1
                 ElseIf Me.statBar.Text.IndexOf("Motor") <> -1 Then 'Motor
                     i = m_LastMotorClick + 17
                     ' Motors cycle through four images with wrap-around: PageUp from 3 goes to 0.
                     ' Inputs and outputs always jump to column 1.
-                    If m_TestImageCount < 3 Then
-                        m_TestImageCount = m_TestImageCount + 1
+                    If m_TestImageColumn < 3 Then
+                        m_TestImageColumn = m_TestImageColumn + 1
                     Else
-                        m_TestImageCount = 0
+                        m_TestImageColumn = 0
                     End If
                 Else
                     Exit Sub
@@ -346,9 +346,9 @@ Partial Public Class frmMain
                 ' In VB, comparing a string with Nothing treats Nothing as "", so an empty or
                 ' unset name and a missing file both blank the picture.
                 Dim shownImage As Image = m_pctLastMouseClick.Image
-                If m_pctFileNames(i, m_TestImageCount) <> Nothing Then
-                    If System.IO.File.Exists(gWorkingFolder + "\" + m_pctFileNames(i, m_TestImageCount)) Then
-                        m_pctLastMouseClick.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(i, m_TestImageCount)))
+                If m_pctFileNames(i, m_TestImageColumn) <> Nothing Then
+                    If System.IO.File.Exists(gWorkingFolder + "\" + m_pctFileNames(i, m_TestImageColumn)) Then
+                        m_pctLastMouseClick.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(i, m_TestImageColumn)))
                     Else
                         m_pctLastMouseClick.Image = Nothing
                     End If
@@ -363,26 +363,26 @@ Partial Public Class frmMain
                 End If
                 If Me.statBar.Text.IndexOf("Input") <> -1 Then 'Input
                     i = m_LastInClick + 1
-                    m_TestImageCount = 0
+                    m_TestImageColumn = 0
                 ElseIf Me.statBar.Text.IndexOf("Output") <> -1 Then 'Output
                     i = m_LastOutClick + 9
-                    m_TestImageCount = 0
+                    m_TestImageColumn = 0
                 ElseIf Me.statBar.Text.IndexOf("Motor") <> -1 Then 'Motor
                     i = m_LastMotorClick + 17
                     ' PageDown steps motors backwards with wrap-around (0 goes to 3). Inputs and
                     ' outputs always jump to column 0.
-                    If m_TestImageCount > 0 Then
-                        m_TestImageCount = m_TestImageCount - 1
+                    If m_TestImageColumn > 0 Then
+                        m_TestImageColumn = m_TestImageColumn - 1
                     Else
-                        m_TestImageCount = 3
+                        m_TestImageColumn = 3
                     End If
                 Else
                     Exit Sub
                 End If
                 Dim shownImage As Image = m_pctLastMouseClick.Image
-                If m_pctFileNames(i, m_TestImageCount) <> Nothing Then
-                    If System.IO.File.Exists(gWorkingFolder + "\" + m_pctFileNames(i, m_TestImageCount)) Then
-                        m_pctLastMouseClick.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(i, m_TestImageCount)))
+                If m_pctFileNames(i, m_TestImageColumn) <> Nothing Then
+                    If System.IO.File.Exists(gWorkingFolder + "\" + m_pctFileNames(i, m_TestImageColumn)) Then
+                        m_pctLastMouseClick.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(i, m_TestImageColumn)))
                     Else
                         m_pctLastMouseClick.Image = Nothing
                     End If
