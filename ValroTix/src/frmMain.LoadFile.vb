@@ -421,10 +421,6 @@ Partial Public Class frmMain
             m_TRKColors(i) = StringLine
         Next
 
-        ' counter is reset to 0 before each control group.
-        Dim counter As Integer
-        counter = 0
-
         'Create Output PictureBoxes  **********************
 
         'Create a new picture box (Output Picture 1)
@@ -456,7 +452,6 @@ Partial Public Class frmMain
                 End If
             End If
         End If
-        counter = counter + 1
 
         'Create a new picture box (Output Picture 2)
         If (m_pctFileNames(1 + 9, 0) <> "") Or (m_pctFileNames(1 + 9, 1) <> "") Then
@@ -482,7 +477,6 @@ Partial Public Class frmMain
                 End If
             End If
         End If
-        counter = counter + 1
 
         'Create a new picture box (Output Picture 3)
         If (m_pctFileNames(2 + 9, 0) <> "") Or (m_pctFileNames(2 + 9, 1) <> "") Then
@@ -508,7 +502,6 @@ Partial Public Class frmMain
                 End If
             End If
         End If
-        counter = counter + 1
 
         'Create a new picture box (Output Picture 4)
         If (m_pctFileNames(3 + 9, 0) <> "") Or (m_pctFileNames(3 + 9, 1) <> "") Then
@@ -534,7 +527,6 @@ Partial Public Class frmMain
                 End If
             End If
         End If
-        counter = counter + 1
 
         'Create a new picture box (Output Picture 5)
         If (m_pctFileNames(4 + 9, 0) <> "") Or (m_pctFileNames(4 + 9, 1) <> "") Then
@@ -560,7 +552,6 @@ Partial Public Class frmMain
                 End If
             End If
         End If
-        counter = counter + 1
 
         'Create a new picture box (Output Picture 6)
         If (m_pctFileNames(5 + 9, 0) <> "") Or (m_pctFileNames(5 + 9, 1) <> "") Then
@@ -586,7 +577,6 @@ Partial Public Class frmMain
                 End If
             End If
         End If
-        counter = counter + 1
 
         'Create a new picture box (Output Picture 7)
         If (m_pctFileNames(6 + 9, 0) <> "") Or (m_pctFileNames(6 + 9, 1) <> "") Then
@@ -612,7 +602,6 @@ Partial Public Class frmMain
                 End If
             End If
         End If
-        counter = counter + 1
 
         'Create a new picture box (Output Picture 8)
         If (m_pctFileNames(7 + 9, 0) <> "") Or (m_pctFileNames(7 + 9, 1) <> "") Then
@@ -638,9 +627,6 @@ Partial Public Class frmMain
                 End If
             End If
         End If
-        counter = counter + 1
-
-        counter = 0
 
         'Create Motor Feedback PictureBoxes   **********************
 
@@ -656,7 +642,6 @@ Partial Public Class frmMain
                 m_pctMot0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(0 + 17, 0)))
             End If
         End If
-        counter = counter + 1
 
         'Create a new picture box (MotorAction1)
         If (m_pctFileNames(1 + 17, 0) <> "") Or (m_pctFileNames(1 + 17, 1) <> "") Then
@@ -670,7 +655,6 @@ Partial Public Class frmMain
                 m_pctMot1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(1 + 17, 0)))
             End If
         End If
-        counter = counter + 1
 
         'Create a new picture box (MotorAction2)
         If (m_pctFileNames(2 + 17, 0) <> "") Or (m_pctFileNames(2 + 17, 1) <> "") Then
@@ -684,7 +668,6 @@ Partial Public Class frmMain
                 m_pctMot2.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(2 + 17, 0)))
             End If
         End If
-        counter = counter + 1
 
         'Create a new picture box (MotorAction3)
         If (m_pctFileNames(3 + 17, 0) <> "") Or (m_pctFileNames(3 + 17, 1) <> "") Then
@@ -698,8 +681,6 @@ Partial Public Class frmMain
                 m_pctMot3.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(3 + 17, 0)))
             End If
         End If
-
-        counter = 0
 
         'Create Input PictureBoxes  **********************
 
@@ -717,7 +698,6 @@ Partial Public Class frmMain
                 m_pctIn0.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(0 + 1, 0)))
             End If
         End If
-        counter = counter + 1
 
         'Create a new picture box (Input Picture 1)
         If (m_pctFileNames(1 + 1, 0) <> "") Or (m_pctFileNames(1 + 1, 1) <> "") Then
@@ -731,7 +711,6 @@ Partial Public Class frmMain
                 m_pctIn1.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(1 + 1, 0)))
             End If
         End If
-        counter = counter + 1
 
         'Create a new picture box (Input Picture 2)
         If (m_pctFileNames(2 + 1, 0) <> "") Or (m_pctFileNames(2 + 1, 1) <> "") Then
@@ -745,7 +724,6 @@ Partial Public Class frmMain
                 m_pctIn2.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(2 + 1, 0)))
             End If
         End If
-        counter = counter + 1
 
         'Create a new picture box (Input Picture 3)
         If (m_pctFileNames(3 + 1, 0) <> "") Or (m_pctFileNames(3 + 1, 1) <> "") Then
@@ -759,7 +737,6 @@ Partial Public Class frmMain
                 m_pctIn3.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(3 + 1, 0)))
             End If
         End If
-        counter = counter + 1
 
         'Create a new picture box (Input Picture 4)
         If (m_pctFileNames(4 + 1, 0) <> "") Or (m_pctFileNames(4 + 1, 1) <> "") Then
@@ -773,7 +750,6 @@ Partial Public Class frmMain
                 m_pctIn4.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(4 + 1, 0)))
             End If
         End If
-        counter = counter + 1
 
         'Create a new picture box (Input Picture 5)
         If (m_pctFileNames(5 + 1, 0) <> "") Or (m_pctFileNames(5 + 1, 1) <> "") Then
@@ -787,7 +763,6 @@ Partial Public Class frmMain
                 m_pctIn5.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(5 + 1, 0)))
             End If
         End If
-        counter = counter + 1
 
         'Create a new picture box (Input Picture 6)
         If (m_pctFileNames(6 + 1, 0) <> "") Or (m_pctFileNames(6 + 1, 1) <> "") Then
@@ -801,7 +776,6 @@ Partial Public Class frmMain
                 m_pctIn6.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(6 + 1, 0)))
             End If
         End If
-        counter = counter + 1
 
         'Create a new picture box (Input Picture 7)
         If (m_pctFileNames(7 + 1, 0) <> "") Or (m_pctFileNames(7 + 1, 1) <> "") Then
@@ -815,9 +789,7 @@ Partial Public Class frmMain
                 m_pctIn7.Image = Image.FromFile(System.IO.Path.Combine(gWorkingFolder, m_pctFileNames(7 + 1, 0)))
             End If
         End If
-        counter = counter + 1
 
-        counter = 0
         'Create Input Button Controls  **********************
 
         'Create a new button (Input Button 0)
@@ -835,7 +807,6 @@ Partial Public Class frmMain
             m_btnIn0.BackColor = GetColor(m_btnColors(0, 1))
             m_btnIn0.Text = BTNText(0)
         End If
-        counter = counter + 1
 
         'Create a new button (Input Button 1)
         If BTNInDetails(1, 0) <> 0 Then
@@ -850,7 +821,6 @@ Partial Public Class frmMain
             m_btnIn1.BackColor = GetColor(m_btnColors(1, 1))
             m_btnIn1.Text = BTNText(1)
         End If
-        counter = counter + 1
 
         'Create a new button (Input Button 2)
         If BTNInDetails(2, 0) <> 0 Then
@@ -865,7 +835,6 @@ Partial Public Class frmMain
             m_btnIn2.BackColor = GetColor(m_btnColors(2, 1))
             m_btnIn2.Text = BTNText(2)
         End If
-        counter = counter + 1
 
         'Create a new button (Input Button 3)
         If BTNInDetails(3, 0) <> 0 Then
@@ -880,7 +849,6 @@ Partial Public Class frmMain
             m_btnIn3.BackColor = GetColor(m_btnColors(3, 1))
             m_btnIn3.Text = BTNText(3)
         End If
-        counter = counter + 1
 
         'Create a new button (Input Button 4)
         If BTNInDetails(4, 0) <> 0 Then
@@ -895,7 +863,6 @@ Partial Public Class frmMain
             m_btnIn4.BackColor = GetColor(m_btnColors(4, 1))
             m_btnIn4.Text = BTNText(4)
         End If
-        counter = counter + 1
 
         'Create a new button (Input Button 5)
         If BTNInDetails(5, 0) <> 0 Then
@@ -910,7 +877,6 @@ Partial Public Class frmMain
             m_btnIn5.BackColor = GetColor(m_btnColors(5, 1))
             m_btnIn5.Text = BTNText(5)
         End If
-        counter = counter + 1
 
         'Create a new button (Input Button 6)
         If BTNInDetails(6, 0) <> 0 Then
@@ -925,7 +891,6 @@ Partial Public Class frmMain
             m_btnIn6.BackColor = GetColor(m_btnColors(6, 1))
             m_btnIn6.Text = BTNText(6)
         End If
-        counter = counter + 1
 
         'Create a new button (Input Button 7)
         If BTNInDetails(7, 0) <> 0 Then
@@ -941,7 +906,6 @@ Partial Public Class frmMain
             m_btnIn7.Text = BTNText(7)
         End If
 
-        counter = 0
         'Create Input Tracker Bar Controls  **********************
 
         'Create a new tracker bar (Input TRK Bar A0)
@@ -957,7 +921,6 @@ Partial Public Class frmMain
             m_trkA0.Top = TRKInDetails(0, 3)
             m_trkA0.BackColor = GetColor(m_TRKColors(0))
         End If
-        counter = counter + 1
 
         'Create a new tracker bar (Input TRK Bar A1)
         If TRKInDetails(1, 0) <> 0 Then
@@ -970,7 +933,6 @@ Partial Public Class frmMain
             m_trkA1.Top = TRKInDetails(1, 3)
             m_trkA1.BackColor = GetColor(m_TRKColors(1))
         End If
-        counter = counter + 1
 
         'Create a new tracker bar (Input TRK Bar A2)
         If TRKInDetails(2, 0) <> 0 Then
@@ -983,7 +945,6 @@ Partial Public Class frmMain
             m_trkA2.Top = TRKInDetails(2, 3)
             m_trkA2.BackColor = GetColor(m_TRKColors(2))
         End If
-        counter = counter + 1
 
         'Create a new tracker bar (Input TRK Bar A3)
         If TRKInDetails(3, 0) <> 0 Then
