@@ -40,11 +40,11 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub SetupUndo()
         Array.Copy(m_pctFileNames, m_pctFileNamesUD, m_pctFileNames.Length)
-        Array.Copy(m_OutCount, m_OutCountUD, m_OutCount.Length)
-        Array.Copy(m_InCount, m_InCountUD, m_InCount.Length)
+        Array.Copy(m_OutUsed, m_OutUsedUD, m_OutUsed.Length)
+        Array.Copy(m_InUsed, m_InUsedUD, m_InUsed.Length)
         Array.Copy(m_InAction, m_InActionUD, m_InAction.Length)
-        Array.Copy(m_MotorCount, m_MotorCountUD, m_MotorCount.Length)
-        Array.Copy(m_AnaCount, m_AnaCountUD, m_AnaCount.Length)
+        Array.Copy(m_MotorUsed, m_MotorUsedUD, m_MotorUsed.Length)
+        Array.Copy(m_AnaUsed, m_AnaUsedUD, m_AnaUsed.Length)
         Array.Copy(m_TRKColors, m_TRKColorsUD, m_TRKColors.Length)
         Array.Copy(m_MotFeedBack, m_MotFeedBackUD, m_MotFeedBack.Length)
         Array.Copy(m_btnDetails, m_btnDetailsUD, m_btnDetails.Length)
@@ -100,10 +100,10 @@ Partial Public Class frmMain
 
         Array.Clear(m_pctFileNames, 0, m_pctFileNames.Length)
         For iLoop = 0 To 7
-            m_OutCount(iLoop) = False
+            m_OutUsed(iLoop) = False
             m_OutAVI(iLoop) = False
             m_OutAVIoff(iLoop) = 0
-            m_InCount(iLoop) = False
+            m_InUsed(iLoop) = False
             m_InAction(iLoop) = False
             m_OutSound(iLoop) = ""
             m_OutSoundLoop(iLoop) = False
@@ -115,8 +115,8 @@ Partial Public Class frmMain
             Next
         Next
         For iLoop = 0 To 3
-            m_MotorCount(iLoop) = False
-            m_AnaCount(iLoop) = False
+            m_MotorUsed(iLoop) = False
+            m_AnaUsed(iLoop) = False
             m_TRKColors(iLoop) = ""
             For iLoops = 0 To 3
                 m_MotFeedBack(iLoop, iLoops) = -1
@@ -158,13 +158,13 @@ Partial Public Class frmMain
         Dim iLoops As Integer
 
         For iLoop = 0 To 7
-            m_InCount(iLoop) = (pcts(iLoop) IsNot Nothing AndAlso frmMain_Fill_Panel.Controls.Contains(pcts(iLoop))) _
+            m_InUsed(iLoop) = (pcts(iLoop) IsNot Nothing AndAlso frmMain_Fill_Panel.Controls.Contains(pcts(iLoop))) _
                 Or (btns(iLoop) IsNot Nothing AndAlso frmMain_Fill_Panel.Controls.Contains(btns(iLoop)))
         Next
         For iLoop = 0 To 3
-            If m_MotorCount(iLoop) Then
+            If m_MotorUsed(iLoop) Then
                 For iLoops = 0 To 3
-                    If m_MotFeedBack(iLoop, iLoops) >= 0 Then m_InCount(m_MotFeedBack(iLoop, iLoops)) = True
+                    If m_MotFeedBack(iLoop, iLoops) >= 0 Then m_InUsed(m_MotFeedBack(iLoop, iLoops)) = True
                 Next
             End If
         Next

@@ -7,13 +7,13 @@ Partial Public Class frmMain
 
 	Private m_RecFile(3) As String
 	Private m_pctFileNames(20, 3) As String
-	Private m_OutCount(7) As Boolean
+	Private m_OutUsed(7) As Boolean
 	Private m_OutAVI(7) As Boolean
 	Private m_OutAVIoff(7) As Integer
-	Private m_MotorCount(3) As Boolean
-	Friend m_InCount(7) As Boolean
+	Private m_MotorUsed(3) As Boolean
+	Friend m_InUsed(7) As Boolean
 	Friend m_MotFeedBack(3, 3) As Integer
-	Private m_AnaCount(3) As Boolean
+	Private m_AnaUsed(3) As Boolean
 	Private m_OutSound(7) As String
 	Private m_OutSoundLoop(7) As Boolean
 	Private m_btnColors(7, 1) As String
@@ -24,11 +24,11 @@ Partial Public Class frmMain
 	Private m_InitialDirectory As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\AlneRia\Samples"
 	Private mDblClick As Boolean = False
 	Private m_pctFileNamesUD(20, 3) As String
-	Private m_OutCountUD(7) As Boolean
-	Private m_MotorCountUD(3) As Boolean
-	Private m_InCountUD(7) As Boolean
+	Private m_OutUsedUD(7) As Boolean
+	Private m_MotorUsedUD(3) As Boolean
+	Private m_InUsedUD(7) As Boolean
 	Private m_MotFeedBackUD(3, 3) As Integer
-	Private m_AnaCountUD(3) As Boolean
+	Private m_AnaUsedUD(3) As Boolean
 	Private m_btnColorsUD(7, 1) As String
 	Private m_TRKColorsUD(3) As String
 	Private m_InActionUD(7) As Boolean

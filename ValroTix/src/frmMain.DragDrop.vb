@@ -40,7 +40,7 @@ Partial Public Class frmMain
             ' no case creates nothing, but the cleanup below still runs.
             Select Case DragDropImage.Text
 
-                ' Picture outputs and AVI outputs both use m_OutCount, so together they can hold
+                ' Picture outputs and AVI outputs both use m_OutUsed, so together they can hold
                 ' at most 8 output numbers.
                 Case "Digital Output", "Output Picture"
 
@@ -48,11 +48,11 @@ Partial Public Class frmMain
 
                     If m_DropNumber <> -1 Then    'dropped on preexisting picture/button
 
-                        If m_OutCount(m_DropNumber) = True Then
+                        If m_OutUsed(m_DropNumber) = True Then
 
                             For H = 0 To 7    'search for the next available out if the first is taken
 
-                                If m_OutCount(H) = False Then
+                                If m_OutUsed(H) = False Then
 
                                     NewOut = H
 
@@ -65,7 +65,7 @@ Partial Public Class frmMain
                                         ' Only the substitute H is marked used here. The requested
                                         ' number keeps the flag set by the item that already holds
                                         ' it.
-                                        m_OutCount(H) = True
+                                        m_OutUsed(H) = True
 
                                     Else
 
@@ -86,7 +86,7 @@ Partial Public Class frmMain
                         Else    'picture/button is unused
 
                             NewOut = m_DropNumber
-                            m_OutCount(m_DropNumber) = True
+                            m_OutUsed(m_DropNumber) = True
 
                         End If
 
@@ -94,10 +94,10 @@ Partial Public Class frmMain
 
                         For H = 0 To 7    'search for the next available out
 
-                            If m_OutCount(H) = False Then
+                            If m_OutUsed(H) = False Then
 
                                 NewOut = H
-                                m_OutCount(H) = True
+                                m_OutUsed(H) = True
                                 Exit For
 
                             End If
@@ -164,7 +164,7 @@ Partial Public Class frmMain
 
                     End Select
 
-                ' This uses the same m_OutCount as picture outputs, so an AVI cannot take a number
+                ' This uses the same m_OutUsed as picture outputs, so an AVI cannot take a number
                 ' a picture output already holds.
                 Case "Output AVI", "Output AVI Animation"
 
@@ -172,16 +172,16 @@ Partial Public Class frmMain
 
                     If m_DropNumber <> -1 Then    'dropped on preexisting picture/button
 
-                        If m_OutCount(m_DropNumber) = True Then
+                        If m_OutUsed(m_DropNumber) = True Then
 
                             For H = 0 To 7    'search for the next available out if the first is taken
 
-                                If m_OutCount(H) = False Then
+                                If m_OutUsed(H) = False Then
 
                                     NewOut = H
                                     If MsgBox("Output " & m_DropNumber.ToString & " is already used, do you wish to use" & ControlChars.CrLf & "Output " & NewOut & " instead?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
-                                        m_OutCount(H) = True
+                                        m_OutUsed(H) = True
 
                                     Else
 
@@ -200,7 +200,7 @@ Partial Public Class frmMain
                         Else    'picture/button is unused
 
                             NewOut = m_DropNumber
-                            m_OutCount(m_DropNumber) = True
+                            m_OutUsed(m_DropNumber) = True
 
                         End If
 
@@ -208,10 +208,10 @@ Partial Public Class frmMain
 
                         For H = 0 To 7    'search for the next available out
 
-                            If m_OutCount(H) = False Then
+                            If m_OutUsed(H) = False Then
 
                                 NewOut = H
-                                m_OutCount(H) = True
+                                m_OutUsed(H) = True
                                 Exit For
 
                             End If
@@ -284,16 +284,16 @@ Partial Public Class frmMain
                     ' blank panel, because motors only have indices 0 to 3.
                     If m_DropNumber <> -1 And m_DropNumber < 4 Then    'dropped on preexisting picture/button
 
-                        If m_MotorCount(m_DropNumber) = True Then
+                        If m_MotorUsed(m_DropNumber) = True Then
 
                             For H = 0 To 3    'search for the next available out if the first is taken
 
-                                If m_MotorCount(H) = False Then
+                                If m_MotorUsed(H) = False Then
 
                                     NewMotor = H
                                     If MsgBox("Motor " & m_DropNumber.ToString & " is already used, do you wish to use" & ControlChars.CrLf & "Motor " & NewMotor & " instead?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
-                                        m_MotorCount(H) = True
+                                        m_MotorUsed(H) = True
 
                                     Else
 
@@ -311,7 +311,7 @@ Partial Public Class frmMain
                         Else    'picture/button is unused
 
                             NewMotor = m_DropNumber
-                            m_MotorCount(m_DropNumber) = True
+                            m_MotorUsed(m_DropNumber) = True
 
                         End If
 
@@ -319,10 +319,10 @@ Partial Public Class frmMain
 
                         For H = 0 To 3    'search for the next available out
 
-                            If m_MotorCount(H) = False Then
+                            If m_MotorUsed(H) = False Then
 
                                 NewMotor = H
-                                m_MotorCount(H) = True
+                                m_MotorUsed(H) = True
                                 Exit For
 
                             End If
@@ -364,7 +364,7 @@ Partial Public Class frmMain
 
                     End Select
 
-                ' Buttons and input pictures both use m_InCount, so the 8 digital inputs are
+                ' Buttons and input pictures both use m_InUsed, so the 8 digital inputs are
                 ' shared between the two kinds.
                 Case "Button"
 
@@ -372,16 +372,16 @@ Partial Public Class frmMain
 
                     If m_DropNumber <> -1 Then    'dropped on preexisting picture/button
 
-                        If m_InCount(m_DropNumber) = True Then
+                        If m_InUsed(m_DropNumber) = True Then
 
                             For H = 0 To 7    'search for the next available out if the first is taken
 
-                                If m_InCount(H) = False Then
+                                If m_InUsed(H) = False Then
 
                                     NewButt = H
                                     If MsgBox("Input " & m_DropNumber.ToString & " is already used, do you wish to use" & ControlChars.CrLf & "Input " & NewButt & " instead?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
-                                        m_InCount(H) = True
+                                        m_InUsed(H) = True
 
                                     Else
 
@@ -399,7 +399,7 @@ Partial Public Class frmMain
                         Else    'picture/button is unused
 
                             NewButt = m_DropNumber
-                            m_InCount(m_DropNumber) = True
+                            m_InUsed(m_DropNumber) = True
 
                         End If
 
@@ -407,10 +407,10 @@ Partial Public Class frmMain
 
                         For H = 0 To 7    'search for the next available out
 
-                            If m_InCount(H) = False Then
+                            If m_InUsed(H) = False Then
 
                                 NewButt = H
-                                m_InCount(H) = True
+                                m_InUsed(H) = True
                                 Exit For
 
                             End If
@@ -481,16 +481,16 @@ Partial Public Class frmMain
 
                     If m_DropNumber <> -1 Then    'dropped on preexisting picture/button
 
-                        If m_InCount(m_DropNumber) = True Then
+                        If m_InUsed(m_DropNumber) = True Then
 
                             For H = 0 To 7    'search for the next available out if the first is taken
 
-                                If m_InCount(H) = False Then
+                                If m_InUsed(H) = False Then
 
                                     NewPicture = H
                                     If MsgBox("Input " & m_DropNumber.ToString & " is already used, do you wish to use" & ControlChars.CrLf & "Input " & NewPicture & " instead?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
-                                        m_InCount(H) = True
+                                        m_InUsed(H) = True
 
                                     Else
 
@@ -509,7 +509,7 @@ Partial Public Class frmMain
                         Else   'picture/button is unused
 
                             NewPicture = m_DropNumber
-                            m_InCount(m_DropNumber) = True
+                            m_InUsed(m_DropNumber) = True
 
                         End If
 
@@ -517,10 +517,10 @@ Partial Public Class frmMain
 
                         For H = 0 To 7        'search for the next available out
 
-                            If m_InCount(H) = False Then
+                            If m_InUsed(H) = False Then
 
                                 NewPicture = H
-                                m_InCount(H) = True
+                                m_InUsed(H) = True
                                 Exit For
 
                             End If
@@ -593,16 +593,16 @@ Partial Public Class frmMain
                     ' blank panel, because analogue inputs only have indices 0 to 3.
                     If m_DropNumber <> -1 And m_DropNumber < 4 Then    'dropped on preexisting picture/button
 
-                        If m_AnaCount(m_DropNumber) = True Then
+                        If m_AnaUsed(m_DropNumber) = True Then
 
                             For H = 0 To 3    'search for the next available out if the first is taken
 
-                                If m_AnaCount(H) = False Then
+                                If m_AnaUsed(H) = False Then
 
                                     NewAna = H
                                     If MsgBox("Analogue Input " & m_DropNumber.ToString & " is already used, do you wish to use" & ControlChars.CrLf & "Analogue Input " & NewAna & " instead?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
-                                        m_AnaCount(H) = True
+                                        m_AnaUsed(H) = True
 
                                     Else
 
@@ -621,7 +621,7 @@ Partial Public Class frmMain
                         Else   'picture/button is unused
 
                             NewAna = m_DropNumber
-                            m_AnaCount(m_DropNumber) = True
+                            m_AnaUsed(m_DropNumber) = True
 
                         End If
 
@@ -629,10 +629,10 @@ Partial Public Class frmMain
 
                         For H = 0 To 3    'search for the next available track
 
-                            If m_AnaCount(H) = False Then
+                            If m_AnaUsed(H) = False Then
 
                                 NewAna = H
-                                m_AnaCount(H) = True
+                                m_AnaUsed(H) = True
                                 Exit For
 
                             End If

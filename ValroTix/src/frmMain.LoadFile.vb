@@ -372,8 +372,8 @@ Partial Public Class frmMain
                 m_MotFeedBack(i, j) = CInt(StringLine)
                 ' -1 means no feedback input. Any other value is used as an input index, and that
                 ' input slot is marked in use even when no input picture or button exists for it.
-                ' A value outside the bounds of m_InCount throws.
-                If m_MotFeedBack(i, j) <> (-1) Then m_InCount(CInt(StringLine)) = True
+                ' A value outside the bounds of m_InUsed throws.
+                If m_MotFeedBack(i, j) <> (-1) Then m_InUsed(CInt(StringLine)) = True
             Next j
 
             'Load Input Tracker Bar Details
@@ -426,7 +426,7 @@ Partial Public Class frmMain
         'Create a new picture box (Output Picture 1)
         If m_OutAVI(0) Then
             CreateNewAVI(m_aviOut0, Nothing, "Output", 0)
-            m_OutCount(0) = True
+            m_OutUsed(0) = True
             m_aviOut0.Width = PCTOutDetails(0, 0)
             m_aviOut0.Height = PCTOutDetails(0, 1)
             m_aviOut0.Left = PCTOutDetails(0, 2)
@@ -440,7 +440,7 @@ Partial Public Class frmMain
             ' The picture box is created if either the OFF or the ON name is set.
             If (m_pctFileNames(0 + 9, 0) <> "") Or (m_pctFileNames(0 + 9, 1) <> "") Then
                 CreateNewPCT(m_pctOut0, Nothing, "Output", 0)
-                m_OutCount(0) = True
+                m_OutUsed(0) = True
                 m_pctOut0.Width = PCTOutDetails(0, 0)
                 m_pctOut0.Height = PCTOutDetails(0, 1)
                 m_pctOut0.Left = PCTOutDetails(0, 2)
@@ -457,7 +457,7 @@ Partial Public Class frmMain
         If (m_pctFileNames(1 + 9, 0) <> "") Or (m_pctFileNames(1 + 9, 1) <> "") Then
             If m_OutAVI(1) Then
                 CreateNewAVI(m_aviOut1, Nothing, "Output", 1)
-                m_OutCount(1) = True
+                m_OutUsed(1) = True
                 m_aviOut1.Width = PCTOutDetails(1, 0)
                 m_aviOut1.Height = PCTOutDetails(1, 1)
                 m_aviOut1.Left = PCTOutDetails(1, 2)
@@ -467,7 +467,7 @@ Partial Public Class frmMain
                 End If
             Else
                 CreateNewPCT(m_pctOut1, Nothing, "Output", 1)
-                m_OutCount(1) = True
+                m_OutUsed(1) = True
                 m_pctOut1.Width = PCTOutDetails(1, 0)
                 m_pctOut1.Height = PCTOutDetails(1, 1)
                 m_pctOut1.Left = PCTOutDetails(1, 2)
@@ -482,7 +482,7 @@ Partial Public Class frmMain
         If (m_pctFileNames(2 + 9, 0) <> "") Or (m_pctFileNames(2 + 9, 1) <> "") Then
             If m_OutAVI(2) Then
                 CreateNewAVI(m_aviOut2, Nothing, "Output", 2)
-                m_OutCount(2) = True
+                m_OutUsed(2) = True
                 m_aviOut2.Width = PCTOutDetails(2, 0)
                 m_aviOut2.Height = PCTOutDetails(2, 1)
                 m_aviOut2.Left = PCTOutDetails(2, 2)
@@ -492,7 +492,7 @@ Partial Public Class frmMain
                 End If
             Else
                 CreateNewPCT(m_pctOut2, Nothing, "Output", 2)
-                m_OutCount(2) = True
+                m_OutUsed(2) = True
                 m_pctOut2.Width = PCTOutDetails(2, 0)
                 m_pctOut2.Height = PCTOutDetails(2, 1)
                 m_pctOut2.Left = PCTOutDetails(2, 2)
@@ -507,7 +507,7 @@ Partial Public Class frmMain
         If (m_pctFileNames(3 + 9, 0) <> "") Or (m_pctFileNames(3 + 9, 1) <> "") Then
             If m_OutAVI(3) Then
                 CreateNewAVI(m_aviOut3, Nothing, "Output", 3)
-                m_OutCount(3) = True
+                m_OutUsed(3) = True
                 m_aviOut3.Width = PCTOutDetails(3, 0)
                 m_aviOut3.Height = PCTOutDetails(3, 1)
                 m_aviOut3.Left = PCTOutDetails(3, 2)
@@ -517,7 +517,7 @@ Partial Public Class frmMain
                 End If
             Else
                 CreateNewPCT(m_pctOut3, Nothing, "Output", 3)
-                m_OutCount(3) = True
+                m_OutUsed(3) = True
                 m_pctOut3.Width = PCTOutDetails(3, 0)
                 m_pctOut3.Height = PCTOutDetails(3, 1)
                 m_pctOut3.Left = PCTOutDetails(3, 2)
@@ -532,7 +532,7 @@ Partial Public Class frmMain
         If (m_pctFileNames(4 + 9, 0) <> "") Or (m_pctFileNames(4 + 9, 1) <> "") Then
             If m_OutAVI(4) Then
                 CreateNewAVI(m_aviOut4, Nothing, "Output", 4)
-                m_OutCount(4) = True
+                m_OutUsed(4) = True
                 m_aviOut4.Width = PCTOutDetails(4, 0)
                 m_aviOut4.Height = PCTOutDetails(4, 1)
                 m_aviOut4.Left = PCTOutDetails(4, 2)
@@ -542,7 +542,7 @@ Partial Public Class frmMain
                 End If
             Else
                 CreateNewPCT(m_pctOut4, Nothing, "Output", 4)
-                m_OutCount(4) = True
+                m_OutUsed(4) = True
                 m_pctOut4.Width = PCTOutDetails(4, 0)
                 m_pctOut4.Height = PCTOutDetails(4, 1)
                 m_pctOut4.Left = PCTOutDetails(4, 2)
@@ -557,7 +557,7 @@ Partial Public Class frmMain
         If (m_pctFileNames(5 + 9, 0) <> "") Or (m_pctFileNames(5 + 9, 1) <> "") Then
             If m_OutAVI(5) Then
                 CreateNewAVI(m_aviOut5, Nothing, "Output", 5)
-                m_OutCount(5) = True
+                m_OutUsed(5) = True
                 m_aviOut5.Width = PCTOutDetails(5, 0)
                 m_aviOut5.Height = PCTOutDetails(5, 1)
                 m_aviOut5.Left = PCTOutDetails(5, 2)
@@ -567,7 +567,7 @@ Partial Public Class frmMain
                 End If
             Else
                 CreateNewPCT(m_pctOut5, Nothing, "Output", 5)
-                m_OutCount(5) = True
+                m_OutUsed(5) = True
                 m_pctOut5.Width = PCTOutDetails(5, 0)
                 m_pctOut5.Height = PCTOutDetails(5, 1)
                 m_pctOut5.Left = PCTOutDetails(5, 2)
@@ -582,7 +582,7 @@ Partial Public Class frmMain
         If (m_pctFileNames(6 + 9, 0) <> "") Or (m_pctFileNames(6 + 9, 1) <> "") Then
             If m_OutAVI(6) Then
                 CreateNewAVI(m_aviOut6, Nothing, "Output", 6)
-                m_OutCount(6) = True
+                m_OutUsed(6) = True
                 m_aviOut6.Width = PCTOutDetails(6, 0)
                 m_aviOut6.Height = PCTOutDetails(6, 1)
                 m_aviOut6.Left = PCTOutDetails(6, 2)
@@ -592,7 +592,7 @@ Partial Public Class frmMain
                 End If
             Else
                 CreateNewPCT(m_pctOut6, Nothing, "Output", 6)
-                m_OutCount(6) = True
+                m_OutUsed(6) = True
                 m_pctOut6.Width = PCTOutDetails(6, 0)
                 m_pctOut6.Height = PCTOutDetails(6, 1)
                 m_pctOut6.Left = PCTOutDetails(6, 2)
@@ -607,7 +607,7 @@ Partial Public Class frmMain
         If (m_pctFileNames(7 + 9, 0) <> "") Or (m_pctFileNames(7 + 9, 1) <> "") Then
             If m_OutAVI(7) Then
                 CreateNewAVI(m_aviOut7, Nothing, "Output", 7)
-                m_OutCount(7) = True
+                m_OutUsed(7) = True
                 m_aviOut7.Width = PCTOutDetails(7, 0)
                 m_aviOut7.Height = PCTOutDetails(7, 1)
                 m_aviOut7.Left = PCTOutDetails(7, 2)
@@ -617,7 +617,7 @@ Partial Public Class frmMain
                 End If
             Else
                 CreateNewPCT(m_pctOut7, Nothing, "Output", 7)
-                m_OutCount(7) = True
+                m_OutUsed(7) = True
                 m_pctOut7.Width = PCTOutDetails(7, 0)
                 m_pctOut7.Height = PCTOutDetails(7, 1)
                 m_pctOut7.Left = PCTOutDetails(7, 2)
@@ -633,7 +633,7 @@ Partial Public Class frmMain
         'Create a new picture box (MotorAction0)
         If (m_pctFileNames(0 + 17, 0) <> "") Or (m_pctFileNames(0 + 17, 1) <> "") Then
             CreateNewPCT(m_pctMot0, Nothing, "Motor", 0)
-            m_MotorCount(0) = True
+            m_MotorUsed(0) = True
             m_pctMot0.Width = PCTMotDetails(0, 0)
             m_pctMot0.Height = PCTMotDetails(0, 1)
             m_pctMot0.Left = PCTMotDetails(0, 2)
@@ -646,7 +646,7 @@ Partial Public Class frmMain
         'Create a new picture box (MotorAction1)
         If (m_pctFileNames(1 + 17, 0) <> "") Or (m_pctFileNames(1 + 17, 1) <> "") Then
             CreateNewPCT(m_pctMot1, Nothing, "Motor", 1)
-            m_MotorCount(1) = True
+            m_MotorUsed(1) = True
             m_pctMot1.Width = PCTMotDetails(1, 0)
             m_pctMot1.Height = PCTMotDetails(1, 1)
             m_pctMot1.Left = PCTMotDetails(1, 2)
@@ -659,7 +659,7 @@ Partial Public Class frmMain
         'Create a new picture box (MotorAction2)
         If (m_pctFileNames(2 + 17, 0) <> "") Or (m_pctFileNames(2 + 17, 1) <> "") Then
             CreateNewPCT(m_pctMot2, Nothing, "Motor", 2)
-            m_MotorCount(2) = True
+            m_MotorUsed(2) = True
             m_pctMot2.Width = PCTMotDetails(2, 0)
             m_pctMot2.Height = PCTMotDetails(2, 1)
             m_pctMot2.Left = PCTMotDetails(2, 2)
@@ -672,7 +672,7 @@ Partial Public Class frmMain
         'Create a new picture box (MotorAction3)
         If (m_pctFileNames(3 + 17, 0) <> "") Or (m_pctFileNames(3 + 17, 1) <> "") Then
             CreateNewPCT(m_pctMot3, Nothing, "Motor", 3)
-            m_MotorCount(3) = True
+            m_MotorUsed(3) = True
             m_pctMot3.Width = PCTMotDetails(3, 0)
             m_pctMot3.Height = PCTMotDetails(3, 1)
             m_pctMot3.Left = PCTMotDetails(3, 2)
@@ -686,10 +686,10 @@ Partial Public Class frmMain
 
         'Create a new picture box (Input Picture 0)
         If (m_pctFileNames(0 + 1, 0) <> "") Or (m_pctFileNames(0 + 1, 1) <> "") Then
-            ' m_InCount(i) can also be set by the button for the same slot or by a motor feedback
+            ' m_InUsed(i) can also be set by the button for the same slot or by a motor feedback
             ' reference, so True does not mean that a picture exists.
             CreateNewPCT(m_pctIn0, Nothing, "Input", 0)
-            m_InCount(0) = True
+            m_InUsed(0) = True
             m_pctIn0.Width = PCTInDetails(0, 0)
             m_pctIn0.Height = PCTInDetails(0, 1)
             m_pctIn0.Left = PCTInDetails(0, 2)
@@ -702,7 +702,7 @@ Partial Public Class frmMain
         'Create a new picture box (Input Picture 1)
         If (m_pctFileNames(1 + 1, 0) <> "") Or (m_pctFileNames(1 + 1, 1) <> "") Then
             CreateNewPCT(m_pctIn1, Nothing, "Input", 1)
-            m_InCount(1) = True
+            m_InUsed(1) = True
             m_pctIn1.Width = PCTInDetails(1, 0)
             m_pctIn1.Height = PCTInDetails(1, 1)
             m_pctIn1.Left = PCTInDetails(1, 2)
@@ -715,7 +715,7 @@ Partial Public Class frmMain
         'Create a new picture box (Input Picture 2)
         If (m_pctFileNames(2 + 1, 0) <> "") Or (m_pctFileNames(2 + 1, 1) <> "") Then
             CreateNewPCT(m_pctIn2, Nothing, "Input", 2)
-            m_InCount(2) = True
+            m_InUsed(2) = True
             m_pctIn2.Width = PCTInDetails(2, 0)
             m_pctIn2.Height = PCTInDetails(2, 1)
             m_pctIn2.Left = PCTInDetails(2, 2)
@@ -728,7 +728,7 @@ Partial Public Class frmMain
         'Create a new picture box (Input Picture 3)
         If (m_pctFileNames(3 + 1, 0) <> "") Or (m_pctFileNames(3 + 1, 1) <> "") Then
             CreateNewPCT(m_pctIn3, Nothing, "Input", 3)
-            m_InCount(3) = True
+            m_InUsed(3) = True
             m_pctIn3.Width = PCTInDetails(3, 0)
             m_pctIn3.Height = PCTInDetails(3, 1)
             m_pctIn3.Left = PCTInDetails(3, 2)
@@ -741,7 +741,7 @@ Partial Public Class frmMain
         'Create a new picture box (Input Picture 4)
         If (m_pctFileNames(4 + 1, 0) <> "") Or (m_pctFileNames(4 + 1, 1) <> "") Then
             CreateNewPCT(m_pctIn4, Nothing, "Input", 4)
-            m_InCount(4) = True
+            m_InUsed(4) = True
             m_pctIn4.Width = PCTInDetails(4, 0)
             m_pctIn4.Height = PCTInDetails(4, 1)
             m_pctIn4.Left = PCTInDetails(4, 2)
@@ -754,7 +754,7 @@ Partial Public Class frmMain
         'Create a new picture box (Input Picture 5)
         If (m_pctFileNames(5 + 1, 0) <> "") Or (m_pctFileNames(5 + 1, 1) <> "") Then
             CreateNewPCT(m_pctIn5, Nothing, "Input", 5)
-            m_InCount(5) = True
+            m_InUsed(5) = True
             m_pctIn5.Width = PCTInDetails(5, 0)
             m_pctIn5.Height = PCTInDetails(5, 1)
             m_pctIn5.Left = PCTInDetails(5, 2)
@@ -767,7 +767,7 @@ Partial Public Class frmMain
         'Create a new picture box (Input Picture 6)
         If (m_pctFileNames(6 + 1, 0) <> "") Or (m_pctFileNames(6 + 1, 1) <> "") Then
             CreateNewPCT(m_pctIn6, Nothing, "Input", 6)
-            m_InCount(6) = True
+            m_InUsed(6) = True
             m_pctIn6.Width = PCTInDetails(6, 0)
             m_pctIn6.Height = PCTInDetails(6, 1)
             m_pctIn6.Left = PCTInDetails(6, 2)
@@ -780,7 +780,7 @@ Partial Public Class frmMain
         'Create a new picture box (Input Picture 7)
         If (m_pctFileNames(7 + 1, 0) <> "") Or (m_pctFileNames(7 + 1, 1) <> "") Then
             CreateNewPCT(m_pctIn7, Nothing, "Input", 7)
-            m_InCount(7) = True
+            m_InUsed(7) = True
             m_pctIn7.Width = PCTInDetails(7, 0)
             m_pctIn7.Height = PCTInDetails(7, 1)
             m_pctIn7.Left = PCTInDetails(7, 2)
@@ -795,7 +795,7 @@ Partial Public Class frmMain
         'Create a new button (Input Button 0)
         If BTNInDetails(0, 0) <> 0 Then
             CreateNewButton(m_btnIn0, Nothing, 0)
-            m_InCount(0) = True
+            m_InUsed(0) = True
             m_btnIn0.Width = BTNInDetails(0, 0)
             m_btnIn0.Height = BTNInDetails(0, 1)
             m_btnIn0.Left = BTNInDetails(0, 2)
@@ -811,7 +811,7 @@ Partial Public Class frmMain
         'Create a new button (Input Button 1)
         If BTNInDetails(1, 0) <> 0 Then
             CreateNewButton(m_btnIn1, Nothing, 1)
-            m_InCount(1) = True
+            m_InUsed(1) = True
             m_btnIn1.Width = BTNInDetails(1, 0)
             m_btnIn1.Height = BTNInDetails(1, 1)
             m_btnIn1.Left = BTNInDetails(1, 2)
@@ -825,7 +825,7 @@ Partial Public Class frmMain
         'Create a new button (Input Button 2)
         If BTNInDetails(2, 0) <> 0 Then
             CreateNewButton(m_btnIn2, Nothing, 2)
-            m_InCount(2) = True
+            m_InUsed(2) = True
             m_btnIn2.Width = BTNInDetails(2, 0)
             m_btnIn2.Height = BTNInDetails(2, 1)
             m_btnIn2.Left = BTNInDetails(2, 2)
@@ -839,7 +839,7 @@ Partial Public Class frmMain
         'Create a new button (Input Button 3)
         If BTNInDetails(3, 0) <> 0 Then
             CreateNewButton(m_btnIn3, Nothing, 3)
-            m_InCount(3) = True
+            m_InUsed(3) = True
             m_btnIn3.Width = BTNInDetails(3, 0)
             m_btnIn3.Height = BTNInDetails(3, 1)
             m_btnIn3.Left = BTNInDetails(3, 2)
@@ -853,7 +853,7 @@ Partial Public Class frmMain
         'Create a new button (Input Button 4)
         If BTNInDetails(4, 0) <> 0 Then
             CreateNewButton(m_btnIn4, Nothing, 4)
-            m_InCount(4) = True
+            m_InUsed(4) = True
             m_btnIn4.Width = BTNInDetails(4, 0)
             m_btnIn4.Height = BTNInDetails(4, 1)
             m_btnIn4.Left = BTNInDetails(4, 2)
@@ -867,7 +867,7 @@ Partial Public Class frmMain
         'Create a new button (Input Button 5)
         If BTNInDetails(5, 0) <> 0 Then
             CreateNewButton(m_btnIn5, Nothing, 5)
-            m_InCount(5) = True
+            m_InUsed(5) = True
             m_btnIn5.Width = BTNInDetails(5, 0)
             m_btnIn5.Height = BTNInDetails(5, 1)
             m_btnIn5.Left = BTNInDetails(5, 2)
@@ -881,7 +881,7 @@ Partial Public Class frmMain
         'Create a new button (Input Button 6)
         If BTNInDetails(6, 0) <> 0 Then
             CreateNewButton(m_btnIn6, Nothing, 6)
-            m_InCount(6) = True
+            m_InUsed(6) = True
             m_btnIn6.Width = BTNInDetails(6, 0)
             m_btnIn6.Height = BTNInDetails(6, 1)
             m_btnIn6.Left = BTNInDetails(6, 2)
@@ -895,7 +895,7 @@ Partial Public Class frmMain
         'Create a new button (Input Button 7)
         If BTNInDetails(7, 0) <> 0 Then
             CreateNewButton(m_btnIn7, Nothing, 7)
-            m_InCount(7) = True
+            m_InUsed(7) = True
             m_btnIn7.Width = BTNInDetails(7, 0)
             m_btnIn7.Height = BTNInDetails(7, 1)
             m_btnIn7.Left = BTNInDetails(7, 2)
@@ -911,7 +911,7 @@ Partial Public Class frmMain
         'Create a new tracker bar (Input TRK Bar A0)
         If TRKInDetails(0, 0) <> 0 Then
             CreateNewTRK(m_trkA0, Nothing, 0)
-            m_AnaCount(0) = True
+            m_AnaUsed(0) = True
             ' The integer is converted to the Orientation enum: 0 is Horizontal and 1 is Vertical.
             ' It is set before the size, because a new Orientation swaps Width and Height.
             m_trkA0.Orientation = TRKInDetails(0, 4)
@@ -925,7 +925,7 @@ Partial Public Class frmMain
         'Create a new tracker bar (Input TRK Bar A1)
         If TRKInDetails(1, 0) <> 0 Then
             CreateNewTRK(m_trkA1, Nothing, 1)
-            m_AnaCount(1) = True
+            m_AnaUsed(1) = True
             m_trkA1.Orientation = TRKInDetails(1, 4)
             m_trkA1.Width = TRKInDetails(1, 0)
             m_trkA1.Height = TRKInDetails(1, 1)
@@ -937,7 +937,7 @@ Partial Public Class frmMain
         'Create a new tracker bar (Input TRK Bar A2)
         If TRKInDetails(2, 0) <> 0 Then
             CreateNewTRK(m_trkA2, Nothing, 2)
-            m_AnaCount(2) = True
+            m_AnaUsed(2) = True
             m_trkA2.Orientation = TRKInDetails(2, 4)
             m_trkA2.Width = TRKInDetails(2, 0)
             m_trkA2.Height = TRKInDetails(2, 1)
@@ -949,7 +949,7 @@ Partial Public Class frmMain
         'Create a new tracker bar (Input TRK Bar A3)
         If TRKInDetails(3, 0) <> 0 Then
             CreateNewTRK(m_trkA3, Nothing, 3)
-            m_AnaCount(3) = True
+            m_AnaUsed(3) = True
             m_trkA3.Orientation = TRKInDetails(3, 4)
             m_trkA3.Width = TRKInDetails(3, 0)
             m_trkA3.Height = TRKInDetails(3, 1)

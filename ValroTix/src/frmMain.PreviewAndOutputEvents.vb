@@ -408,25 +408,25 @@ Partial Public Class frmMain
             pctM3S3.Image = Nothing
         End If
 
-        ' And evaluates both sides, so m_InCount(0) is always indexed even when m_btnIn0 is
+        ' And evaluates both sides, so m_InUsed(0) is always indexed even when m_btnIn0 is
         ' Nothing. Both state boxes take the button colour only when the button exists and
-        ' m_InCount is True; otherwise they fall back to Gainsboro.
-        If m_btnIn0 IsNot Nothing And m_InCount(0) = True Then
+        ' m_InUsed is True; otherwise they fall back to Gainsboro.
+        If m_btnIn0 IsNot Nothing And m_InUsed(0) = True Then
             pctI0S0.BackColor = m_btnIn0.BackColor
             pctI0S1.BackColor = m_btnIn0.BackColor
         Else
             pctI0S0.BackColor = System.Drawing.Color.Gainsboro
             pctI0S1.BackColor = System.Drawing.Color.Gainsboro
         End If
-        ' Each input n pairs m_btnInn with m_InCount(n); the index and the button name must match.
-        If m_btnIn1 IsNot Nothing And m_InCount(1) = True Then
+        ' Each input n pairs m_btnInn with m_InUsed(n); the index and the button name must match.
+        If m_btnIn1 IsNot Nothing And m_InUsed(1) = True Then
             pctI1S0.BackColor = m_btnIn1.BackColor
             pctI1S1.BackColor = m_btnIn1.BackColor
         Else
             pctI1S0.BackColor = System.Drawing.Color.Gainsboro
             pctI1S1.BackColor = System.Drawing.Color.Gainsboro
         End If
-        If m_btnIn2 IsNot Nothing And m_InCount(2) = True Then
+        If m_btnIn2 IsNot Nothing And m_InUsed(2) = True Then
             pctI2S0.BackColor = m_btnIn2.BackColor
             pctI2S1.BackColor = m_btnIn2.BackColor
         Else
@@ -434,7 +434,7 @@ Partial Public Class frmMain
             pctI2S1.BackColor = System.Drawing.Color.Gainsboro
         End If
 
-        If m_btnIn3 IsNot Nothing And m_InCount(3) = True Then
+        If m_btnIn3 IsNot Nothing And m_InUsed(3) = True Then
             pctI3S0.BackColor = m_btnIn3.BackColor
             pctI3S1.BackColor = m_btnIn3.BackColor
         Else
@@ -442,7 +442,7 @@ Partial Public Class frmMain
             pctI3S1.BackColor = System.Drawing.Color.Gainsboro
         End If
 
-        If m_btnIn4 IsNot Nothing And m_InCount(4) = True Then
+        If m_btnIn4 IsNot Nothing And m_InUsed(4) = True Then
             pctI4S0.BackColor = m_btnIn4.BackColor
             pctI4S1.BackColor = m_btnIn4.BackColor
         Else
@@ -450,7 +450,7 @@ Partial Public Class frmMain
             pctI4S1.BackColor = System.Drawing.Color.Gainsboro
         End If
 
-        If m_btnIn5 IsNot Nothing And m_InCount(5) = True Then
+        If m_btnIn5 IsNot Nothing And m_InUsed(5) = True Then
             pctI5S0.BackColor = m_btnIn5.BackColor
             pctI5S1.BackColor = m_btnIn5.BackColor
         Else
@@ -458,7 +458,7 @@ Partial Public Class frmMain
             pctI5S1.BackColor = System.Drawing.Color.Gainsboro
         End If
 
-        If m_btnIn6 IsNot Nothing And m_InCount(6) = True Then
+        If m_btnIn6 IsNot Nothing And m_InUsed(6) = True Then
             pctI6S0.BackColor = m_btnIn6.BackColor
             pctI6S1.BackColor = m_btnIn6.BackColor
         Else
@@ -466,7 +466,7 @@ Partial Public Class frmMain
             pctI6S1.BackColor = System.Drawing.Color.Gainsboro
         End If
 
-        If m_btnIn7 IsNot Nothing And m_InCount(7) = True Then
+        If m_btnIn7 IsNot Nothing And m_InUsed(7) = True Then
             pctI7S0.BackColor = m_btnIn7.BackColor
             pctI7S1.BackColor = m_btnIn7.BackColor
         Else

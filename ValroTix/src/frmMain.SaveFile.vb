@@ -157,8 +157,8 @@ Partial Public Class frmMain
 			End Select
 			' Every slot writes the same element names whether it is used or not, so each group
 			' always holds eight entries. Unused slots get zeros instead. Both sides of And are
-			' evaluated, so m_InCount(xCnt) is read even when xPct is Nothing.
-			If xPct IsNot Nothing And m_InCount(xCnt) = True Then
+			' evaluated, so m_InUsed(xCnt) is read even when xPct is Nothing.
+			If xPct IsNot Nothing And m_InUsed(xCnt) = True Then
 				xSSD.WriteElementString("pctIn" & xCnt.ToString & "Width", XmlConvert.ToString(xPct.Width))
 				xSSD.WriteElementString("pctIn" & xCnt.ToString & "Height", XmlConvert.ToString(xPct.Height))
 				' AutoScrollPosition is zero or negative while the panel is scrolled, so
@@ -199,7 +199,7 @@ Partial Public Class frmMain
 				Case 7
 					xBtn = m_btnIn7
 			End Select
-			If xBtn IsNot Nothing And m_InCount(xCnt) = True Then
+			If xBtn IsNot Nothing And m_InUsed(xCnt) = True Then
 				xSSD.WriteElementString("btnIn" & xCnt.ToString & "Width", XmlConvert.ToString(xBtn.Width))
 				xSSD.WriteElementString("btnIn" & xCnt.ToString & "Height", XmlConvert.ToString(xBtn.Height))
 				xSSD.WriteElementString("btnIn" & xCnt.ToString & "Left", XmlConvert.ToString(xBtn.Left - frmMain_Fill_Panel.AutoScrollPosition.X))
@@ -265,8 +265,8 @@ Partial Public Class frmMain
 					Case 7
 						xAVI = m_aviOut7
 				End Select
-				' A slot's geometry is written only when m_OutCount marks that output as in use.
-				If xAVI IsNot Nothing And m_OutCount(xCnt) = True Then
+				' A slot's geometry is written only when m_OutUsed marks that output as in use.
+				If xAVI IsNot Nothing And m_OutUsed(xCnt) = True Then
 					xSSD.WriteElementString("pctOut" & xCnt.ToString & "Width", XmlConvert.ToString(xAVI.Width))
 					xSSD.WriteElementString("pctOut" & xCnt.ToString & "Height", XmlConvert.ToString(xAVI.Height))
 					xSSD.WriteElementString("pctOut" & xCnt.ToString & "Left", XmlConvert.ToString(xAVI.Left - frmMain_Fill_Panel.AutoScrollPosition.X))
@@ -296,7 +296,7 @@ Partial Public Class frmMain
 					Case 7
 						xPct = m_pctOut7
 				End Select
-				If xPct IsNot Nothing And m_OutCount(xCnt) = True Then
+				If xPct IsNot Nothing And m_OutUsed(xCnt) = True Then
 					xSSD.WriteElementString("pctOut" & xCnt.ToString & "Width", XmlConvert.ToString(xPct.Width))
 					xSSD.WriteElementString("pctOut" & xCnt.ToString & "Height", XmlConvert.ToString(xPct.Height))
 					xSSD.WriteElementString("pctOut" & xCnt.ToString & "Left", XmlConvert.ToString(xPct.Left - frmMain_Fill_Panel.AutoScrollPosition.X))
@@ -341,7 +341,7 @@ Partial Public Class frmMain
 					xMot = m_pctMot3
 			End Select
 			' Each motor has four feedback values. Unused motors write -1 for all four.
-			If xMot IsNot Nothing And m_MotorCount(xCnt) = True Then
+			If xMot IsNot Nothing And m_MotorUsed(xCnt) = True Then
 				xSSD.WriteElementString("pctMot" & xCnt.ToString & "Width", XmlConvert.ToString(xMot.Width))
 				xSSD.WriteElementString("pctMot" & xCnt.ToString & "Height", XmlConvert.ToString(xMot.Height))
 				xSSD.WriteElementString("pctMot" & xCnt.ToString & "Left", XmlConvert.ToString(xMot.Left - frmMain_Fill_Panel.AutoScrollPosition.X))
@@ -376,7 +376,7 @@ Partial Public Class frmMain
 				Case 3
 					xTRK = m_trkA3
 			End Select
-			If xTRK IsNot Nothing And m_AnaCount(xCnt) = True Then
+			If xTRK IsNot Nothing And m_AnaUsed(xCnt) = True Then
 				xSSD.WriteElementString("TRKIn" & xCnt.ToString & "Width", XmlConvert.ToString(xTRK.Width))
 				xSSD.WriteElementString("TRKIn" & xCnt.ToString & "Height", XmlConvert.ToString(xTRK.Height))
 				xSSD.WriteElementString("TRKIn" & xCnt.ToString & "Left", XmlConvert.ToString(xTRK.Left - frmMain_Fill_Panel.AutoScrollPosition.X))

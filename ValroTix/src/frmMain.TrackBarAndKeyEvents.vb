@@ -65,7 +65,7 @@ Partial Public Class frmMain
         m_aviLastMouseClick = Nothing
         ClearHighlight()
         PictureBox1.Invalidate()
-        ' The track bar number here is also the slot index used by m_AnaCount and m_TRKColors.
+        ' The track bar number here is also the slot index used by m_AnaUsed and m_TRKColors.
         statBar.Text = "Track Bar - Analogue Input A" & Number
 
         m_MoveX = MouseLoc.X
@@ -242,20 +242,20 @@ Partial Public Class frmMain
                     ' so the wording set on selection must keep "Input", "Output" or "Motor".
                     ' Input is tested first, so a text containing both words counts as an input.
                     If Me.statBar.Text.IndexOf("Input") > -1 Then
-                        m_InCount(m_LastInClick) = False
+                        m_InUsed(m_LastInClick) = False
                         ' Picture file rows are offset by kind: input slot n uses row n+1, output
                         ' slot n uses row n+9, motor slot n uses row n+17. Inputs and outputs use
                         ' columns 0 and 1; motors use columns 0 to 3.
                         m_pctFileNames(m_LastInClick + 1, 0) = ""
                         m_pctFileNames(m_LastInClick + 1, 1) = ""
                     ElseIf Me.statBar.Text.IndexOf("Output") > -1 Then
-                        m_OutCount(m_LastOutClick) = False
+                        m_OutUsed(m_LastOutClick) = False
                         m_pctFileNames(m_LastOutClick + 9, 0) = ""
                         m_pctFileNames(m_LastOutClick + 9, 1) = ""
                         ' Outputs also clear their sound. Motors clear all four image columns.
                         m_OutSound(m_LastOutClick) = ""
                     ElseIf Me.statBar.Text.IndexOf("Motor") > -1 Then
-                        m_MotorCount(m_LastMotorClick) = False
+                        m_MotorUsed(m_LastMotorClick) = False
                         m_pctFileNames(m_LastMotorClick + 17, 0) = ""
                         m_pctFileNames(m_LastMotorClick + 17, 1) = ""
                         m_pctFileNames(m_LastMotorClick + 17, 2) = ""
@@ -268,16 +268,16 @@ Partial Public Class frmMain
                 ElseIf Not m_aviLastMouseClick Is Nothing Then 'avi
                     Me.frmMain_Fill_Panel.Controls.Remove(m_aviLastMouseClick)
                     If Me.statBar.Text.IndexOf("Input") > -1 Then
-                        m_InCount(m_LastInClick) = False
+                        m_InUsed(m_LastInClick) = False
                         m_pctFileNames(m_LastInClick + 1, 0) = ""
                         m_pctFileNames(m_LastInClick + 1, 1) = ""
                     ElseIf Me.statBar.Text.IndexOf("Output") > -1 Then
-                        m_OutCount(m_LastOutClick) = False
+                        m_OutUsed(m_LastOutClick) = False
                         m_pctFileNames(m_LastOutClick + 9, 0) = ""
                         m_pctFileNames(m_LastOutClick + 9, 1) = ""
                         m_OutSound(m_LastOutClick) = ""
                     ElseIf Me.statBar.Text.IndexOf("Motor") > -1 Then
-                        m_MotorCount(m_LastMotorClick) = False
+                        m_MotorUsed(m_LastMotorClick) = False
                         m_pctFileNames(m_LastMotorClick + 17, 0) = ""
                         m_pctFileNames(m_LastMotorClick + 17, 1) = ""
                         m_pctFileNames(m_LastMotorClick + 17, 2) = ""
@@ -290,14 +290,14 @@ Partial Public Class frmMain
                 ElseIf Not m_btnLastMouseClick Is Nothing Then 'button
                     Me.frmMain_Fill_Panel.Controls.Remove(m_btnLastMouseClick)
                     ' A button's slot is always freed in the input table.
-                    m_InCount(m_LastInClick) = False
+                    m_InUsed(m_LastInClick) = False
                     m_btnLastMouseClick = Nothing
                     Me.statBar.Text = ""
                     SetDirty()
                     ClearHighlight()
                 ElseIf Not m_TrkLastMouseClick Is Nothing Then 'TrackBar
                     Me.frmMain_Fill_Panel.Controls.Remove(m_TrkLastMouseClick)
-                    m_AnaCount(m_LastAnaClick) = False
+                    m_AnaUsed(m_LastAnaClick) = False
                     m_TrkLastMouseClick = Nothing
                     Me.statBar.Text = ""
                     SetDirty()

@@ -35,14 +35,14 @@ Partial Public Class frmMain
         ' Indices 0 to 7 match the eight numbered outputs and inputs, m_pctOut0 to 7 and m_pctIn0
         ' to 7.
         For iLoop = 0 To 7
-            m_OutCount(iLoop) = m_OutCountUD(iLoop)
-            m_InCount(iLoop) = m_InCountUD(iLoop)
+            m_OutUsed(iLoop) = m_OutUsedUD(iLoop)
+            m_InUsed(iLoop) = m_InUsedUD(iLoop)
             m_InAction(iLoop) = m_InActionUD(iLoop)
         Next
         ' Indices 0 to 3 match the four motors m_pctMot0 to 3 and the four sliders m_trkA0 to 3.
         For iLoop = 0 To 3
-            m_MotorCount(iLoop) = m_MotorCountUD(iLoop)
-            m_AnaCount(iLoop) = m_AnaCountUD(iLoop)
+            m_MotorUsed(iLoop) = m_MotorUsedUD(iLoop)
+            m_AnaUsed(iLoop) = m_AnaUsedUD(iLoop)
             m_TRKColors(iLoop) = m_TRKColorsUD(iLoop)
         Next
 

@@ -220,7 +220,7 @@ Public Class frmQuadImage
         ComboBox1.Items.Clear()
         For i = 0 To 7
             If i = g_ofrmMain.m_MotFeedBack(m_Mot, 0) Then ComboBox1.Items.Add(i)
-            If Not g_ofrmMain.m_InCount(i) And i <> g_ofrmMain.m_MotFeedBack(m_Mot, 0) Then
+            If Not g_ofrmMain.m_InUsed(i) And i <> g_ofrmMain.m_MotFeedBack(m_Mot, 0) Then
                 ComboBox1.Items.Add(i)
             End If
         Next
@@ -233,7 +233,7 @@ Public Class frmQuadImage
         ComboBox2.Items.Clear()
         For i = 0 To 7
             If i = g_ofrmMain.m_MotFeedBack(m_Mot, 1) Then ComboBox2.Items.Add(i)
-            If Not g_ofrmMain.m_InCount(i) And i <> g_ofrmMain.m_MotFeedBack(m_Mot, 1) Then
+            If Not g_ofrmMain.m_InUsed(i) And i <> g_ofrmMain.m_MotFeedBack(m_Mot, 1) Then
                 ComboBox2.Items.Add(i)
             End If
         Next
@@ -246,7 +246,7 @@ Public Class frmQuadImage
         ComboBox3.Items.Clear()
         For i = 0 To 7
             If i = g_ofrmMain.m_MotFeedBack(m_Mot, 2) Then ComboBox3.Items.Add(i)
-            If Not g_ofrmMain.m_InCount(i) And i <> g_ofrmMain.m_MotFeedBack(m_Mot, 2) Then
+            If Not g_ofrmMain.m_InUsed(i) And i <> g_ofrmMain.m_MotFeedBack(m_Mot, 2) Then
                 ComboBox3.Items.Add(i)
             End If
         Next
@@ -259,7 +259,7 @@ Public Class frmQuadImage
         ComboBox4.Items.Clear()
         For i = 0 To 7
             If i = g_ofrmMain.m_MotFeedBack(m_Mot, 3) Then ComboBox4.Items.Add(i)
-            If Not g_ofrmMain.m_InCount(i) And i <> g_ofrmMain.m_MotFeedBack(m_Mot, 3) Then
+            If Not g_ofrmMain.m_InUsed(i) And i <> g_ofrmMain.m_MotFeedBack(m_Mot, 3) Then
                 ComboBox4.Items.Add(i)
             End If
         Next
@@ -280,7 +280,7 @@ Public Class frmQuadImage
     End Sub
 
     ''' <summary>
-    ''' Rebuilds the list on hover so it follows the current m_InCount flags.
+    ''' Rebuilds the list on hover so it follows the current m_InUsed flags.
     ''' </summary>
     Private Sub ComboBox1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.MouseEnter
         Update1()
@@ -340,13 +340,13 @@ Public Class frmQuadImage
 
         Dim i As Integer
         ComboBox1.Items.Clear()
-        ' Inputs 0 to 7 are candidates. Only those not flagged in m_InCount are offered, plus the
+        ' Inputs 0 to 7 are candidates. Only those not flagged in m_InUsed are offered, plus the
         ' current one.
         For i = 0 To 7
             ' The input already assigned to this slot is listed even though it is marked as used,
             ' so the stored value can be reselected below.
             If i = g_ofrmMain.m_MotFeedBack(m_Mot, 0) Then ComboBox1.Items.Add(i)
-            If Not g_ofrmMain.m_InCount(i) And i <> g_ofrmMain.m_MotFeedBack(m_Mot, 0) Then
+            If Not g_ofrmMain.m_InUsed(i) And i <> g_ofrmMain.m_MotFeedBack(m_Mot, 0) Then
                 ComboBox1.Items.Add(i)
             End If
         Next
@@ -354,7 +354,7 @@ Public Class frmQuadImage
         ComboBox2.Items.Clear()
         For i = 0 To 7
             If i = g_ofrmMain.m_MotFeedBack(m_Mot, 1) Then ComboBox2.Items.Add(i)
-            If Not g_ofrmMain.m_InCount(i) And i <> g_ofrmMain.m_MotFeedBack(m_Mot, 1) Then
+            If Not g_ofrmMain.m_InUsed(i) And i <> g_ofrmMain.m_MotFeedBack(m_Mot, 1) Then
                 ComboBox2.Items.Add(i)
             End If
         Next
@@ -362,7 +362,7 @@ Public Class frmQuadImage
         ComboBox3.Items.Clear()
         For i = 0 To 7
             If i = g_ofrmMain.m_MotFeedBack(m_Mot, 2) Then ComboBox3.Items.Add(i)
-            If Not g_ofrmMain.m_InCount(i) And i <> g_ofrmMain.m_MotFeedBack(m_Mot, 2) Then
+            If Not g_ofrmMain.m_InUsed(i) And i <> g_ofrmMain.m_MotFeedBack(m_Mot, 2) Then
                 ComboBox3.Items.Add(i)
             End If
         Next
@@ -370,7 +370,7 @@ Public Class frmQuadImage
         ComboBox4.Items.Clear()
         For i = 0 To 7
             If i = g_ofrmMain.m_MotFeedBack(m_Mot, 3) Then ComboBox4.Items.Add(i)
-            If Not g_ofrmMain.m_InCount(i) And i <> g_ofrmMain.m_MotFeedBack(m_Mot, 3) Then
+            If Not g_ofrmMain.m_InUsed(i) And i <> g_ofrmMain.m_MotFeedBack(m_Mot, 3) Then
                 ComboBox4.Items.Add(i)
             End If
         Next
@@ -390,10 +390,10 @@ Public Class frmQuadImage
 
         ' SelectedItem holds the Integer added in Update1 or Load and is used directly as the
         ' input index.
-        If CheckBox1.Checked Then g_ofrmMain.m_InCount(ComboBox1.SelectedItem) = True
-        If CheckBox2.Checked Then g_ofrmMain.m_InCount(ComboBox2.SelectedItem) = True
-        If CheckBox3.Checked Then g_ofrmMain.m_InCount(ComboBox3.SelectedItem) = True
-        If CheckBox4.Checked Then g_ofrmMain.m_InCount(ComboBox4.SelectedItem) = True
+        If CheckBox1.Checked Then g_ofrmMain.m_InUsed(ComboBox1.SelectedItem) = True
+        If CheckBox2.Checked Then g_ofrmMain.m_InUsed(ComboBox2.SelectedItem) = True
+        If CheckBox3.Checked Then g_ofrmMain.m_InUsed(ComboBox3.SelectedItem) = True
+        If CheckBox4.Checked Then g_ofrmMain.m_InUsed(ComboBox4.SelectedItem) = True
 
 
     End Sub

@@ -141,7 +141,7 @@ Public Class CanvasTests
                        Raise(main.m_pctMot1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
                        ClickMenu("&Edit", "&Properties")
                        Assert.Equal("5|m2.png|m3.png|True|8|6", seen)
-                       Assert.Equal({False, False, False, False, False, True, False, False}, main.m_InCount)
+                       Assert.Equal({False, False, False, False, False, True, False, False}, main.m_InUsed)
                    End Sub)
     End Sub
 
