@@ -20,7 +20,6 @@ Partial Public Class frmMain
     Dim m_BorderSize As System.Drawing.Size
     Dim m_BorderPos As System.Drawing.Point
     Dim m_SavedFlag As Boolean
-    Public Const SND_NOSTOP = &H10
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = "Soft Systems Studio"
